@@ -1,0 +1,49 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NavigationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents A1OxygenSensorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVAMBMJToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpeedControllerToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUFenixToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Fiche2140ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Fiche4163ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirconToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VDOSusoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SteeringControlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSBosch4x2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSBosch4x4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECU4inj50OctetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVAA41ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SuspensionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SteeringControToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TalkingModuleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RadioTelephoneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUACDelcoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVAMToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUSafraneBiturboToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVAMToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUSiriusFenix5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUFenixToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirconToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSTevesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InstrumentPanelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSTevesX06ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUDieselSagemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVAA42ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUBoschDieselMasterS9UToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SteeringControlToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ImmobiliserToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ImmobileserToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ElectricVehiculeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ElectricVehiculeChargerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EngineECULucasDieselToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BVAAisinWarnerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UCHToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutomaticClutchToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirbagToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirbagToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUDieselToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UltrasonicAlarmToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSBoschToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HeadlightToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InstrumentPanelJ66ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImmobiliserToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MultitimingRelayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpeedControlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CabrioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUDieselToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirconToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVALMOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BVADPOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WindowToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FenixConnectionToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OBDConnectionToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LogFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DialsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OBDScanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FenixScanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CarsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents R5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents R19ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents R21ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents R25ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Clio1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Laguna1ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Safrane1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EspaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineFenix202230ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirconToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Megane1ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineFenixToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineFenixToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineFenixToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeatsToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeatsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUFenixToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Twingo1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EngineECUMagnetiMarelliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AirconToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSBosch4x3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ABSBosch4x4ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShockAbsorberToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
