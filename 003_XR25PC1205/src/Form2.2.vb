@@ -44,6 +44,7 @@ Partial Public Class Form2
     Dim key As String
     Public key_c As String
     Dim fence As String
+    Dim fiche As String
     Dim frame As String
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         idset = 0

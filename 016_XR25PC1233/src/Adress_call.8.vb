@@ -6,13 +6,6 @@ Imports System.Runtime.InteropServices
 
 Module Adress_call
 
-    ''' <summary>
-    ''' Readings shown by datagrid, held as text; datagrid copies their current values into new rows
-    ''' and never refreshes existing cells.
-    ''' </summary>
-    Public key_01, key_02, key_03, key_04, key_05, key_06, key_11, key_12 As String
-    Public key_13, key_14, key_15, key_16, key_17, key_18 As String
-    Public key_30, key_31, key_35 As String
     Private d As Integer
     ''' <summary>
     ''' Works with the first listed adapter only: locid is never assigned, so it stays 0 for both
