@@ -1324,244 +1324,205 @@ Partial Class Form2
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Text = "Item 1"
         '
         'FileToolStripMenuItem
         '
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenProjectToolStripMenuItem, Me.OpenFileToolStripMenuItem, Me.CloseToolStripMenuItem, Me.CloseProjectToolStripMenuItem, Me.SaveToolStripMenuItem, Me.ExitToolStripMenuItem})
-        Me.FileToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Text = "File"
         '
         'EditToolStripMenuItem
         '
         Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UndoToolStripMenuItem, Me.RedoToolStripMenuItem, Me.CutToolStripMenuItem, Me.CopyToolStripMenuItem, Me.PasteToolStripMenuItem, Me.DeleteToolStripMenuItem, Me.SelectAllToolStripMenuItem})
-        Me.EditToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Text = "Edit"
         '
         'ToolStripMenuItem2
         '
         Me.ToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem207, Me.ToolStripMenuItem206, Me.ToolStripMenuItem204, Me.ToolStripMenuItem193, Me.ToolStripMenuItem196, Me.ToolStripMenuItem194, Me.ToolStripMenuItem192, Me.ToolStripMenuItem190, Me.ToolStripMenuItem189, Me.ToolStripMenuItem191, Me.ToolStripMenuItem195, Me.ToolStripMenuItem198, Me.ToolStripMenuItem202, Me.ToolStripMenuItem205, Me.ToolStripMenuItem203, Me.ToolStripMenuItem201, Me.ToolStripMenuItem199, Me.ToolStripMenuItem197, Me.ToolStripMenuItem200, Me.ToolStripMenuItem137, Me.ToolStripMenuItem135, Me.ToolStripMenuItem134, Me.ToolStripMenuItem128, Me.ToolStripMenuItem130, Me.ToolStripMenuItem129, Me.ToolStripMenuItem127, Me.ToolStripMenuItem119, Me.ToolStripMenuItem117, Me.ToolStripMenuItem120, Me.ToolStripMenuItem121, Me.ToolStripMenuItem122, Me.ToolStripMenuItem123, Me.ToolStripMenuItem124, Me.ToolStripMenuItem125, Me.ToolStripMenuItem126, Me.ToolStripMenuItem132, Me.ToolStripMenuItem131, Me.ToolStripMenuItem133, Me.ToolStripMenuItem118, Me.ToolStripMenuItem116, Me.ToolStripMenuItem114})
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Text = "Item 2"
         '
         'ProjectToolStripMenuItem
         '
         Me.ProjectToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem303, Me.ToolStripMenuItem235, Me.ToolStripMenuItem234, Me.ToolStripMenuItem304, Me.ToolStripMenuItem305, Me.ToolStripMenuItem294, Me.ToolStripMenuItem292, Me.ToolStripMenuItem290, Me.ToolStripMenuItem293, Me.ToolStripMenuItem295, Me.ToolStripMenuItem296, Me.ToolStripMenuItem297, Me.ToolStripMenuItem298, Me.ToolStripMenuItem299, Me.ToolStripMenuItem300, Me.ToolStripMenuItem301, Me.ToolStripMenuItem302, Me.ToolStripMenuItem306, Me.ToolStripMenuItem291, Me.ToolStripMenuItem289, Me.ToolStripMenuItem276, Me.ToolStripMenuItem286, Me.ToolStripMenuItem277, Me.ToolStripMenuItem275, Me.ToolStripMenuItem274, Me.ToolStripMenuItem272, Me.ToolStripMenuItem273, Me.ToolStripMenuItem278, Me.ToolStripMenuItem279, Me.ToolStripMenuItem280, Me.ToolStripMenuItem281, Me.ToolStripMenuItem282, Me.ToolStripMenuItem283, Me.ToolStripMenuItem284, Me.ToolStripMenuItem285, Me.ToolStripMenuItem287, Me.ToolStripMenuItem288, Me.ToolStripMenuItem307, Me.ToolStripMenuItem308, Me.ToolStripMenuItem309, Me.ToolStripMenuItem310, Me.ToolStripMenuItem311, Me.ToolStripMenuItem312, Me.ToolStripMenuItem313, Me.ToolStripMenuItem314, Me.ToolStripMenuItem315, Me.ToolStripMenuItem316, Me.ToolStripMenuItem317, Me.ToolStripMenuItem318, Me.ToolStripMenuItem319, Me.ToolStripMenuItem320, Me.ToolStripMenuItem321, Me.ToolStripMenuItem322, Me.ToolStripMenuItem323, Me.ToolStripMenuItem324, Me.ToolStripMenuItem325, Me.ToolStripMenuItem326, Me.ToolStripMenuItem327, Me.ToolStripMenuItem328, Me.ToolStripMenuItem329})
-        Me.ProjectToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ProjectToolStripMenuItem.Name = "ProjectToolStripMenuItem"
         Me.ProjectToolStripMenuItem.Text = "Project"
         '
         'DataToolStripMenuItem
         '
         Me.DataToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem330, Me.ToolStripMenuItem331, Me.ToolStripMenuItem332, Me.ToolStripMenuItem333, Me.ToolStripMenuItem334, Me.ToolStripMenuItem335, Me.ToolStripMenuItem336, Me.ToolStripMenuItem337, Me.ToolStripMenuItem338, Me.ToolStripMenuItem339, Me.ToolStripMenuItem340, Me.ToolStripMenuItem341, Me.ToolStripMenuItem342, Me.ToolStripMenuItem343, Me.ToolStripMenuItem344, Me.ToolStripMenuItem345, Me.ToolStripMenuItem346, Me.ToolStripMenuItem347, Me.ToolStripMenuItem348, Me.ToolStripMenuItem349, Me.ToolStripMenuItem350, Me.ToolStripMenuItem351, Me.ToolStripMenuItem352, Me.ToolStripMenuItem353, Me.ToolStripMenuItem354, Me.ToolStripMenuItem355, Me.ToolStripMenuItem356, Me.ToolStripMenuItem357, Me.ToolStripMenuItem358, Me.ToolStripMenuItem359, Me.ToolStripMenuItem360, Me.ToolStripMenuItem361, Me.ToolStripMenuItem362, Me.ToolStripMenuItem363, Me.ToolStripMenuItem364, Me.ToolStripMenuItem365, Me.ToolStripMenuItem366, Me.ToolStripMenuItem367, Me.ToolStripMenuItem368, Me.ToolStripMenuItem369, Me.ToolStripMenuItem370, Me.ToolStripMenuItem371, Me.ToolStripMenuItem372, Me.ToolStripMenuItem373, Me.ToolStripMenuItem374, Me.ToolStripMenuItem375, Me.ToolStripMenuItem376, Me.ToolStripMenuItem377, Me.ToolStripMenuItem378, Me.ToolStripMenuItem379, Me.ToolStripMenuItem380, Me.ToolStripMenuItem381, Me.ToolStripMenuItem382, Me.ToolStripMenuItem383, Me.ToolStripMenuItem384, Me.ToolStripMenuItem385, Me.ToolStripMenuItem386, Me.ToolStripMenuItem387, Me.ToolStripMenuItem388, Me.ToolStripMenuItem389, Me.ToolStripMenuItem390, Me.ToolStripMenuItem391, Me.ToolStripMenuItem392, Me.ToolStripMenuItem393, Me.ToolStripMenuItem394, Me.ToolStripMenuItem395, Me.ToolStripMenuItem396, Me.ToolStripMenuItem397, Me.ToolStripMenuItem398, Me.ToolStripMenuItem399, Me.ToolStripMenuItem400, Me.ToolStripMenuItem401, Me.ToolStripMenuItem402, Me.ToolStripMenuItem403, Me.ToolStripMenuItem404, Me.ToolStripMenuItem405, Me.ToolStripMenuItem406, Me.ToolStripMenuItem407, Me.ToolStripMenuItem408, Me.ToolStripMenuItem409, Me.ToolStripMenuItem410, Me.ToolStripMenuItem411, Me.ToolStripMenuItem412, Me.ToolStripMenuItem413, Me.ToolStripMenuItem414, Me.ToolStripMenuItem415, Me.ToolStripMenuItem416, Me.ToolStripMenuItem417, Me.ToolStripMenuItem418, Me.ToolStripMenuItem419, Me.ToolStripMenuItem420})
-        Me.DataToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.DataToolStripMenuItem.Name = "DataToolStripMenuItem"
         Me.DataToolStripMenuItem.Text = "Data"
         '
         'FormatToolStripMenuItem
         '
         Me.FormatToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem421, Me.ToolStripMenuItem422, Me.ToolStripMenuItem423, Me.ToolStripMenuItem424, Me.ToolStripMenuItem425, Me.ToolStripMenuItem426, Me.ToolStripMenuItem427, Me.ToolStripMenuItem428, Me.ToolStripMenuItem429, Me.ToolStripMenuItem430, Me.ToolStripMenuItem431, Me.ToolStripMenuItem432, Me.ToolStripMenuItem433, Me.ToolStripMenuItem434, Me.ToolStripMenuItem435, Me.ToolStripMenuItem436, Me.ToolStripMenuItem437, Me.ToolStripMenuItem438, Me.ToolStripMenuItem439, Me.ToolStripMenuItem440, Me.ToolStripMenuItem441, Me.ToolStripMenuItem442, Me.ToolStripMenuItem443, Me.ToolStripMenuItem444, Me.ToolStripMenuItem445, Me.ToolStripMenuItem446, Me.ToolStripMenuItem447, Me.ToolStripMenuItem448, Me.ToolStripMenuItem449, Me.ToolStripMenuItem450, Me.ToolStripMenuItem451, Me.ToolStripMenuItem452, Me.ToolStripMenuItem453, Me.ToolStripMenuItem454, Me.ToolStripMenuItem455, Me.ToolStripMenuItem456, Me.ToolStripMenuItem271, Me.ToolStripMenuItem269, Me.ToolStripMenuItem177, Me.ToolStripMenuItem185, Me.ToolStripMenuItem178, Me.ToolStripMenuItem176, Me.ToolStripMenuItem175, Me.ToolStripMenuItem172, Me.ToolStripMenuItem173, Me.ToolStripMenuItem179, Me.ToolStripMenuItem180, Me.ToolStripMenuItem181, Me.ToolStripMenuItem182, Me.ToolStripMenuItem183, Me.ToolStripMenuItem184, Me.ToolStripMenuItem187, Me.ToolStripMenuItem186, Me.ToolStripMenuItem188, Me.ToolStripMenuItem174, Me.ToolStripMenuItem171, Me.ToolStripMenuItem169, Me.ToolStripMenuItem141, Me.ToolStripMenuItem144, Me.ToolStripMenuItem142, Me.ToolStripMenuItem140, Me.ToolStripMenuItem138, Me.ToolStripMenuItem136, Me.ToolStripMenuItem139, Me.ToolStripMenuItem143, Me.ToolStripMenuItem146, Me.ToolStripMenuItem167, Me.ToolStripMenuItem170, Me.ToolStripMenuItem168, Me.ToolStripMenuItem149, Me.ToolStripMenuItem147, Me.ToolStripMenuItem145, Me.ToolStripMenuItem148, Me.ToolStripMenuItem150, Me.ToolStripMenuItem151, Me.ToolStripMenuItem152, Me.ToolStripMenuItem153, Me.ToolStripMenuItem154, Me.ToolStripMenuItem155, Me.ToolStripMenuItem156, Me.ToolStripMenuItem157, Me.ToolStripMenuItem158, Me.ToolStripMenuItem159, Me.ToolStripMenuItem160, Me.ToolStripMenuItem161, Me.ToolStripMenuItem162, Me.ToolStripMenuItem163, Me.ToolStripMenuItem164, Me.ToolStripMenuItem165, Me.ToolStripMenuItem166, Me.ToolStripMenuItem208})
-        Me.FormatToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.FormatToolStripMenuItem.Name = "FormatToolStripMenuItem"
         Me.FormatToolStripMenuItem.Text = "Format"
         '
         'ToolsToolStripMenuItem
         '
         Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InstallFontFilesToolStripMenuItem, Me.LogFilesToolStripMenuItem, Me.DrivesToolStripMenuItem})
-        Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
         Me.ToolsToolStripMenuItem.Text = "Tools"
         '
         'WindowToolStripMenuItem
         '
         Me.WindowToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PINConnectionToolStripMenuItem, Me.OBDConnectionToolStripMenuItem, Me.ECUGaugesToolStripMenuItem, Me.LogScreenToolStripMenuItem, Me.ECUScanToolStripMenuItem})
-        Me.WindowToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.WindowToolStripMenuItem.Name = "WindowToolStripMenuItem"
         Me.WindowToolStripMenuItem.Text = "Window"
         '
         'HelpToolStripMenuItem
         '
         Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HowDoIToolStripMenuItem, Me.SearchToolStripMenuItem, Me.ContentsToolStripMenuItem, Me.IndexToolStripMenuItem, Me.HelpFavoritesToolStripMenuItem, Me.RegisterProductToolStripMenuItem, Me.CheckForUpdatesToolStripMenuItem, Me.WwwcalameocomToolStripMenuItem, Me.ReadmeToolStripMenuItem, Me.XR25ManualToolStripMenuItem, Me.InterfaceToolStripMenuItem, Me.VersionToolStripMenuItem, Me.AboutXR25PCToolStripMenuItem})
-        Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Text = "Help"
         '
         'HowDoIToolStripMenuItem
         '
-        Me.HowDoIToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.HowDoIToolStripMenuItem.Name = "HowDoIToolStripMenuItem"
         Me.HowDoIToolStripMenuItem.Text = "How Do I"
         '
         'SearchToolStripMenuItem
         '
-        Me.SearchToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SearchToolStripMenuItem.Name = "SearchToolStripMenuItem"
         Me.SearchToolStripMenuItem.Text = "Search"
         '
         'ContentsToolStripMenuItem
         '
-        Me.ContentsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ContentsToolStripMenuItem.Name = "ContentsToolStripMenuItem"
         Me.ContentsToolStripMenuItem.Text = "Contents"
         '
         'IndexToolStripMenuItem
         '
-        Me.IndexToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.IndexToolStripMenuItem.Name = "IndexToolStripMenuItem"
         Me.IndexToolStripMenuItem.Text = "Index"
         '
         'HelpFavoritesToolStripMenuItem
         '
-        Me.HelpFavoritesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.HelpFavoritesToolStripMenuItem.Name = "HelpFavoritesToolStripMenuItem"
         Me.HelpFavoritesToolStripMenuItem.Text = "Help Favorites"
         '
         'RegisterProductToolStripMenuItem
         '
-        Me.RegisterProductToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.RegisterProductToolStripMenuItem.Name = "RegisterProductToolStripMenuItem"
         Me.RegisterProductToolStripMenuItem.Text = "Register Product"
         '
         'CheckForUpdatesToolStripMenuItem
         '
-        Me.CheckForUpdatesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CheckForUpdatesToolStripMenuItem.Name = "CheckForUpdatesToolStripMenuItem"
         Me.CheckForUpdatesToolStripMenuItem.Text = "Check For Updates"
         '
         'AboutXR25PCToolStripMenuItem
         '
-        Me.AboutXR25PCToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AboutXR25PCToolStripMenuItem.Name = "AboutXR25PCToolStripMenuItem"
         Me.AboutXR25PCToolStripMenuItem.Text = "About XR25PC"
         '
         'OpenProjectToolStripMenuItem
         '
-        Me.OpenProjectToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OpenProjectToolStripMenuItem.Name = "OpenProjectToolStripMenuItem"
         Me.OpenProjectToolStripMenuItem.Text = "Open Project"
         '
         'OpenFileToolStripMenuItem
         '
-        Me.OpenFileToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OpenFileToolStripMenuItem.Name = "OpenFileToolStripMenuItem"
         Me.OpenFileToolStripMenuItem.Text = "Open File"
         '
         'CloseToolStripMenuItem
         '
-        Me.CloseToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CloseToolStripMenuItem.Name = "CloseToolStripMenuItem"
         Me.CloseToolStripMenuItem.Text = "Close"
         '
         'CloseProjectToolStripMenuItem
         '
-        Me.CloseProjectToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CloseProjectToolStripMenuItem.Name = "CloseProjectToolStripMenuItem"
         Me.CloseProjectToolStripMenuItem.Text = "Close Project"
         '
         'SaveToolStripMenuItem
         '
-        Me.SaveToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
         Me.SaveToolStripMenuItem.Text = "Save"
         '
         'ExitToolStripMenuItem
         '
-        Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Text = "Exit"
         '
         'UndoToolStripMenuItem
         '
-        Me.UndoToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.UndoToolStripMenuItem.Name = "UndoToolStripMenuItem"
         Me.UndoToolStripMenuItem.Text = "Undo"
         '
         'RedoToolStripMenuItem
         '
-        Me.RedoToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.RedoToolStripMenuItem.Name = "RedoToolStripMenuItem"
         Me.RedoToolStripMenuItem.Text = "Redo"
         '
         'CutToolStripMenuItem
         '
-        Me.CutToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CutToolStripMenuItem.Name = "CutToolStripMenuItem"
         Me.CutToolStripMenuItem.Text = "Cut"
         '
         'CopyToolStripMenuItem
         '
-        Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
         Me.CopyToolStripMenuItem.Text = "Copy"
         '
         'PasteToolStripMenuItem
         '
-        Me.PasteToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.PasteToolStripMenuItem.Name = "PasteToolStripMenuItem"
         Me.PasteToolStripMenuItem.Text = "Paste"
         '
         'DeleteToolStripMenuItem
         '
-        Me.DeleteToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.DeleteToolStripMenuItem.Name = "DeleteToolStripMenuItem"
         Me.DeleteToolStripMenuItem.Text = "Delete"
         '
         'SelectAllToolStripMenuItem
         '
-        Me.SelectAllToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SelectAllToolStripMenuItem.Name = "SelectAllToolStripMenuItem"
         Me.SelectAllToolStripMenuItem.Text = "Select All"
         '
         'PINConnectionToolStripMenuItem
         '
-        Me.PINConnectionToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.PINConnectionToolStripMenuItem.Name = "PINConnectionToolStripMenuItem"
         Me.PINConnectionToolStripMenuItem.Text = "PIN Connection"
         '
         'OBDConnectionToolStripMenuItem
         '
-        Me.OBDConnectionToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OBDConnectionToolStripMenuItem.Name = "OBDConnectionToolStripMenuItem"
         Me.OBDConnectionToolStripMenuItem.Text = "OBD Connection"
         '
         'ECUGaugesToolStripMenuItem
         '
-        Me.ECUGaugesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ECUGaugesToolStripMenuItem.Name = "ECUGaugesToolStripMenuItem"
         Me.ECUGaugesToolStripMenuItem.Text = "ECU Gauges"
         '
         'LogScreenToolStripMenuItem
         '
-        Me.LogScreenToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LogScreenToolStripMenuItem.Name = "LogScreenToolStripMenuItem"
         Me.LogScreenToolStripMenuItem.Text = "Log Screen"
         '
         'ECUScanToolStripMenuItem
         '
-        Me.ECUScanToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ECUScanToolStripMenuItem.Name = "ECUScanToolStripMenuItem"
         Me.ECUScanToolStripMenuItem.Text = "ECU Scan"
         '
         'InstallFontFilesToolStripMenuItem
         '
-        Me.InstallFontFilesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.InstallFontFilesToolStripMenuItem.Name = "InstallFontFilesToolStripMenuItem"
         Me.InstallFontFilesToolStripMenuItem.Text = "Install Font Files"
         '
         'LogFilesToolStripMenuItem
         '
-        Me.LogFilesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LogFilesToolStripMenuItem.Name = "LogFilesToolStripMenuItem"
         Me.LogFilesToolStripMenuItem.Text = "Log Files"
         '
         'DrivesToolStripMenuItem
         '
-        Me.DrivesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.DrivesToolStripMenuItem.Name = "DrivesToolStripMenuItem"
         Me.DrivesToolStripMenuItem.Text = "Drives"
         '
@@ -1572,44 +1533,37 @@ Partial Class Form2
         '
         'ReadmeToolStripMenuItem
         '
-        Me.ReadmeToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ReadmeToolStripMenuItem.Name = "ReadmeToolStripMenuItem"
         Me.ReadmeToolStripMenuItem.Text = "Readme"
         '
         'XR25ManualToolStripMenuItem
         '
-        Me.XR25ManualToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.XR25ManualToolStripMenuItem.Name = "XR25ManualToolStripMenuItem"
         Me.XR25ManualToolStripMenuItem.Text = "XR25Manual"
         '
         'InterfaceToolStripMenuItem
         '
         Me.InterfaceToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PinRenaultFenixToolStripMenuItem, Me.PinVAGCOMToolStripMenuItem, Me.PinAdapterToolStripMenuItem})
-        Me.InterfaceToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.InterfaceToolStripMenuItem.Name = "InterfaceToolStripMenuItem"
         Me.InterfaceToolStripMenuItem.Text = "Interface"
         '
         'PinRenaultFenixToolStripMenuItem
         '
-        Me.PinRenaultFenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.PinRenaultFenixToolStripMenuItem.Name = "PinRenaultFenixToolStripMenuItem"
         Me.PinRenaultFenixToolStripMenuItem.Text = "Pin Renault Fenix"
         '
         'PinVAGCOMToolStripMenuItem
         '
-        Me.PinVAGCOMToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.PinVAGCOMToolStripMenuItem.Name = "PinVAGCOMToolStripMenuItem"
         Me.PinVAGCOMToolStripMenuItem.Text = "Pin VAGCOM"
         '
         'PinAdapterToolStripMenuItem
         '
-        Me.PinAdapterToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.PinAdapterToolStripMenuItem.Name = "PinAdapterToolStripMenuItem"
         Me.PinAdapterToolStripMenuItem.Text = "Pin Adapter"
         '
         'VersionToolStripMenuItem
         '
-        Me.VersionToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.VersionToolStripMenuItem.Name = "VersionToolStripMenuItem"
         Me.VersionToolStripMenuItem.Text = "Version"
         '
@@ -1620,130 +1574,109 @@ Partial Class Form2
         'FileToolStripMenuItem1
         '
         Me.FileToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLogFileToolStripMenuItem, Me.SaveLogFileToolStripMenuItem, Me.ToolStripSeparator1, Me.ExitToolStripMenuItem1})
-        Me.FileToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.FileToolStripMenuItem1.Name = "FileToolStripMenuItem1"
         Me.FileToolStripMenuItem1.Text = "File"
         '
         'EditToolStripMenuItem1
         '
-        Me.EditToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EditToolStripMenuItem1.Name = "EditToolStripMenuItem1"
         Me.EditToolStripMenuItem1.Text = "Edit"
         '
         'DataToolStripMenuItem1
         '
         Me.DataToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AirconRenaultToolStripMenuItem, Me.R21ToolStripMenuItem})
-        Me.DataToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.DataToolStripMenuItem1.Name = "DataToolStripMenuItem1"
         Me.DataToolStripMenuItem1.Text = "Data"
         '
         'FormatToolStripMenuItem1
         '
-        Me.FormatToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.FormatToolStripMenuItem1.Name = "FormatToolStripMenuItem1"
         Me.FormatToolStripMenuItem1.Text = "Format"
         '
         'ToolsToolStripMenuItem1
         '
-        Me.ToolsToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ToolsToolStripMenuItem1.Name = "ToolsToolStripMenuItem1"
         Me.ToolsToolStripMenuItem1.Text = "Tools"
         '
         'WindowToolStripMenuItem1
         '
         Me.WindowToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FenixConnectionToolStripMenuItem, Me.OBDConnectionToolStripMenuItem1, Me.ECUScanToolStripMenuItem1, Me.LogToolStripMenuItem})
-        Me.WindowToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.WindowToolStripMenuItem1.Name = "WindowToolStripMenuItem1"
         Me.WindowToolStripMenuItem1.Text = "Window"
         '
         'HelpToolStripMenuItem1
         '
         Me.HelpToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.XR25PCManualToolStripMenuItem, Me.VersionsToolStripMenuItem, Me.AboutToolStripMenuItem, Me.FenixInterfaceToolStripMenuItem, Me.OBDInterfaceToolStripMenuItem})
-        Me.HelpToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.HelpToolStripMenuItem1.Name = "HelpToolStripMenuItem1"
         Me.HelpToolStripMenuItem1.Text = "Help"
         '
         'XR25PCManualToolStripMenuItem
         '
-        Me.XR25PCManualToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.XR25PCManualToolStripMenuItem.Name = "XR25PCManualToolStripMenuItem"
         Me.XR25PCManualToolStripMenuItem.Text = "XR25PC Manual"
         '
         'VersionsToolStripMenuItem
         '
-        Me.VersionsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.VersionsToolStripMenuItem.Name = "VersionsToolStripMenuItem"
         Me.VersionsToolStripMenuItem.Text = "Versions"
         '
         'AboutToolStripMenuItem
         '
-        Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
         Me.AboutToolStripMenuItem.Text = "About"
         '
         'FenixInterfaceToolStripMenuItem
         '
-        Me.FenixInterfaceToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.FenixInterfaceToolStripMenuItem.Name = "FenixInterfaceToolStripMenuItem"
         Me.FenixInterfaceToolStripMenuItem.Text = "Fenix Interface"
         '
         'OBDInterfaceToolStripMenuItem
         '
-        Me.OBDInterfaceToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OBDInterfaceToolStripMenuItem.Name = "OBDInterfaceToolStripMenuItem"
         Me.OBDInterfaceToolStripMenuItem.Text = "OBD Interface"
         '
         'OpenLogFileToolStripMenuItem
         '
-        Me.OpenLogFileToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OpenLogFileToolStripMenuItem.Name = "OpenLogFileToolStripMenuItem"
         Me.OpenLogFileToolStripMenuItem.Text = "Open Log File"
         '
         'SaveLogFileToolStripMenuItem
         '
-        Me.SaveLogFileToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SaveLogFileToolStripMenuItem.Name = "SaveLogFileToolStripMenuItem"
         Me.SaveLogFileToolStripMenuItem.Text = "Save Log File"
         '
         'ExitToolStripMenuItem1
         '
-        Me.ExitToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ExitToolStripMenuItem1.Name = "ExitToolStripMenuItem1"
         Me.ExitToolStripMenuItem1.Text = "Exit"
         '
         'FenixConnectionToolStripMenuItem
         '
-        Me.FenixConnectionToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.FenixConnectionToolStripMenuItem.Name = "FenixConnectionToolStripMenuItem"
         Me.FenixConnectionToolStripMenuItem.Text = "Fenix Connection"
         '
         'OBDConnectionToolStripMenuItem1
         '
-        Me.OBDConnectionToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.OBDConnectionToolStripMenuItem1.Name = "OBDConnectionToolStripMenuItem1"
         Me.OBDConnectionToolStripMenuItem1.Text = "OBD Connection"
         '
         'ECUScanToolStripMenuItem1
         '
-        Me.ECUScanToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ECUScanToolStripMenuItem1.Name = "ECUScanToolStripMenuItem1"
         Me.ECUScanToolStripMenuItem1.Text = "ECU Scan"
         '
         'LogToolStripMenuItem
         '
-        Me.LogToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LogToolStripMenuItem.Name = "LogToolStripMenuItem"
         Me.LogToolStripMenuItem.Text = "Log"
         '
         'AirconRenaultToolStripMenuItem
         '
-        Me.AirconRenaultToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AirconRenaultToolStripMenuItem.Name = "AirconRenaultToolStripMenuItem"
         Me.AirconRenaultToolStripMenuItem.Text = "Aircon Renault"
         '
         'R21ToolStripMenuItem
         '
-        Me.R21ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R21ToolStripMenuItem.Name = "R21ToolStripMenuItem"
         Me.R21ToolStripMenuItem.Text = "R21"
         '
@@ -1994,590 +1927,494 @@ Partial Class Form2
         '
         'Laguna1SafraneToolStripMenuItem
         '
-        Me.Laguna1SafraneToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1SafraneToolStripMenuItem.Name = "Laguna1SafraneToolStripMenuItem"
         Me.Laguna1SafraneToolStripMenuItem.Text = "Laguna 1Safrane"
         '
         'Megane1ToolStripMenuItem
         '
-        Me.Megane1ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane1ToolStripMenuItem.Name = "Megane1ToolStripMenuItem"
         Me.Megane1ToolStripMenuItem.Text = "Megane 1"
         '
         'ABSToolStripMenuItem
         '
-        Me.ABSToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSToolStripMenuItem.Name = "ABSToolStripMenuItem"
         Me.ABSToolStripMenuItem.Text = "ABS"
         '
         'AirbagToolStripMenuItem
         '
-        Me.AirbagToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AirbagToolStripMenuItem.Name = "AirbagToolStripMenuItem"
         Me.AirbagToolStripMenuItem.Text = "Airbag"
         '
         'GearboxToolStripMenuItem
         '
         Me.GearboxToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DPOToolStripMenuItem, Me.LMToolStripMenuItem, Me.Safrane17ToolStripMenuItem, Me.R25ToolStripMenuItem, Me.Megane149ToolStripMenuItem, Me.AisinWarnerToolStripMenuItem})
-        Me.GearboxToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.GearboxToolStripMenuItem.Name = "GearboxToolStripMenuItem"
         Me.GearboxToolStripMenuItem.Text = "Gearbox"
         '
         'DPOToolStripMenuItem
         '
-        Me.DPOToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.DPOToolStripMenuItem.Name = "DPOToolStripMenuItem"
         Me.DPOToolStripMenuItem.Text = "DPO"
         '
         'LMToolStripMenuItem
         '
-        Me.LMToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LMToolStripMenuItem.Name = "LMToolStripMenuItem"
         Me.LMToolStripMenuItem.Text = "LM"
         '
         'Safrane17ToolStripMenuItem
         '
-        Me.Safrane17ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Safrane17ToolStripMenuItem.Name = "Safrane17ToolStripMenuItem"
         Me.Safrane17ToolStripMenuItem.Text = "Safrane 17"
         '
         'R25ToolStripMenuItem
         '
-        Me.R25ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R25ToolStripMenuItem.Name = "R25ToolStripMenuItem"
         Me.R25ToolStripMenuItem.Text = "R25"
         '
         'Megane149ToolStripMenuItem
         '
-        Me.Megane149ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane149ToolStripMenuItem.Name = "Megane149ToolStripMenuItem"
         Me.Megane149ToolStripMenuItem.Text = "Megane 149"
         '
         'AisinWarnerToolStripMenuItem
         '
-        Me.AisinWarnerToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AisinWarnerToolStripMenuItem.Name = "AisinWarnerToolStripMenuItem"
         Me.AisinWarnerToolStripMenuItem.Text = "Aisin Warner"
         '
         'EngineToolStripMenuItem
         '
         Me.EngineToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Megane1ToolStripMenuItem1, Me.R21ToolStripMenuItem1, Me.R25ToolStripMenuItem1, Me.Laguna1ToolStripMenuItem, Me.Megane1ToolStripMenuItem2, Me.Espace1ToolStripMenuItem, Me.Espace2ToolStripMenuItem})
-        Me.EngineToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineToolStripMenuItem.Name = "EngineToolStripMenuItem"
         Me.EngineToolStripMenuItem.Text = "Engine"
         '
         'Megane1ToolStripMenuItem1
         '
-        Me.Megane1ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.Megane1ToolStripMenuItem1.Name = "Megane1ToolStripMenuItem1"
         Me.Megane1ToolStripMenuItem1.Text = "Megane 1"
         '
         'R21ToolStripMenuItem1
         '
-        Me.R21ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.R21ToolStripMenuItem1.Name = "R21ToolStripMenuItem1"
         Me.R21ToolStripMenuItem1.Text = "R21"
         '
         'R25ToolStripMenuItem1
         '
-        Me.R25ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.R25ToolStripMenuItem1.Name = "R25ToolStripMenuItem1"
         Me.R25ToolStripMenuItem1.Text = "R25"
         '
         'Laguna1ToolStripMenuItem
         '
-        Me.Laguna1ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1ToolStripMenuItem.Name = "Laguna1ToolStripMenuItem"
         Me.Laguna1ToolStripMenuItem.Text = "Laguna 1"
         '
         'Megane1ToolStripMenuItem2
         '
-        Me.Megane1ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.Megane1ToolStripMenuItem2.Name = "Megane1ToolStripMenuItem2"
         Me.Megane1ToolStripMenuItem2.Text = "Megane 1"
         '
         'Espace1ToolStripMenuItem
         '
-        Me.Espace1ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Espace1ToolStripMenuItem.Name = "Espace1ToolStripMenuItem"
         Me.Espace1ToolStripMenuItem.Text = "Espace 1"
         '
         'Espace2ToolStripMenuItem
         '
-        Me.Espace2ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Espace2ToolStripMenuItem.Name = "Espace2ToolStripMenuItem"
         Me.Espace2ToolStripMenuItem.Text = "Espace 2"
         '
         'SeatsToolStripMenuItem
         '
         Me.SeatsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.R21ToolStripMenuItem2, Me.R25ToolStripMenuItem2, Me.LagunaToolStripMenuItem, Me.SafraneToolStripMenuItem, Me.ShoToolStripMenuItem, Me.Clio122ToolStripMenuItem, Me.Megane127Fenix5ToolStripMenuItem})
-        Me.SeatsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SeatsToolStripMenuItem.Name = "SeatsToolStripMenuItem"
         Me.SeatsToolStripMenuItem.Text = "Seats"
         '
         'R21ToolStripMenuItem2
         '
-        Me.R21ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.R21ToolStripMenuItem2.Name = "R21ToolStripMenuItem2"
         Me.R21ToolStripMenuItem2.Text = "R21"
         '
         'R25ToolStripMenuItem2
         '
-        Me.R25ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.R25ToolStripMenuItem2.Name = "R25ToolStripMenuItem2"
         Me.R25ToolStripMenuItem2.Text = "R25"
         '
         'LagunaToolStripMenuItem
         '
-        Me.LagunaToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LagunaToolStripMenuItem.Name = "LagunaToolStripMenuItem"
         Me.LagunaToolStripMenuItem.Text = "Laguna"
         '
         'SafraneToolStripMenuItem
         '
-        Me.SafraneToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SafraneToolStripMenuItem.Name = "SafraneToolStripMenuItem"
         Me.SafraneToolStripMenuItem.Text = "Safrane"
         '
         'ShoToolStripMenuItem
         '
-        Me.ShoToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ShoToolStripMenuItem.Name = "ShoToolStripMenuItem"
         Me.ShoToolStripMenuItem.Text = "Sho"
         '
         'Clio122ToolStripMenuItem
         '
-        Me.Clio122ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Clio122ToolStripMenuItem.Name = "Clio122ToolStripMenuItem"
         Me.Clio122ToolStripMenuItem.Text = "Clio 122"
         '
         'Megane127Fenix5ToolStripMenuItem
         '
-        Me.Megane127Fenix5ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane127Fenix5ToolStripMenuItem.Name = "Megane127Fenix5ToolStripMenuItem"
         Me.Megane127Fenix5ToolStripMenuItem.Text = "Megane 127Fenix 5"
         '
         'IntrumentPanelToolStripMenuItem
         '
         Me.IntrumentPanelToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SafraneX5432ToolStripMenuItem, Me.Laguna1X5632ToolStripMenuItem, Me.Laguna1ToolStripMenuItem1, Me.ToolStripMenuItem4, Me.Master36BoschToolStripMenuItem})
-        Me.IntrumentPanelToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.IntrumentPanelToolStripMenuItem.Name = "IntrumentPanelToolStripMenuItem"
         Me.IntrumentPanelToolStripMenuItem.Text = "Intrument Panel"
         '
         'SafraneX5432ToolStripMenuItem
         '
-        Me.SafraneX5432ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SafraneX5432ToolStripMenuItem.Name = "SafraneX5432ToolStripMenuItem"
         Me.SafraneX5432ToolStripMenuItem.Text = "Safrane X5432"
         '
         'Laguna1X5632ToolStripMenuItem
         '
-        Me.Laguna1X5632ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1X5632ToolStripMenuItem.Name = "Laguna1X5632ToolStripMenuItem"
         Me.Laguna1X5632ToolStripMenuItem.Text = "Laguna 1X5632"
         '
         'Laguna1ToolStripMenuItem1
         '
-        Me.Laguna1ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1ToolStripMenuItem1.Name = "Laguna1ToolStripMenuItem1"
         Me.Laguna1ToolStripMenuItem1.Text = "Laguna 1"
         '
         'ToolStripMenuItem4
         '
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
         Me.ToolStripMenuItem4.Text = "Item 4"
         '
         'Master36BoschToolStripMenuItem
         '
-        Me.Master36BoschToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Master36BoschToolStripMenuItem.Name = "Master36BoschToolStripMenuItem"
         Me.Master36BoschToolStripMenuItem.Text = "Master 36Bosch"
         '
         'SteeringToolStripMenuItem
         '
-        Me.SteeringToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SteeringToolStripMenuItem.Name = "SteeringToolStripMenuItem"
         Me.SteeringToolStripMenuItem.Text = "Steering"
         '
         'ImmobiliserToolStripMenuItem
         '
         Me.ImmobiliserToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SafraneX5413ToolStripMenuItem, Me.A4114ToolStripMenuItem, Me.EspaceX6655ToolStripMenuItem, Me.Renault25X298VDOToolStripMenuItem, Me.Renault25X299ToolStripMenuItem, Me.Laguna1ToolStripMenuItem2, Me.Renault53FenixToolStripMenuItem, Me.Renault93FenixToolStripMenuItem, Me.Renault113FenixToolStripMenuItem, Me.Renault193FenixToolStripMenuItem, Me.Renault213FenixToolStripMenuItem, Me.Renault253FenixToolStripMenuItem, Me.Espace13FenixToolStripMenuItem, Me.Espace23FenixToolStripMenuItem, Me.M24ToolStripMenuItem, Me.Laguna1X5619ToolStripMenuItem, Me.ClioToolStripMenuItem, Me.Express3FenixToolStripMenuItem, Me.Renault219ToolStripMenuItem})
-        Me.ImmobiliserToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ImmobiliserToolStripMenuItem.Name = "ImmobiliserToolStripMenuItem"
         Me.ImmobiliserToolStripMenuItem.Text = "Immobiliser"
         '
         'SafraneX5413ToolStripMenuItem
         '
-        Me.SafraneX5413ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SafraneX5413ToolStripMenuItem.Name = "SafraneX5413ToolStripMenuItem"
         Me.SafraneX5413ToolStripMenuItem.Text = "Safrane X5413"
         '
         'A4114ToolStripMenuItem
         '
-        Me.A4114ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.A4114ToolStripMenuItem.Name = "A4114ToolStripMenuItem"
         Me.A4114ToolStripMenuItem.Text = "A4114"
         '
         'EspaceX6655ToolStripMenuItem
         '
-        Me.EspaceX6655ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EspaceX6655ToolStripMenuItem.Name = "EspaceX6655ToolStripMenuItem"
         Me.EspaceX6655ToolStripMenuItem.Text = "Espace X6655"
         '
         'Renault25X298VDOToolStripMenuItem
         '
-        Me.Renault25X298VDOToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault25X298VDOToolStripMenuItem.Name = "Renault25X298VDOToolStripMenuItem"
         Me.Renault25X298VDOToolStripMenuItem.Text = "Renault 25X298VDO"
         '
         'Renault25X299ToolStripMenuItem
         '
-        Me.Renault25X299ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault25X299ToolStripMenuItem.Name = "Renault25X299ToolStripMenuItem"
         Me.Renault25X299ToolStripMenuItem.Text = "Renault 25X299"
         '
         'Laguna1ToolStripMenuItem2
         '
-        Me.Laguna1ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1ToolStripMenuItem2.Name = "Laguna1ToolStripMenuItem2"
         Me.Laguna1ToolStripMenuItem2.Text = "Laguna 1"
         '
         'Renault53FenixToolStripMenuItem
         '
-        Me.Renault53FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault53FenixToolStripMenuItem.Name = "Renault53FenixToolStripMenuItem"
         Me.Renault53FenixToolStripMenuItem.Text = "Renault 53Fenix"
         '
         'Renault93FenixToolStripMenuItem
         '
-        Me.Renault93FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault93FenixToolStripMenuItem.Name = "Renault93FenixToolStripMenuItem"
         Me.Renault93FenixToolStripMenuItem.Text = "Renault 93Fenix"
         '
         'Renault113FenixToolStripMenuItem
         '
-        Me.Renault113FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault113FenixToolStripMenuItem.Name = "Renault113FenixToolStripMenuItem"
         Me.Renault113FenixToolStripMenuItem.Text = "Renault 113Fenix"
         '
         'Renault193FenixToolStripMenuItem
         '
-        Me.Renault193FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault193FenixToolStripMenuItem.Name = "Renault193FenixToolStripMenuItem"
         Me.Renault193FenixToolStripMenuItem.Text = "Renault 193Fenix"
         '
         'Renault213FenixToolStripMenuItem
         '
-        Me.Renault213FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault213FenixToolStripMenuItem.Name = "Renault213FenixToolStripMenuItem"
         Me.Renault213FenixToolStripMenuItem.Text = "Renault 213Fenix"
         '
         'Renault253FenixToolStripMenuItem
         '
-        Me.Renault253FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault253FenixToolStripMenuItem.Name = "Renault253FenixToolStripMenuItem"
         Me.Renault253FenixToolStripMenuItem.Text = "Renault 253Fenix"
         '
         'Espace13FenixToolStripMenuItem
         '
-        Me.Espace13FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Espace13FenixToolStripMenuItem.Name = "Espace13FenixToolStripMenuItem"
         Me.Espace13FenixToolStripMenuItem.Text = "Espace 13Fenix"
         '
         'Espace23FenixToolStripMenuItem
         '
-        Me.Espace23FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Espace23FenixToolStripMenuItem.Name = "Espace23FenixToolStripMenuItem"
         Me.Espace23FenixToolStripMenuItem.Text = "Espace 23Fenix"
         '
         'M24ToolStripMenuItem
         '
-        Me.M24ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.M24ToolStripMenuItem.Name = "M24ToolStripMenuItem"
         Me.M24ToolStripMenuItem.Text = "M24"
         '
         'Laguna1X5619ToolStripMenuItem
         '
-        Me.Laguna1X5619ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1X5619ToolStripMenuItem.Name = "Laguna1X5619ToolStripMenuItem"
         Me.Laguna1X5619ToolStripMenuItem.Text = "Laguna 1X5619"
         '
         'ClioToolStripMenuItem
         '
-        Me.ClioToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ClioToolStripMenuItem.Name = "ClioToolStripMenuItem"
         Me.ClioToolStripMenuItem.Text = "Clio"
         '
         'Express3FenixToolStripMenuItem
         '
-        Me.Express3FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Express3FenixToolStripMenuItem.Name = "Express3FenixToolStripMenuItem"
         Me.Express3FenixToolStripMenuItem.Text = "Express 3Fenix"
         '
         'Renault219ToolStripMenuItem
         '
-        Me.Renault219ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault219ToolStripMenuItem.Name = "Renault219ToolStripMenuItem"
         Me.Renault219ToolStripMenuItem.Text = "Renault 219"
         '
         'LightsToolStripMenuItem
         '
-        Me.LightsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LightsToolStripMenuItem.Name = "LightsToolStripMenuItem"
         Me.LightsToolStripMenuItem.Text = "Lights"
         '
         'ParkingBrakeToolStripMenuItem
         '
-        Me.ParkingBrakeToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ParkingBrakeToolStripMenuItem.Name = "ParkingBrakeToolStripMenuItem"
         Me.ParkingBrakeToolStripMenuItem.Text = "Parking Brake"
         '
         'SpeedControllerToolStripMenuItem
         '
         Me.SpeedControllerToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Renault212ToolStripMenuItem, Me.Renault252ToolStripMenuItem, Me.Laguna111BoscToolStripMenuItem, Me.Safrane18ToolStripMenuItem})
-        Me.SpeedControllerToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControllerToolStripMenuItem.Name = "SpeedControllerToolStripMenuItem"
         Me.SpeedControllerToolStripMenuItem.Text = "Speed Controller"
         '
         'Renault212ToolStripMenuItem
         '
-        Me.Renault212ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault212ToolStripMenuItem.Name = "Renault212ToolStripMenuItem"
         Me.Renault212ToolStripMenuItem.Text = "Renault 212"
         '
         'Renault252ToolStripMenuItem
         '
-        Me.Renault252ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Renault252ToolStripMenuItem.Name = "Renault252ToolStripMenuItem"
         Me.Renault252ToolStripMenuItem.Text = "Renault 252"
         '
         'Laguna111BoscToolStripMenuItem
         '
-        Me.Laguna111BoscToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna111BoscToolStripMenuItem.Name = "Laguna111BoscToolStripMenuItem"
         Me.Laguna111BoscToolStripMenuItem.Text = "Laguna 111Bosc"
         '
         'Safrane18ToolStripMenuItem
         '
-        Me.Safrane18ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Safrane18ToolStripMenuItem.Name = "Safrane18ToolStripMenuItem"
         Me.Safrane18ToolStripMenuItem.Text = "Safrane 18"
         '
         'SpeechControllerToolStripMenuItem
         '
         Me.SpeechControllerToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Safrane20ToolStripMenuItem})
-        Me.SpeechControllerToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SpeechControllerToolStripMenuItem.Name = "SpeechControllerToolStripMenuItem"
         Me.SpeechControllerToolStripMenuItem.Text = "Speech Controller"
         '
         'Safrane20ToolStripMenuItem
         '
-        Me.Safrane20ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Safrane20ToolStripMenuItem.Name = "Safrane20ToolStripMenuItem"
         Me.Safrane20ToolStripMenuItem.Text = "Safrane 20"
         '
         'TelephoneToolStripMenuItem
         '
         Me.TelephoneToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Safrane21ToolStripMenuItem, Me.SafraneBiTToolStripMenuItem, Me.TevesToolStripMenuItem, Me.TevesToolStripMenuItem1, Me.M26ToolStripMenuItem, Me.A4235ToolStripMenuItem, Me.Megane137ToolStripMenuItem, Me.Megane138ToolStripMenuItem, Me.Laguna139ToolStripMenuItem, Me.Laguna13FenixToolStripMenuItem})
-        Me.TelephoneToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.TelephoneToolStripMenuItem.Name = "TelephoneToolStripMenuItem"
         Me.TelephoneToolStripMenuItem.Text = "Telephone"
         '
         'Safrane21ToolStripMenuItem
         '
-        Me.Safrane21ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Safrane21ToolStripMenuItem.Name = "Safrane21ToolStripMenuItem"
         Me.Safrane21ToolStripMenuItem.Text = "Safrane 21"
         '
         'SafraneBiTToolStripMenuItem
         '
-        Me.SafraneBiTToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SafraneBiTToolStripMenuItem.Name = "SafraneBiTToolStripMenuItem"
         Me.SafraneBiTToolStripMenuItem.Text = "Safrane Bi T"
         '
         'TevesToolStripMenuItem
         '
-        Me.TevesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.TevesToolStripMenuItem.Name = "TevesToolStripMenuItem"
         Me.TevesToolStripMenuItem.Text = "Teves"
         '
         'TevesToolStripMenuItem1
         '
-        Me.TevesToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.TevesToolStripMenuItem1.Name = "TevesToolStripMenuItem1"
         Me.TevesToolStripMenuItem1.Text = "Teves"
         '
         'M26ToolStripMenuItem
         '
-        Me.M26ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.M26ToolStripMenuItem.Name = "M26ToolStripMenuItem"
         Me.M26ToolStripMenuItem.Text = "M26"
         '
         'A4235ToolStripMenuItem
         '
-        Me.A4235ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.A4235ToolStripMenuItem.Name = "A4235ToolStripMenuItem"
         Me.A4235ToolStripMenuItem.Text = "A4235"
         '
         'Megane137ToolStripMenuItem
         '
-        Me.Megane137ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane137ToolStripMenuItem.Name = "Megane137ToolStripMenuItem"
         Me.Megane137ToolStripMenuItem.Text = "Megane 137"
         '
         'Megane138ToolStripMenuItem
         '
-        Me.Megane138ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane138ToolStripMenuItem.Name = "Megane138ToolStripMenuItem"
         Me.Megane138ToolStripMenuItem.Text = "Megane 138"
         '
         'Laguna139ToolStripMenuItem
         '
-        Me.Laguna139ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna139ToolStripMenuItem.Name = "Laguna139ToolStripMenuItem"
         Me.Laguna139ToolStripMenuItem.Text = "Laguna 139"
         '
         'Laguna13FenixToolStripMenuItem
         '
-        Me.Laguna13FenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna13FenixToolStripMenuItem.Name = "Laguna13FenixToolStripMenuItem"
         Me.Laguna13FenixToolStripMenuItem.Text = "Laguna 13Fenix"
         '
         'EVEToolStripMenuItem
         '
         Me.EVEToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Clio140ToolStripMenuItem, Me.Clio141ToolStripMenuItem})
-        Me.EVEToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EVEToolStripMenuItem.Name = "EVEToolStripMenuItem"
         Me.EVEToolStripMenuItem.Text = "EVE"
         '
         'Clio140ToolStripMenuItem
         '
-        Me.Clio140ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Clio140ToolStripMenuItem.Name = "Clio140ToolStripMenuItem"
         Me.Clio140ToolStripMenuItem.Text = "Clio 140"
         '
         'Clio141ToolStripMenuItem
         '
-        Me.Clio141ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Clio141ToolStripMenuItem.Name = "Clio141ToolStripMenuItem"
         Me.Clio141ToolStripMenuItem.Text = "Clio 141"
         '
         'AutomaticClutchToolStripMenuItem
         '
         Me.AutomaticClutchToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Twingo46ToolStripMenuItem, Me.Megane148AutolivToolStripMenuItem, Me.ToolStripMenuItem5, Me.Safrane54ToolStripMenuItem, Me.ToolStripMenuItem6})
-        Me.AutomaticClutchToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AutomaticClutchToolStripMenuItem.Name = "AutomaticClutchToolStripMenuItem"
         Me.AutomaticClutchToolStripMenuItem.Text = "Automatic Clutch"
         '
         'Twingo46ToolStripMenuItem
         '
-        Me.Twingo46ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Twingo46ToolStripMenuItem.Name = "Twingo46ToolStripMenuItem"
         Me.Twingo46ToolStripMenuItem.Text = "Twingo 46"
         '
         'Megane148AutolivToolStripMenuItem
         '
-        Me.Megane148AutolivToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane148AutolivToolStripMenuItem.Name = "Megane148AutolivToolStripMenuItem"
         Me.Megane148AutolivToolStripMenuItem.Text = "Megane 148Autoliv"
         '
         'ToolStripMenuItem5
         '
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
         Me.ToolStripMenuItem5.Text = "Item 5"
         '
         'Safrane54ToolStripMenuItem
         '
-        Me.Safrane54ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Safrane54ToolStripMenuItem.Name = "Safrane54ToolStripMenuItem"
         Me.Safrane54ToolStripMenuItem.Text = "Safrane 54"
         '
         'ToolStripMenuItem6
         '
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
         Me.ToolStripMenuItem6.Text = "Item 6"
         '
         'GaugesToolStripMenuItem
         '
-        Me.GaugesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.GaugesToolStripMenuItem.Name = "GaugesToolStripMenuItem"
         Me.GaugesToolStripMenuItem.Text = "Gauges"
         '
         'UCHToolStripMenuItem
         '
-        Me.UCHToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.UCHToolStripMenuItem.Name = "UCHToolStripMenuItem"
         Me.UCHToolStripMenuItem.Text = "UCH"
         '
         'LPGToolStripMenuItem
         '
-        Me.LPGToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LPGToolStripMenuItem.Name = "LPGToolStripMenuItem"
         Me.LPGToolStripMenuItem.Text = "LPG"
         '
         'NavigationToolStripMenuItem
         '
         Me.NavigationToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Laguna1SafraneToolStripMenuItem, Me.Megane1ToolStripMenuItem, Me.ABSToolStripMenuItem, Me.AirbagToolStripMenuItem, Me.GearboxToolStripMenuItem, Me.EngineToolStripMenuItem, Me.SeatsToolStripMenuItem, Me.IntrumentPanelToolStripMenuItem, Me.SteeringToolStripMenuItem, Me.ImmobiliserToolStripMenuItem, Me.LightsToolStripMenuItem, Me.ParkingBrakeToolStripMenuItem, Me.SpeedControllerToolStripMenuItem, Me.SpeechControllerToolStripMenuItem, Me.TelephoneToolStripMenuItem, Me.EVEToolStripMenuItem, Me.AutomaticClutchToolStripMenuItem, Me.GaugesToolStripMenuItem, Me.UCHToolStripMenuItem, Me.LPGToolStripMenuItem, Me.ToolStripMenuItem3, Me.ToolStripMenuItem12, Me.ToolStripMenuItem13, Me.ToolStripMenuItem14, Me.ToolStripMenuItem15, Me.ToolStripMenuItem16, Me.ToolStripMenuItem19})
-        Me.NavigationToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.NavigationToolStripMenuItem.Name = "NavigationToolStripMenuItem"
         Me.NavigationToolStripMenuItem.Text = "Navigation"
         '
         'FileToolStripMenuItem2
         '
         Me.FileToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.SaveToolStripMenuItem1, Me.ExitToolStripMenuItem2})
-        Me.FileToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.FileToolStripMenuItem2.Name = "FileToolStripMenuItem2"
         Me.FileToolStripMenuItem2.Text = "File"
         '
         'SaveToolStripMenuItem1
         '
-        Me.SaveToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SaveToolStripMenuItem1.Name = "SaveToolStripMenuItem1"
         Me.SaveToolStripMenuItem1.Text = "Save"
         '
         'ExitToolStripMenuItem2
         '
-        Me.ExitToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ExitToolStripMenuItem2.Name = "ExitToolStripMenuItem2"
         Me.ExitToolStripMenuItem2.Text = "Exit"
         '
         'DataToolStripMenuItem2
         '
         Me.DataToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A1OxygenSensorToolStripMenuItem, Me.BVAMBMJToolStripMenuItem, Me.SpeedControllerToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem, Me.ToolStripMenuItem7, Me.AirconToolStripMenuItem, Me.VDOSusoToolStripMenuItem, Me.SteeringControlToolStripMenuItem, Me.ABSBosch4x2ToolStripMenuItem, Me.ABSBosch4x4ToolStripMenuItem, Me.EngineECU4inj50OctetToolStripMenuItem, Me.BVAA41ToolStripMenuItem, Me.ToolStripMenuItem8, Me.ToolStripMenuItem9, Me.SuspensionToolStripMenuItem, Me.SteeringControToolStripMenuItem, Me.TalkingModuleToolStripMenuItem, Me.Fiche2140ToolStripMenuItem, Me.Fiche4163ToolStripMenuItem, Me.FicheIVToolStripMenuItem})
-        Me.DataToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.DataToolStripMenuItem2.Name = "DataToolStripMenuItem2"
         Me.DataToolStripMenuItem2.Text = "Data"
         '
         'A1OxygenSensorToolStripMenuItem
         '
-        Me.A1OxygenSensorToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.A1OxygenSensorToolStripMenuItem.Name = "A1OxygenSensorToolStripMenuItem"
         Me.A1OxygenSensorToolStripMenuItem.Text = "A1Oxygen Sensor"
         '
         'BVAMBMJToolStripMenuItem
         '
-        Me.BVAMBMJToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVAMBMJToolStripMenuItem.Name = "BVAMBMJToolStripMenuItem"
         Me.BVAMBMJToolStripMenuItem.Text = "BVAMBMJ"
         '
         'SpeedControllerToolStripMenuItem1
         '
-        Me.SpeedControllerToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControllerToolStripMenuItem1.Name = "SpeedControllerToolStripMenuItem1"
         Me.SpeedControllerToolStripMenuItem1.Text = "Speed Controller"
         '
         'EngineECUFenixToolStripMenuItem
         '
-        Me.EngineECUFenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem.Name = "EngineECUFenixToolStripMenuItem"
         Me.EngineECUFenixToolStripMenuItem.Text = "Engine ECU Fenix"
         '
         'ToolStripMenuItem7
         '
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
         Me.ToolStripMenuItem7.Text = "Fiche 5"
         '
@@ -2595,981 +2432,820 @@ Partial Class Form2
         '
         'AirconToolStripMenuItem
         '
-        Me.AirconToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem.Name = "AirconToolStripMenuItem"
         Me.AirconToolStripMenuItem.Text = "Aircon"
         '
         'VDOSusoToolStripMenuItem
         '
-        Me.VDOSusoToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.VDOSusoToolStripMenuItem.Name = "VDOSusoToolStripMenuItem"
         Me.VDOSusoToolStripMenuItem.Text = "VDO Suso"
         '
         'SteeringControlToolStripMenuItem
         '
-        Me.SteeringControlToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SteeringControlToolStripMenuItem.Name = "SteeringControlToolStripMenuItem"
         Me.SteeringControlToolStripMenuItem.Text = "Steering Control"
         '
         'ABSBosch4x2ToolStripMenuItem
         '
-        Me.ABSBosch4x2ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSBosch4x2ToolStripMenuItem.Name = "ABSBosch4x2ToolStripMenuItem"
         Me.ABSBosch4x2ToolStripMenuItem.Text = "ABS Bosch 4x 2"
         '
         'ABSBosch4x4ToolStripMenuItem
         '
-        Me.ABSBosch4x4ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSBosch4x4ToolStripMenuItem.Name = "ABSBosch4x4ToolStripMenuItem"
         Me.ABSBosch4x4ToolStripMenuItem.Text = "ABS Bosch 4x 4"
         '
         'EngineECU4inj50OctetToolStripMenuItem
         '
-        Me.EngineECU4inj50OctetToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECU4inj50OctetToolStripMenuItem.Name = "EngineECU4inj50OctetToolStripMenuItem"
         Me.EngineECU4inj50OctetToolStripMenuItem.Text = "Engine ECU4inj 50Octet"
         '
         'BVAA41ToolStripMenuItem
         '
-        Me.BVAA41ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVAA41ToolStripMenuItem.Name = "BVAA41ToolStripMenuItem"
         Me.BVAA41ToolStripMenuItem.Text = "BVAA41"
         '
         'ToolStripMenuItem8
         '
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
         Me.ToolStripMenuItem8.Text = "Fiche 16"
         '
         'ToolStripMenuItem9
         '
-        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
         Me.ToolStripMenuItem9.Text = "Fiche 17"
         '
         'SuspensionToolStripMenuItem
         '
-        Me.SuspensionToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SuspensionToolStripMenuItem.Name = "SuspensionToolStripMenuItem"
         Me.SuspensionToolStripMenuItem.Text = "Suspension"
         '
         'SteeringControToolStripMenuItem
         '
-        Me.SteeringControToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SteeringControToolStripMenuItem.Name = "SteeringControToolStripMenuItem"
         Me.SteeringControToolStripMenuItem.Text = "Steering Contro"
         '
         'TalkingModuleToolStripMenuItem
         '
-        Me.TalkingModuleToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.TalkingModuleToolStripMenuItem.Name = "TalkingModuleToolStripMenuItem"
         Me.TalkingModuleToolStripMenuItem.Text = "Talking Module"
         '
         'RadioTelephoneToolStripMenuItem
         '
-        Me.RadioTelephoneToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.RadioTelephoneToolStripMenuItem.Name = "RadioTelephoneToolStripMenuItem"
         Me.RadioTelephoneToolStripMenuItem.Text = "Radio Telephone"
         '
         'EngineECUACDelcoToolStripMenuItem
         '
-        Me.EngineECUACDelcoToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUACDelcoToolStripMenuItem.Name = "EngineECUACDelcoToolStripMenuItem"
         Me.EngineECUACDelcoToolStripMenuItem.Text = "Engine ECUAC Delco"
         '
         'BVAMToolStripMenuItem
         '
-        Me.BVAMToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem.Name = "BVAMToolStripMenuItem"
         Me.BVAMToolStripMenuItem.Text = "BVAM"
         '
         'ToolStripMenuItem10
         '
-        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
         Me.ToolStripMenuItem10.Text = "Fiche 24"
         '
         'EngineECUSafraneBiturboToolStripMenuItem
         '
-        Me.EngineECUSafraneBiturboToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSafraneBiturboToolStripMenuItem.Name = "EngineECUSafraneBiturboToolStripMenuItem"
         Me.EngineECUSafraneBiturboToolStripMenuItem.Text = "Engine ECU Safrane Biturbo"
         '
         'BVAMToolStripMenuItem1
         '
-        Me.BVAMToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem1.Name = "BVAMToolStripMenuItem1"
         Me.BVAMToolStripMenuItem1.Text = "BVAM"
         '
         'EngineECUSiriusFenix5ToolStripMenuItem
         '
-        Me.EngineECUSiriusFenix5ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSiriusFenix5ToolStripMenuItem.Name = "EngineECUSiriusFenix5ToolStripMenuItem"
         Me.EngineECUSiriusFenix5ToolStripMenuItem.Text = "Engine ECU Sirius Fenix 5"
         '
         'EngineECUFenixToolStripMenuItem1
         '
-        Me.EngineECUFenixToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem1.Name = "EngineECUFenixToolStripMenuItem1"
         Me.EngineECUFenixToolStripMenuItem1.Text = "Engine ECU Fenix"
         '
         'AirconToolStripMenuItem1
         '
-        Me.AirconToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem1.Name = "AirconToolStripMenuItem1"
         Me.AirconToolStripMenuItem1.Text = "Aircon"
         '
         'ABSTevesToolStripMenuItem
         '
-        Me.ABSTevesToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSTevesToolStripMenuItem.Name = "ABSTevesToolStripMenuItem"
         Me.ABSTevesToolStripMenuItem.Text = "ABS Teves"
         '
         'InstrumentPanelToolStripMenuItem
         '
-        Me.InstrumentPanelToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.InstrumentPanelToolStripMenuItem.Name = "InstrumentPanelToolStripMenuItem"
         Me.InstrumentPanelToolStripMenuItem.Text = "Instrument Panel"
         '
         'ABSTevesX06ToolStripMenuItem
         '
-        Me.ABSTevesX06ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSTevesX06ToolStripMenuItem.Name = "ABSTevesX06ToolStripMenuItem"
         Me.ABSTevesX06ToolStripMenuItem.Text = "ABS Teves X06"
         '
         'EngineECUDieselSagemToolStripMenuItem
         '
-        Me.EngineECUDieselSagemToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUDieselSagemToolStripMenuItem.Name = "EngineECUDieselSagemToolStripMenuItem"
         Me.EngineECUDieselSagemToolStripMenuItem.Text = "Engine ECU Diesel Sagem"
         '
         'BVAA42ToolStripMenuItem
         '
-        Me.BVAA42ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVAA42ToolStripMenuItem.Name = "BVAA42ToolStripMenuItem"
         Me.BVAA42ToolStripMenuItem.Text = "BVAA42"
         '
         'EngineECUBoschDieselMasterS9UToolStripMenuItem
         '
-        Me.EngineECUBoschDieselMasterS9UToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschDieselMasterS9UToolStripMenuItem.Name = "EngineECUBoschDieselMasterS9UToolStripMenuItem"
         Me.EngineECUBoschDieselMasterS9UToolStripMenuItem.Text = "Engine ECU Bosch Diesel Master S9U"
         '
         'SteeringControlToolStripMenuItem1
         '
-        Me.SteeringControlToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SteeringControlToolStripMenuItem1.Name = "SteeringControlToolStripMenuItem1"
         Me.SteeringControlToolStripMenuItem1.Text = "Steering Control"
         '
         'ImmobiliserToolStripMenuItem1
         '
-        Me.ImmobiliserToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ImmobiliserToolStripMenuItem1.Name = "ImmobiliserToolStripMenuItem1"
         Me.ImmobiliserToolStripMenuItem1.Text = "Immobiliser"
         '
         'ImmobileserToolStripMenuItem
         '
-        Me.ImmobileserToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ImmobileserToolStripMenuItem.Name = "ImmobileserToolStripMenuItem"
         Me.ImmobileserToolStripMenuItem.Text = "Immobileser"
         '
         'ElectricVehiculeToolStripMenuItem
         '
-        Me.ElectricVehiculeToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ElectricVehiculeToolStripMenuItem.Name = "ElectricVehiculeToolStripMenuItem"
         Me.ElectricVehiculeToolStripMenuItem.Text = "Electric Vehicule"
         '
         'ElectricVehiculeChargerToolStripMenuItem
         '
-        Me.ElectricVehiculeChargerToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ElectricVehiculeChargerToolStripMenuItem.Name = "ElectricVehiculeChargerToolStripMenuItem"
         Me.ElectricVehiculeChargerToolStripMenuItem.Text = "Electric Vehicule Charger"
         '
         'EngineECULucasDieselToolStripMenuItem
         '
-        Me.EngineECULucasDieselToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECULucasDieselToolStripMenuItem.Name = "EngineECULucasDieselToolStripMenuItem"
         Me.EngineECULucasDieselToolStripMenuItem.Text = "Engine ECU Lucas Diesel"
         '
         'BVAAisinWarnerToolStripMenuItem
         '
-        Me.BVAAisinWarnerToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVAAisinWarnerToolStripMenuItem.Name = "BVAAisinWarnerToolStripMenuItem"
         Me.BVAAisinWarnerToolStripMenuItem.Text = "BVA Aisin Warner"
         '
         'UCHToolStripMenuItem1
         '
-        Me.UCHToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.UCHToolStripMenuItem1.Name = "UCHToolStripMenuItem1"
         Me.UCHToolStripMenuItem1.Text = "UCH"
         '
         'AutomaticClutchToolStripMenuItem1
         '
-        Me.AutomaticClutchToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.AutomaticClutchToolStripMenuItem1.Name = "AutomaticClutchToolStripMenuItem1"
         Me.AutomaticClutchToolStripMenuItem1.Text = "Automatic Clutch"
         '
         'EngineECUToolStripMenuItem
         '
-        Me.EngineECUToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUToolStripMenuItem.Name = "EngineECUToolStripMenuItem"
         Me.EngineECUToolStripMenuItem.Text = "Engine ECU"
         '
         'AirbagToolStripMenuItem1
         '
-        Me.AirbagToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.AirbagToolStripMenuItem1.Name = "AirbagToolStripMenuItem1"
         Me.AirbagToolStripMenuItem1.Text = "Airbag"
         '
         'AirbagToolStripMenuItem2
         '
-        Me.AirbagToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.AirbagToolStripMenuItem2.Name = "AirbagToolStripMenuItem2"
         Me.AirbagToolStripMenuItem2.Text = "Airbag"
         '
         'EngineECUDieselToolStripMenuItem
         '
-        Me.EngineECUDieselToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUDieselToolStripMenuItem.Name = "EngineECUDieselToolStripMenuItem"
         Me.EngineECUDieselToolStripMenuItem.Text = "Engine ECU Diesel"
         '
         'UltrasonicAlarmToolStripMenuItem
         '
-        Me.UltrasonicAlarmToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.UltrasonicAlarmToolStripMenuItem.Name = "UltrasonicAlarmToolStripMenuItem"
         Me.UltrasonicAlarmToolStripMenuItem.Text = "Ultrasonic Alarm"
         '
         'ABSBoschToolStripMenuItem
         '
-        Me.ABSBoschToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSBoschToolStripMenuItem.Name = "ABSBoschToolStripMenuItem"
         Me.ABSBoschToolStripMenuItem.Text = "ABS Bosch"
         '
         'HeadlightToolStripMenuItem
         '
-        Me.HeadlightToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.HeadlightToolStripMenuItem.Name = "HeadlightToolStripMenuItem"
         Me.HeadlightToolStripMenuItem.Text = "Headlight"
         '
         'InstrumentPanelJ66ToolStripMenuItem
         '
-        Me.InstrumentPanelJ66ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.InstrumentPanelJ66ToolStripMenuItem.Name = "InstrumentPanelJ66ToolStripMenuItem"
         Me.InstrumentPanelJ66ToolStripMenuItem.Text = "Instrument Panel J66"
         '
         'ImmobiliserToolStripMenuItem2
         '
-        Me.ImmobiliserToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ImmobiliserToolStripMenuItem2.Name = "ImmobiliserToolStripMenuItem2"
         Me.ImmobiliserToolStripMenuItem2.Text = "Immobiliser"
         '
         'MultitimingRelayToolStripMenuItem
         '
-        Me.MultitimingRelayToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.MultitimingRelayToolStripMenuItem.Name = "MultitimingRelayToolStripMenuItem"
         Me.MultitimingRelayToolStripMenuItem.Text = "Multitiming Relay"
         '
         'SpeedControlToolStripMenuItem
         '
-        Me.SpeedControlToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControlToolStripMenuItem.Name = "SpeedControlToolStripMenuItem"
         Me.SpeedControlToolStripMenuItem.Text = "Speed Control"
         '
         'CabrioToolStripMenuItem
         '
-        Me.CabrioToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CabrioToolStripMenuItem.Name = "CabrioToolStripMenuItem"
         Me.CabrioToolStripMenuItem.Text = "Cabrio"
         '
         'EngineECUDieselToolStripMenuItem1
         '
-        Me.EngineECUDieselToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUDieselToolStripMenuItem1.Name = "EngineECUDieselToolStripMenuItem1"
         Me.EngineECUDieselToolStripMenuItem1.Text = "Engine ECU Diesel"
         '
         'AirconToolStripMenuItem2
         '
-        Me.AirconToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem2.Name = "AirconToolStripMenuItem2"
         Me.AirconToolStripMenuItem2.Text = "Aircon"
         '
         'BVALMOToolStripMenuItem
         '
-        Me.BVALMOToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVALMOToolStripMenuItem.Name = "BVALMOToolStripMenuItem"
         Me.BVALMOToolStripMenuItem.Text = "BVALMO"
         '
         'BVADPOToolStripMenuItem
         '
-        Me.BVADPOToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.BVADPOToolStripMenuItem.Name = "BVADPOToolStripMenuItem"
         Me.BVADPOToolStripMenuItem.Text = "BVADPO"
         '
         'WindowToolStripMenuItem2
         '
         Me.WindowToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FenixConnectionToolStripMenuItem1, Me.OBDConnectionToolStripMenuItem2, Me.LogFileToolStripMenuItem, Me.DialsToolStripMenuItem, Me.ScanToolStripMenuItem})
-        Me.WindowToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.WindowToolStripMenuItem2.Name = "WindowToolStripMenuItem2"
         Me.WindowToolStripMenuItem2.Text = "Window"
         '
         'FenixConnectionToolStripMenuItem1
         '
-        Me.FenixConnectionToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.FenixConnectionToolStripMenuItem1.Name = "FenixConnectionToolStripMenuItem1"
         Me.FenixConnectionToolStripMenuItem1.Text = "Fenix Connection"
         '
         'OBDConnectionToolStripMenuItem2
         '
-        Me.OBDConnectionToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.OBDConnectionToolStripMenuItem2.Name = "OBDConnectionToolStripMenuItem2"
         Me.OBDConnectionToolStripMenuItem2.Text = "OBD Connection"
         '
         'LogFileToolStripMenuItem
         '
-        Me.LogFileToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.LogFileToolStripMenuItem.Name = "LogFileToolStripMenuItem"
         Me.LogFileToolStripMenuItem.Text = "Log File"
         '
         'DialsToolStripMenuItem
         '
-        Me.DialsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.DialsToolStripMenuItem.Name = "DialsToolStripMenuItem"
         Me.DialsToolStripMenuItem.Text = "Dials"
         '
         'ScanToolStripMenuItem
         '
         Me.ScanToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OBDScanToolStripMenuItem, Me.FenixScanToolStripMenuItem})
-        Me.ScanToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ScanToolStripMenuItem.Name = "ScanToolStripMenuItem"
         Me.ScanToolStripMenuItem.Text = "Scan"
         '
         'OBDScanToolStripMenuItem
         '
-        Me.OBDScanToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OBDScanToolStripMenuItem.Name = "OBDScanToolStripMenuItem"
         Me.OBDScanToolStripMenuItem.Text = "OBD Scan"
         '
         'FenixScanToolStripMenuItem
         '
-        Me.FenixScanToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.FenixScanToolStripMenuItem.Name = "FenixScanToolStripMenuItem"
         Me.FenixScanToolStripMenuItem.Text = "Fenix Scan"
         '
         'HelpToolStripMenuItem2
         '
         Me.HelpToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ManualToolStripMenuItem, Me.VersionsToolStripMenuItem1, Me.RegisteringKeyToolStripMenuItem, Me.Connect12PinFTDIInterfaceToolStripMenuItem, Me.ConnectVAGCOMInterfaceToolStripMenuItem, Me.AboutXR25PCToolStripMenuItem1})
-        Me.HelpToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.HelpToolStripMenuItem2.Name = "HelpToolStripMenuItem2"
         Me.HelpToolStripMenuItem2.Text = "Help"
         '
         'CarsToolStripMenuItem
         '
         Me.CarsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.R5ToolStripMenuItem, Me.R19ToolStripMenuItem, Me.R21ToolStripMenuItem3, Me.R25ToolStripMenuItem3, Me.Clio1ToolStripMenuItem, Me.Laguna1ToolStripMenuItem3, Me.Safrane1ToolStripMenuItem, Me.EspaceToolStripMenuItem, Me.Megane1ToolStripMenuItem3, Me.Twingo1ToolStripMenuItem, Me.Clio2ToolStripMenuItem, Me.Megane2ToolStripMenuItem, Me.Laguna2ToolStripMenuItem, Me.Espace2ToolStripMenuItem1, Me.R9ToolStripMenuItem, Me.R18ToolStripMenuItem, Me.R20ToolStripMenuItem, Me.AlpineD500ToolStripMenuItem, Me.KangooToolStripMenuItem, Me.MasterToolStripMenuItem, Me.R11ToolStripMenuItem})
-        Me.CarsToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CarsToolStripMenuItem.Name = "CarsToolStripMenuItem"
         Me.CarsToolStripMenuItem.Text = "Cars"
         '
         'R5ToolStripMenuItem
         '
-        Me.R5ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R5ToolStripMenuItem.Name = "R5ToolStripMenuItem"
         Me.R5ToolStripMenuItem.Text = "R5"
         '
         'R19ToolStripMenuItem
         '
-        Me.R19ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R19ToolStripMenuItem.Name = "R19ToolStripMenuItem"
         Me.R19ToolStripMenuItem.Text = "R19"
         '
         'R21ToolStripMenuItem3
         '
-        Me.R21ToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.R21ToolStripMenuItem3.Name = "R21ToolStripMenuItem3"
         Me.R21ToolStripMenuItem3.Text = "R21"
         '
         'R25ToolStripMenuItem3
         '
-        Me.R25ToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.R25ToolStripMenuItem3.Name = "R25ToolStripMenuItem3"
         Me.R25ToolStripMenuItem3.Text = "R25"
         '
         'Clio1ToolStripMenuItem
         '
-        Me.Clio1ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Clio1ToolStripMenuItem.Name = "Clio1ToolStripMenuItem"
         Me.Clio1ToolStripMenuItem.Text = "Clio 1"
         '
         'Laguna1ToolStripMenuItem3
         '
-        Me.Laguna1ToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.Laguna1ToolStripMenuItem3.Name = "Laguna1ToolStripMenuItem3"
         Me.Laguna1ToolStripMenuItem3.Text = "Laguna 1"
         '
         'Safrane1ToolStripMenuItem
         '
-        Me.Safrane1ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Safrane1ToolStripMenuItem.Name = "Safrane1ToolStripMenuItem"
         Me.Safrane1ToolStripMenuItem.Text = "Safrane 1"
         '
         'EspaceToolStripMenuItem
         '
         Me.EspaceToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenix202230ToolStripMenuItem, Me.AirconToolStripMenuItem3})
-        Me.EspaceToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EspaceToolStripMenuItem.Name = "EspaceToolStripMenuItem"
         Me.EspaceToolStripMenuItem.Text = "Espace"
         '
         'EngineFenix202230ToolStripMenuItem
         '
-        Me.EngineFenix202230ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineFenix202230ToolStripMenuItem.Name = "EngineFenix202230ToolStripMenuItem"
         Me.EngineFenix202230ToolStripMenuItem.Text = "Engine Fenix 202230"
         '
         'AirconToolStripMenuItem3
         '
-        Me.AirconToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem3.Name = "AirconToolStripMenuItem3"
         Me.AirconToolStripMenuItem3.Text = "Aircon"
         '
         'Megane1ToolStripMenuItem3
         '
         Me.Megane1ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenixToolStripMenuItem, Me.EngineFenixToolStripMenuItem1, Me.EngineFenixToolStripMenuItem2, Me.SeatsToolStripMenuItem2, Me.SeatsToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem2})
-        Me.Megane1ToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.Megane1ToolStripMenuItem3.Name = "Megane1ToolStripMenuItem3"
         Me.Megane1ToolStripMenuItem3.Text = "Megane 1"
         '
         'EngineFenixToolStripMenuItem
         '
-        Me.EngineFenixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineFenixToolStripMenuItem.Name = "EngineFenixToolStripMenuItem"
         Me.EngineFenixToolStripMenuItem.Text = "Engine Fenix"
         '
         'EngineFenixToolStripMenuItem1
         '
-        Me.EngineFenixToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineFenixToolStripMenuItem1.Name = "EngineFenixToolStripMenuItem1"
         Me.EngineFenixToolStripMenuItem1.Text = "Engine Fenix"
         '
         'EngineFenixToolStripMenuItem2
         '
-        Me.EngineFenixToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineFenixToolStripMenuItem2.Name = "EngineFenixToolStripMenuItem2"
         Me.EngineFenixToolStripMenuItem2.Text = "Engine Fenix"
         '
         'SeatsToolStripMenuItem2
         '
-        Me.SeatsToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.SeatsToolStripMenuItem2.Name = "SeatsToolStripMenuItem2"
         Me.SeatsToolStripMenuItem2.Text = "Seats"
         '
         'SeatsToolStripMenuItem1
         '
-        Me.SeatsToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SeatsToolStripMenuItem1.Name = "SeatsToolStripMenuItem1"
         Me.SeatsToolStripMenuItem1.Text = "Seats"
         '
         'EngineECUFenixToolStripMenuItem2
         '
-        Me.EngineECUFenixToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem2.Name = "EngineECUFenixToolStripMenuItem2"
         Me.EngineECUFenixToolStripMenuItem2.Text = "Engine ECU Fenix"
         '
         'Twingo1ToolStripMenuItem
         '
         Me.Twingo1ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUMagnetiMarelliToolStripMenuItem, Me.AirconToolStripMenuItem7, Me.ABSBosch4x3ToolStripMenuItem, Me.ABSBosch4x4ToolStripMenuItem1, Me.ShockAbsorberToolStripMenuItem, Me.SteeringToolStripMenuItem1, Me.ABS4x2BoschToolStripMenuItem, Me.ABS4x4BoschToolStripMenuItem})
-        Me.Twingo1ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Twingo1ToolStripMenuItem.Name = "Twingo1ToolStripMenuItem"
         Me.Twingo1ToolStripMenuItem.Text = "Twingo 1"
         '
         'EngineECUMagnetiMarelliToolStripMenuItem
         '
-        Me.EngineECUMagnetiMarelliToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUMagnetiMarelliToolStripMenuItem.Name = "EngineECUMagnetiMarelliToolStripMenuItem"
         Me.EngineECUMagnetiMarelliToolStripMenuItem.Text = "Engine ECU Magneti Marelli"
         '
         'AirconToolStripMenuItem7
         '
-        Me.AirconToolStripMenuItem7.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem7.Name = "AirconToolStripMenuItem7"
         Me.AirconToolStripMenuItem7.Text = "Aircon"
         '
         'ABSBosch4x3ToolStripMenuItem
         '
-        Me.ABSBosch4x3ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSBosch4x3ToolStripMenuItem.Name = "ABSBosch4x3ToolStripMenuItem"
         Me.ABSBosch4x3ToolStripMenuItem.Text = "ABS Bosch 4x 3"
         '
         'ABSBosch4x4ToolStripMenuItem1
         '
-        Me.ABSBosch4x4ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ABSBosch4x4ToolStripMenuItem1.Name = "ABSBosch4x4ToolStripMenuItem1"
         Me.ABSBosch4x4ToolStripMenuItem1.Text = "ABS Bosch 4x 4"
         '
         'ShockAbsorberToolStripMenuItem
         '
-        Me.ShockAbsorberToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ShockAbsorberToolStripMenuItem.Name = "ShockAbsorberToolStripMenuItem"
         Me.ShockAbsorberToolStripMenuItem.Text = "Shock Absorber"
         '
         'SteeringToolStripMenuItem1
         '
-        Me.SteeringToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SteeringToolStripMenuItem1.Name = "SteeringToolStripMenuItem1"
         Me.SteeringToolStripMenuItem1.Text = "Steering"
         '
         'ABS4x2BoschToolStripMenuItem
         '
-        Me.ABS4x2BoschToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABS4x2BoschToolStripMenuItem.Name = "ABS4x2BoschToolStripMenuItem"
         Me.ABS4x2BoschToolStripMenuItem.Text = "ABS4x 2Bosch"
         '
         'ABS4x4BoschToolStripMenuItem
         '
-        Me.ABS4x4BoschToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABS4x4BoschToolStripMenuItem.Name = "ABS4x4BoschToolStripMenuItem"
         Me.ABS4x4BoschToolStripMenuItem.Text = "ABS4x 4Bosch"
         '
         'Clio2ToolStripMenuItem
         '
-        Me.Clio2ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Clio2ToolStripMenuItem.Name = "Clio2ToolStripMenuItem"
         Me.Clio2ToolStripMenuItem.Text = "Clio 2"
         '
         'Megane2ToolStripMenuItem
         '
-        Me.Megane2ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Megane2ToolStripMenuItem.Name = "Megane2ToolStripMenuItem"
         Me.Megane2ToolStripMenuItem.Text = "Megane 2"
         '
         'Laguna2ToolStripMenuItem
         '
         Me.Laguna2ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSiriusToolStripMenuItem1, Me.EngineECUSiriusToolStripMenuItem2, Me.EngineECUSiriusToolStripMenuItem3})
-        Me.Laguna2ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Laguna2ToolStripMenuItem.Name = "Laguna2ToolStripMenuItem"
         Me.Laguna2ToolStripMenuItem.Text = "Laguna 2"
         '
         'EngineECUSiriusToolStripMenuItem1
         '
-        Me.EngineECUSiriusToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSiriusToolStripMenuItem1.Name = "EngineECUSiriusToolStripMenuItem1"
         Me.EngineECUSiriusToolStripMenuItem1.Text = "Engine ECU Sirius"
         '
         'EngineECUSiriusToolStripMenuItem2
         '
-        Me.EngineECUSiriusToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSiriusToolStripMenuItem2.Name = "EngineECUSiriusToolStripMenuItem2"
         Me.EngineECUSiriusToolStripMenuItem2.Text = "Engine ECU Sirius"
         '
         'EngineECUSiriusToolStripMenuItem3
         '
-        Me.EngineECUSiriusToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSiriusToolStripMenuItem3.Name = "EngineECUSiriusToolStripMenuItem3"
         Me.EngineECUSiriusToolStripMenuItem3.Text = "Engine ECU Sirius"
         '
         'Espace2ToolStripMenuItem1
         '
         Me.Espace2ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AutomatedClutchToolStripMenuItem, Me.SpeedControllerToolStripMenuItem3, Me.SpeedControllerToolStripMenuItem2, Me.BVAMBMJToolStripMenuItem1, Me.BVAMBMJToolStripMenuItem2})
-        Me.Espace2ToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.Espace2ToolStripMenuItem1.Name = "Espace2ToolStripMenuItem1"
         Me.Espace2ToolStripMenuItem1.Text = "Espace 2"
         '
         'AboutXR25PCToolStripMenuItem1
         '
-        Me.AboutXR25PCToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.AboutXR25PCToolStripMenuItem1.Name = "AboutXR25PCToolStripMenuItem1"
         Me.AboutXR25PCToolStripMenuItem1.Text = "About XR25PC"
         '
         'ManualToolStripMenuItem
         '
-        Me.ManualToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ManualToolStripMenuItem.Name = "ManualToolStripMenuItem"
         Me.ManualToolStripMenuItem.Text = "Manual"
         '
         'VersionsToolStripMenuItem1
         '
-        Me.VersionsToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.VersionsToolStripMenuItem1.Name = "VersionsToolStripMenuItem1"
         Me.VersionsToolStripMenuItem1.Text = "Versions"
         '
         'RegisteringKeyToolStripMenuItem
         '
-        Me.RegisteringKeyToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.RegisteringKeyToolStripMenuItem.Name = "RegisteringKeyToolStripMenuItem"
         Me.RegisteringKeyToolStripMenuItem.Text = "Registering Key"
         '
         'OpenToolStripMenuItem
         '
-        Me.OpenToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.OpenToolStripMenuItem.Name = "OpenToolStripMenuItem"
         Me.OpenToolStripMenuItem.Text = "Open"
         '
         'AutomatedClutchToolStripMenuItem
         '
-        Me.AutomatedClutchToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AutomatedClutchToolStripMenuItem.Name = "AutomatedClutchToolStripMenuItem"
         Me.AutomatedClutchToolStripMenuItem.Text = "Automated Clutch"
         '
         'Connect12PinFTDIInterfaceToolStripMenuItem
         '
-        Me.Connect12PinFTDIInterfaceToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.Connect12PinFTDIInterfaceToolStripMenuItem.Name = "Connect12PinFTDIInterfaceToolStripMenuItem"
         Me.Connect12PinFTDIInterfaceToolStripMenuItem.Text = "Connect 12Pin FTDI Interface"
         '
         'ConnectVAGCOMInterfaceToolStripMenuItem
         '
-        Me.ConnectVAGCOMInterfaceToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ConnectVAGCOMInterfaceToolStripMenuItem.Name = "ConnectVAGCOMInterfaceToolStripMenuItem"
         Me.ConnectVAGCOMInterfaceToolStripMenuItem.Text = "Connect VAGCOM Interface"
         '
         'SpeedControllerToolStripMenuItem3
         '
-        Me.SpeedControllerToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControllerToolStripMenuItem3.Name = "SpeedControllerToolStripMenuItem3"
         Me.SpeedControllerToolStripMenuItem3.Text = "Speed Controller"
         '
         'SpeedControllerToolStripMenuItem2
         '
-        Me.SpeedControllerToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControllerToolStripMenuItem2.Name = "SpeedControllerToolStripMenuItem2"
         Me.SpeedControllerToolStripMenuItem2.Text = "Speed Controller"
         '
         'BVAMBMJToolStripMenuItem1
         '
-        Me.BVAMBMJToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.BVAMBMJToolStripMenuItem1.Name = "BVAMBMJToolStripMenuItem1"
         Me.BVAMBMJToolStripMenuItem1.Text = "BVAMBMJ"
         '
         'BVAMBMJToolStripMenuItem2
         '
-        Me.BVAMBMJToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.BVAMBMJToolStripMenuItem2.Name = "BVAMBMJToolStripMenuItem2"
         Me.BVAMBMJToolStripMenuItem2.Text = "BVAMBMJ"
         '
         'R9ToolStripMenuItem
         '
         Me.R9ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem5})
-        Me.R9ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R9ToolStripMenuItem.Name = "R9ToolStripMenuItem"
         Me.R9ToolStripMenuItem.Text = "R9"
         '
         'BVAMToolStripMenuItem5
         '
-        Me.BVAMToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem5.Name = "BVAMToolStripMenuItem5"
         Me.BVAMToolStripMenuItem5.Text = "BVAM"
         '
         'R18ToolStripMenuItem
         '
         Me.R18ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem6, Me.BVAMToolStripMenuItem3})
-        Me.R18ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R18ToolStripMenuItem.Name = "R18ToolStripMenuItem"
         Me.R18ToolStripMenuItem.Text = "R18"
         '
         'BVAMToolStripMenuItem6
         '
-        Me.BVAMToolStripMenuItem6.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem6.Name = "BVAMToolStripMenuItem6"
         Me.BVAMToolStripMenuItem6.Text = "BVAM"
         '
         'BVAMToolStripMenuItem3
         '
-        Me.BVAMToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem3.Name = "BVAMToolStripMenuItem3"
         Me.BVAMToolStripMenuItem3.Text = "BVAM"
         '
         'R20ToolStripMenuItem
         '
         Me.R20ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem7, Me.BVAMToolStripMenuItem4, Me.BVAMToolStripMenuItem8})
-        Me.R20ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R20ToolStripMenuItem.Name = "R20ToolStripMenuItem"
         Me.R20ToolStripMenuItem.Text = "R20"
         '
         'BVAMToolStripMenuItem7
         '
-        Me.BVAMToolStripMenuItem7.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem7.Name = "BVAMToolStripMenuItem7"
         Me.BVAMToolStripMenuItem7.Text = "BVAM"
         '
         'BVAMToolStripMenuItem4
         '
-        Me.BVAMToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem4.Name = "BVAMToolStripMenuItem4"
         Me.BVAMToolStripMenuItem4.Text = "BVAM"
         '
         'BVAMToolStripMenuItem8
         '
-        Me.BVAMToolStripMenuItem8.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem8.Name = "BVAMToolStripMenuItem8"
         Me.BVAMToolStripMenuItem8.Text = "BVAM"
         '
         'AlpineD500ToolStripMenuItem
         '
         Me.AlpineD500ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUFenixToolStripMenuItem6, Me.EngineECUMagnetiMarelliToolStripMenuItem1, Me.EngineECUAXToolStripMenuItem, Me.EngineECUBoschToolStripMenuItem, Me.EngineECUSagemSafirToolStripMenuItem})
-        Me.AlpineD500ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.AlpineD500ToolStripMenuItem.Name = "AlpineD500ToolStripMenuItem"
         Me.AlpineD500ToolStripMenuItem.Text = "Alpine D500"
         '
         'EngineECUFenixToolStripMenuItem6
         '
-        Me.EngineECUFenixToolStripMenuItem6.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem6.Name = "EngineECUFenixToolStripMenuItem6"
         Me.EngineECUFenixToolStripMenuItem6.Text = "Engine ECU Fenix"
         '
         'EngineECUMagnetiMarelliToolStripMenuItem1
         '
-        Me.EngineECUMagnetiMarelliToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUMagnetiMarelliToolStripMenuItem1.Name = "EngineECUMagnetiMarelliToolStripMenuItem1"
         Me.EngineECUMagnetiMarelliToolStripMenuItem1.Text = "Engine ECU Magneti Marelli"
         '
         'EngineECUAXToolStripMenuItem
         '
-        Me.EngineECUAXToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUAXToolStripMenuItem.Name = "EngineECUAXToolStripMenuItem"
         Me.EngineECUAXToolStripMenuItem.Text = "Engine ECUAX"
         '
         'EngineECUBoschToolStripMenuItem
         '
-        Me.EngineECUBoschToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschToolStripMenuItem.Name = "EngineECUBoschToolStripMenuItem"
         Me.EngineECUBoschToolStripMenuItem.Text = "Engine ECU Bosch"
         '
         'EngineECUSagemSafirToolStripMenuItem
         '
-        Me.EngineECUSagemSafirToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSagemSafirToolStripMenuItem.Name = "EngineECUSagemSafirToolStripMenuItem"
         Me.EngineECUSagemSafirToolStripMenuItem.Text = "Engine ECU Sagem Safir"
         '
         'KangooToolStripMenuItem
         '
         Me.KangooToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSagemToolStripMenuItem, Me.EngineECUSiemensToolStripMenuItem, Me.EngineECUMagnetiMarelliToolStripMenuItem3, Me.EngineECUSagemToolStripMenuItem1, Me.EngineECUACDelcoToolStripMenuItem2, Me.EngineECUBoscjToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem7, Me.ToolStripMenuItem11, Me.EngineECUBoschMotronicToolStripMenuItem2, Me.EngineECULucasDieselToolStripMenuItem4, Me.EngineECULucasDieselToolStripMenuItem3, Me.InstrumentPanelToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem2})
-        Me.KangooToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.KangooToolStripMenuItem.Name = "KangooToolStripMenuItem"
         Me.KangooToolStripMenuItem.Text = "Kangoo"
         '
         'EngineECUSagemToolStripMenuItem
         '
-        Me.EngineECUSagemToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSagemToolStripMenuItem.Name = "EngineECUSagemToolStripMenuItem"
         Me.EngineECUSagemToolStripMenuItem.Text = "Engine ECU Sagem"
         '
         'EngineECUSiemensToolStripMenuItem
         '
-        Me.EngineECUSiemensToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSiemensToolStripMenuItem.Name = "EngineECUSiemensToolStripMenuItem"
         Me.EngineECUSiemensToolStripMenuItem.Text = "Engine ECU Siemens"
         '
         'EngineECUMagnetiMarelliToolStripMenuItem3
         '
-        Me.EngineECUMagnetiMarelliToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUMagnetiMarelliToolStripMenuItem3.Name = "EngineECUMagnetiMarelliToolStripMenuItem3"
         Me.EngineECUMagnetiMarelliToolStripMenuItem3.Text = "Engine ECU Magneti Marelli"
         '
         'EngineECUSagemToolStripMenuItem1
         '
-        Me.EngineECUSagemToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSagemToolStripMenuItem1.Name = "EngineECUSagemToolStripMenuItem1"
         Me.EngineECUSagemToolStripMenuItem1.Text = "Engine ECU Sagem"
         '
         'EngineECUACDelcoToolStripMenuItem2
         '
-        Me.EngineECUACDelcoToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUACDelcoToolStripMenuItem2.Name = "EngineECUACDelcoToolStripMenuItem2"
         Me.EngineECUACDelcoToolStripMenuItem2.Text = "Engine ECUAC Delco"
         '
         'EngineECUBoscjToolStripMenuItem
         '
-        Me.EngineECUBoscjToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoscjToolStripMenuItem.Name = "EngineECUBoscjToolStripMenuItem"
         Me.EngineECUBoscjToolStripMenuItem.Text = "Engine ECU Boscj"
         '
         'EngineECUFenixToolStripMenuItem7
         '
-        Me.EngineECUFenixToolStripMenuItem7.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem7.Name = "EngineECUFenixToolStripMenuItem7"
         Me.EngineECUFenixToolStripMenuItem7.Text = "Engine ECU Fenix"
         '
         'ToolStripMenuItem11
         '
-        Me.ToolStripMenuItem11.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
         Me.ToolStripMenuItem11.Text = "Item 11"
         '
         'EngineECUBoschMotronicToolStripMenuItem2
         '
-        Me.EngineECUBoschMotronicToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschMotronicToolStripMenuItem2.Name = "EngineECUBoschMotronicToolStripMenuItem2"
         Me.EngineECUBoschMotronicToolStripMenuItem2.Text = "Engine ECU Bosch Motronic"
         '
         'EngineECULucasDieselToolStripMenuItem4
         '
-        Me.EngineECULucasDieselToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.EngineECULucasDieselToolStripMenuItem4.Name = "EngineECULucasDieselToolStripMenuItem4"
         Me.EngineECULucasDieselToolStripMenuItem4.Text = "Engine ECU Lucas Diesel"
         '
         'CabrioControlToolStripMenuItem
         '
-        Me.CabrioControlToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.CabrioControlToolStripMenuItem.Name = "CabrioControlToolStripMenuItem"
         Me.CabrioControlToolStripMenuItem.Text = "Cabrio Control"
         '
         'AirconToolStripMenuItem9
         '
-        Me.AirconToolStripMenuItem9.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem9.Name = "AirconToolStripMenuItem9"
         Me.AirconToolStripMenuItem9.Text = "Aircon"
         '
         'EngineECUSiemensToolStripMenuItem1
         '
-        Me.EngineECUSiemensToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSiemensToolStripMenuItem1.Name = "EngineECUSiemensToolStripMenuItem1"
         Me.EngineECUSiemensToolStripMenuItem1.Text = "Engine ECU Siemens"
         '
         'SeatsToolStripMenuItem3
         '
-        Me.SeatsToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.SeatsToolStripMenuItem3.Name = "SeatsToolStripMenuItem3"
         Me.SeatsToolStripMenuItem3.Text = "Seats"
         '
         'AirconToolStripMenuItem4
         '
-        Me.AirconToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem4.Name = "AirconToolStripMenuItem4"
         Me.AirconToolStripMenuItem4.Text = "Aircon"
         '
         'SuspensionToolStripMenuItem1
         '
-        Me.SuspensionToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SuspensionToolStripMenuItem1.Name = "SuspensionToolStripMenuItem1"
         Me.SuspensionToolStripMenuItem1.Text = "Suspension"
         '
         'SteeringToolStripMenuItem2
         '
-        Me.SteeringToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.SteeringToolStripMenuItem2.Name = "SteeringToolStripMenuItem2"
         Me.SteeringToolStripMenuItem2.Text = "Steering"
         '
         'EngineECUToolStripMenuItem1
         '
-        Me.EngineECUToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUToolStripMenuItem1.Name = "EngineECUToolStripMenuItem1"
         Me.EngineECUToolStripMenuItem1.Text = "Engine ECU"
         '
         'ABSTevesToolStripMenuItem1
         '
-        Me.ABSTevesToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ABSTevesToolStripMenuItem1.Name = "ABSTevesToolStripMenuItem1"
         Me.ABSTevesToolStripMenuItem1.Text = "ABS Teves"
         '
         'InstrumentPanelToolStripMenuItem2
         '
-        Me.InstrumentPanelToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.InstrumentPanelToolStripMenuItem2.Name = "InstrumentPanelToolStripMenuItem2"
         Me.InstrumentPanelToolStripMenuItem2.Text = "Instrument Panel"
         '
         'EngineECUSagemDieselToolStripMenuItem
         '
-        Me.EngineECUSagemDieselToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSagemDieselToolStripMenuItem.Name = "EngineECUSagemDieselToolStripMenuItem"
         Me.EngineECUSagemDieselToolStripMenuItem.Text = "Engine ECU Sagem Diesel"
         '
         'InfraredKeyToolStripMenuItem
         '
-        Me.InfraredKeyToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem.Name = "InfraredKeyToolStripMenuItem"
         Me.InfraredKeyToolStripMenuItem.Text = "Infrared Key"
         '
         'EngineECULucasDieselToolStripMenuItem2
         '
-        Me.EngineECULucasDieselToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECULucasDieselToolStripMenuItem2.Name = "EngineECULucasDieselToolStripMenuItem2"
         Me.EngineECULucasDieselToolStripMenuItem2.Text = "Engine ECU Lucas Diesel"
         '
         'EngineECUBoschMotronicToolStripMenuItem
         '
-        Me.EngineECUBoschMotronicToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschMotronicToolStripMenuItem.Name = "EngineECUBoschMotronicToolStripMenuItem"
         Me.EngineECUBoschMotronicToolStripMenuItem.Text = "Engine ECU Bosch Motronic"
         '
         'EngineECUFenixToolStripMenuItem4
         '
-        Me.EngineECUFenixToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem4.Name = "EngineECUFenixToolStripMenuItem4"
         Me.EngineECUFenixToolStripMenuItem4.Text = "Engine ECU Fenix"
         '
         'EngineECUACDelcoToolStripMenuItem1
         '
-        Me.EngineECUACDelcoToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUACDelcoToolStripMenuItem1.Name = "EngineECUACDelcoToolStripMenuItem1"
         Me.EngineECUACDelcoToolStripMenuItem1.Text = "Engine ECUAC Delco"
         '
         'EngineECUMagnetiMarelliToolStripMenuItem2
         '
-        Me.EngineECUMagnetiMarelliToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUMagnetiMarelliToolStripMenuItem2.Name = "EngineECUMagnetiMarelliToolStripMenuItem2"
         Me.EngineECUMagnetiMarelliToolStripMenuItem2.Text = "Engine ECU Magneti Marelli"
         '
         'BVAMToolStripMenuItem2
         '
-        Me.BVAMToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.BVAMToolStripMenuItem2.Name = "BVAMToolStripMenuItem2"
         Me.BVAMToolStripMenuItem2.Text = "BVAM"
         '
         'EngineECUSagemSafirToolStripMenuItem1
         '
-        Me.EngineECUSagemSafirToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUSagemSafirToolStripMenuItem1.Name = "EngineECUSagemSafirToolStripMenuItem1"
         Me.EngineECUSagemSafirToolStripMenuItem1.Text = "Engine ECU Sagem Safir"
         '
         'EngineECUFenixToolStripMenuItem5
         '
-        Me.EngineECUFenixToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem5.Name = "EngineECUFenixToolStripMenuItem5"
         Me.EngineECUFenixToolStripMenuItem5.Text = "Engine ECU Fenix"
         '
         'InfraredKeyToolStripMenuItem6
         '
-        Me.InfraredKeyToolStripMenuItem6.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem6.Name = "InfraredKeyToolStripMenuItem6"
         Me.InfraredKeyToolStripMenuItem6.Text = "Infrared Key"
         '
         'ElectricVehicleToolStripMenuItem
         '
-        Me.ElectricVehicleToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ElectricVehicleToolStripMenuItem.Name = "ElectricVehicleToolStripMenuItem"
         Me.ElectricVehicleToolStripMenuItem.Text = "Electric Vehicle"
         '
         'ElectricVehicleToolStripMenuItem1
         '
-        Me.ElectricVehicleToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ElectricVehicleToolStripMenuItem1.Name = "ElectricVehicleToolStripMenuItem1"
         Me.ElectricVehicleToolStripMenuItem1.Text = "Electric Vehicle"
         '
         'EngineECULucasDieselToolStripMenuItem1
         '
-        Me.EngineECULucasDieselToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECULucasDieselToolStripMenuItem1.Name = "EngineECULucasDieselToolStripMenuItem1"
         Me.EngineECULucasDieselToolStripMenuItem1.Text = "Engine ECU Lucas Diesel"
         '
         'EngineECUBoschDieselToolStripMenuItem
         '
-        Me.EngineECUBoschDieselToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschDieselToolStripMenuItem.Name = "EngineECUBoschDieselToolStripMenuItem"
         Me.EngineECUBoschDieselToolStripMenuItem.Text = "Engine ECU Bosch Diesel"
         '
         'EDC16BoschToolStripMenuItem
         '
-        Me.EDC16BoschToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EDC16BoschToolStripMenuItem.Name = "EDC16BoschToolStripMenuItem"
         Me.EDC16BoschToolStripMenuItem.Text = "EDC16Bosch"
         '
         'S3000SagemToolStripMenuItem
         '
-        Me.S3000SagemToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.S3000SagemToolStripMenuItem.Name = "S3000SagemToolStripMenuItem"
         Me.S3000SagemToolStripMenuItem.Text = "S3000Sagem"
         '
         'SID301SiemensToolStripMenuItem
         '
-        Me.SID301SiemensToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SID301SiemensToolStripMenuItem.Name = "SID301SiemensToolStripMenuItem"
         Me.SID301SiemensToolStripMenuItem.Text = "SID301Siemens"
         '
@@ -3581,121 +3257,101 @@ Partial Class Form2
         '
         'IntelligentConnectionBoxToolStripMenuItem1
         '
-        Me.IntelligentConnectionBoxToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.IntelligentConnectionBoxToolStripMenuItem1.Name = "IntelligentConnectionBoxToolStripMenuItem1"
         Me.IntelligentConnectionBoxToolStripMenuItem1.Text = "Intelligent Connection Box"
         '
         'IntelligentConnectionBoxToolStripMenuItem
         '
-        Me.IntelligentConnectionBoxToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.IntelligentConnectionBoxToolStripMenuItem.Name = "IntelligentConnectionBoxToolStripMenuItem"
         Me.IntelligentConnectionBoxToolStripMenuItem.Text = "Intelligent Connection Box"
         '
         'EngineECUFenixToolStripMenuItem8
         '
-        Me.EngineECUFenixToolStripMenuItem8.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem8.Name = "EngineECUFenixToolStripMenuItem8"
         Me.EngineECUFenixToolStripMenuItem8.Text = "Engine ECU Fenix"
         '
         'ImmobiliserToolStripMenuItem3
         '
-        Me.ImmobiliserToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.ImmobiliserToolStripMenuItem3.Name = "ImmobiliserToolStripMenuItem3"
         Me.ImmobiliserToolStripMenuItem3.Text = "Immobiliser"
         '
         'UCHToolStripMenuItem2
         '
-        Me.UCHToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.UCHToolStripMenuItem2.Name = "UCHToolStripMenuItem2"
         Me.UCHToolStripMenuItem2.Text = "UCH"
         '
         'GearboxToolStripMenuItem1
         '
-        Me.GearboxToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.GearboxToolStripMenuItem1.Name = "GearboxToolStripMenuItem1"
         Me.GearboxToolStripMenuItem1.Text = "Gearbox"
         '
         'EngineECUFenixToolStripMenuItem9
         '
-        Me.EngineECUFenixToolStripMenuItem9.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem9.Name = "EngineECUFenixToolStripMenuItem9"
         Me.EngineECUFenixToolStripMenuItem9.Text = "Engine ECU Fenix"
         '
         'InstrumentPanelToolStripMenuItem3
         '
-        Me.InstrumentPanelToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.InstrumentPanelToolStripMenuItem3.Name = "InstrumentPanelToolStripMenuItem3"
         Me.InstrumentPanelToolStripMenuItem3.Text = "Instrument Panel"
         '
         'EngineECUDieselToolStripMenuItem2
         '
-        Me.EngineECUDieselToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUDieselToolStripMenuItem2.Name = "EngineECUDieselToolStripMenuItem2"
         Me.EngineECUDieselToolStripMenuItem2.Text = "Engine ECU Diesel"
         '
         'TransponderIRToolStripMenuItem
         '
-        Me.TransponderIRToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.TransponderIRToolStripMenuItem.Name = "TransponderIRToolStripMenuItem"
         Me.TransponderIRToolStripMenuItem.Text = "Transponder IR"
         '
         'TransponderRFToolStripMenuItem
         '
-        Me.TransponderRFToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.TransponderRFToolStripMenuItem.Name = "TransponderRFToolStripMenuItem"
         Me.TransponderRFToolStripMenuItem.Text = "Transponder RF"
         '
         'GearboxToolStripMenuItem2
         '
-        Me.GearboxToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.GearboxToolStripMenuItem2.Name = "GearboxToolStripMenuItem2"
         Me.GearboxToolStripMenuItem2.Text = "Gearbox"
         '
         'GearboxToolStripMenuItem3
         '
-        Me.GearboxToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.GearboxToolStripMenuItem3.Name = "GearboxToolStripMenuItem3"
         Me.GearboxToolStripMenuItem3.Text = "Gearbox"
         '
         'SpeedControlToolStripMenuItem2
         '
-        Me.SpeedControlToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControlToolStripMenuItem2.Name = "SpeedControlToolStripMenuItem2"
         Me.SpeedControlToolStripMenuItem2.Text = "Speed Control"
         '
         'SpeedControlToolStripMenuItem3
         '
-        Me.SpeedControlToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControlToolStripMenuItem3.Name = "SpeedControlToolStripMenuItem3"
         Me.SpeedControlToolStripMenuItem3.Text = "Speed Control"
         '
         'ABSToolStripMenuItem1
         '
-        Me.ABSToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ABSToolStripMenuItem1.Name = "ABSToolStripMenuItem1"
         Me.ABSToolStripMenuItem1.Text = "ABS"
         '
         'ABSToolStripMenuItem2
         '
-        Me.ABSToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ABSToolStripMenuItem2.Name = "ABSToolStripMenuItem2"
         Me.ABSToolStripMenuItem2.Text = "ABS"
         '
         'SpeedControlToolStripMenuItem1
         '
-        Me.SpeedControlToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControlToolStripMenuItem1.Name = "SpeedControlToolStripMenuItem1"
         Me.SpeedControlToolStripMenuItem1.Text = "Speed Control"
         '
         'SpeedControlToolStripMenuItem4
         '
-        Me.SpeedControlToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControlToolStripMenuItem4.Name = "SpeedControlToolStripMenuItem4"
         Me.SpeedControlToolStripMenuItem4.Text = "Speed Control"
         '
         'R11ToolStripMenuItem
         '
-        Me.R11ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.R11ToolStripMenuItem.Name = "R11ToolStripMenuItem"
         Me.R11ToolStripMenuItem.Text = "R11"
         '
@@ -3995,1741 +3651,1451 @@ Partial Class Form2
         '
         'ToolStripMenuItem303
         '
-        Me.ToolStripMenuItem303.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem303.Name = "ToolStripMenuItem303"
         Me.ToolStripMenuItem303.Text = "Item 303"
         '
         'ToolStripMenuItem235
         '
-        Me.ToolStripMenuItem235.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem235.Name = "ToolStripMenuItem235"
         Me.ToolStripMenuItem235.Text = "Item 235"
         '
         'ToolStripMenuItem234
         '
-        Me.ToolStripMenuItem234.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem234.Name = "ToolStripMenuItem234"
         Me.ToolStripMenuItem234.Text = "Item 234"
         '
         'ToolStripMenuItem304
         '
-        Me.ToolStripMenuItem304.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem304.Name = "ToolStripMenuItem304"
         Me.ToolStripMenuItem304.Text = "Item 304"
         '
         'ToolStripMenuItem305
         '
-        Me.ToolStripMenuItem305.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem305.Name = "ToolStripMenuItem305"
         Me.ToolStripMenuItem305.Text = "Item 305"
         '
         'ToolStripMenuItem294
         '
-        Me.ToolStripMenuItem294.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem294.Name = "ToolStripMenuItem294"
         Me.ToolStripMenuItem294.Text = "Item 294"
         '
         'ToolStripMenuItem292
         '
-        Me.ToolStripMenuItem292.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem292.Name = "ToolStripMenuItem292"
         Me.ToolStripMenuItem292.Text = "Item 292"
         '
         'ToolStripMenuItem290
         '
-        Me.ToolStripMenuItem290.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem290.Name = "ToolStripMenuItem290"
         Me.ToolStripMenuItem290.Text = "Item 290"
         '
         'ToolStripMenuItem293
         '
-        Me.ToolStripMenuItem293.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem293.Name = "ToolStripMenuItem293"
         Me.ToolStripMenuItem293.Text = "Item 293"
         '
         'ToolStripMenuItem295
         '
-        Me.ToolStripMenuItem295.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem295.Name = "ToolStripMenuItem295"
         Me.ToolStripMenuItem295.Text = "Item 295"
         '
         'ToolStripMenuItem296
         '
-        Me.ToolStripMenuItem296.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem296.Name = "ToolStripMenuItem296"
         Me.ToolStripMenuItem296.Text = "Item 296"
         '
         'ToolStripMenuItem297
         '
-        Me.ToolStripMenuItem297.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem297.Name = "ToolStripMenuItem297"
         Me.ToolStripMenuItem297.Text = "Item 297"
         '
         'ToolStripMenuItem298
         '
-        Me.ToolStripMenuItem298.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem298.Name = "ToolStripMenuItem298"
         Me.ToolStripMenuItem298.Text = "Item 298"
         '
         'ToolStripMenuItem299
         '
-        Me.ToolStripMenuItem299.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem299.Name = "ToolStripMenuItem299"
         Me.ToolStripMenuItem299.Text = "Item 299"
         '
         'ToolStripMenuItem300
         '
-        Me.ToolStripMenuItem300.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem300.Name = "ToolStripMenuItem300"
         Me.ToolStripMenuItem300.Text = "Item 300"
         '
         'ToolStripMenuItem301
         '
-        Me.ToolStripMenuItem301.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem301.Name = "ToolStripMenuItem301"
         Me.ToolStripMenuItem301.Text = "Item 301"
         '
         'ToolStripMenuItem302
         '
-        Me.ToolStripMenuItem302.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem302.Name = "ToolStripMenuItem302"
         Me.ToolStripMenuItem302.Text = "Item 302"
         '
         'ToolStripMenuItem306
         '
-        Me.ToolStripMenuItem306.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem306.Name = "ToolStripMenuItem306"
         Me.ToolStripMenuItem306.Text = "Item 306"
         '
         'ToolStripMenuItem291
         '
-        Me.ToolStripMenuItem291.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem291.Name = "ToolStripMenuItem291"
         Me.ToolStripMenuItem291.Text = "Item 291"
         '
         'ToolStripMenuItem289
         '
-        Me.ToolStripMenuItem289.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem289.Name = "ToolStripMenuItem289"
         Me.ToolStripMenuItem289.Text = "Item 289"
         '
         'ToolStripMenuItem276
         '
-        Me.ToolStripMenuItem276.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem276.Name = "ToolStripMenuItem276"
         Me.ToolStripMenuItem276.Text = "Item 276"
         '
         'ToolStripMenuItem286
         '
-        Me.ToolStripMenuItem286.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem286.Name = "ToolStripMenuItem286"
         Me.ToolStripMenuItem286.Text = "Item 286"
         '
         'ToolStripMenuItem277
         '
-        Me.ToolStripMenuItem277.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem277.Name = "ToolStripMenuItem277"
         Me.ToolStripMenuItem277.Text = "Item 277"
         '
         'ToolStripMenuItem275
         '
-        Me.ToolStripMenuItem275.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem275.Name = "ToolStripMenuItem275"
         Me.ToolStripMenuItem275.Text = "Item 275"
         '
         'ToolStripMenuItem274
         '
-        Me.ToolStripMenuItem274.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem274.Name = "ToolStripMenuItem274"
         Me.ToolStripMenuItem274.Text = "Item 274"
         '
         'ToolStripMenuItem272
         '
-        Me.ToolStripMenuItem272.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem272.Name = "ToolStripMenuItem272"
         Me.ToolStripMenuItem272.Text = "Item 272"
         '
         'ToolStripMenuItem273
         '
-        Me.ToolStripMenuItem273.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem273.Name = "ToolStripMenuItem273"
         Me.ToolStripMenuItem273.Text = "Item 273"
         '
         'ToolStripMenuItem278
         '
-        Me.ToolStripMenuItem278.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem278.Name = "ToolStripMenuItem278"
         Me.ToolStripMenuItem278.Text = "Item 278"
         '
         'ToolStripMenuItem279
         '
-        Me.ToolStripMenuItem279.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem279.Name = "ToolStripMenuItem279"
         Me.ToolStripMenuItem279.Text = "Item 279"
         '
         'ToolStripMenuItem280
         '
-        Me.ToolStripMenuItem280.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem280.Name = "ToolStripMenuItem280"
         Me.ToolStripMenuItem280.Text = "Item 280"
         '
         'ToolStripMenuItem281
         '
-        Me.ToolStripMenuItem281.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem281.Name = "ToolStripMenuItem281"
         Me.ToolStripMenuItem281.Text = "Item 281"
         '
         'ToolStripMenuItem282
         '
-        Me.ToolStripMenuItem282.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem282.Name = "ToolStripMenuItem282"
         Me.ToolStripMenuItem282.Text = "Item 282"
         '
         'ToolStripMenuItem283
         '
-        Me.ToolStripMenuItem283.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem283.Name = "ToolStripMenuItem283"
         Me.ToolStripMenuItem283.Text = "Item 283"
         '
         'ToolStripMenuItem284
         '
-        Me.ToolStripMenuItem284.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem284.Name = "ToolStripMenuItem284"
         Me.ToolStripMenuItem284.Text = "Item 284"
         '
         'ToolStripMenuItem285
         '
-        Me.ToolStripMenuItem285.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem285.Name = "ToolStripMenuItem285"
         Me.ToolStripMenuItem285.Text = "Item 285"
         '
         'ToolStripMenuItem287
         '
-        Me.ToolStripMenuItem287.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem287.Name = "ToolStripMenuItem287"
         Me.ToolStripMenuItem287.Text = "Item 287"
         '
         'ToolStripMenuItem288
         '
-        Me.ToolStripMenuItem288.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem288.Name = "ToolStripMenuItem288"
         Me.ToolStripMenuItem288.Text = "Item 288"
         '
         'ToolStripMenuItem307
         '
-        Me.ToolStripMenuItem307.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem307.Name = "ToolStripMenuItem307"
         Me.ToolStripMenuItem307.Text = "Item 307"
         '
         'ToolStripMenuItem308
         '
-        Me.ToolStripMenuItem308.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem308.Name = "ToolStripMenuItem308"
         Me.ToolStripMenuItem308.Text = "Item 308"
         '
         'ToolStripMenuItem309
         '
-        Me.ToolStripMenuItem309.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem309.Name = "ToolStripMenuItem309"
         Me.ToolStripMenuItem309.Text = "Item 309"
         '
         'ToolStripMenuItem310
         '
-        Me.ToolStripMenuItem310.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem310.Name = "ToolStripMenuItem310"
         Me.ToolStripMenuItem310.Text = "Item 310"
         '
         'ToolStripMenuItem311
         '
-        Me.ToolStripMenuItem311.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem311.Name = "ToolStripMenuItem311"
         Me.ToolStripMenuItem311.Text = "Item 311"
         '
         'ToolStripMenuItem312
         '
-        Me.ToolStripMenuItem312.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem312.Name = "ToolStripMenuItem312"
         Me.ToolStripMenuItem312.Text = "Item 312"
         '
         'ToolStripMenuItem313
         '
-        Me.ToolStripMenuItem313.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem313.Name = "ToolStripMenuItem313"
         Me.ToolStripMenuItem313.Text = "Item 313"
         '
         'ToolStripMenuItem314
         '
-        Me.ToolStripMenuItem314.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem314.Name = "ToolStripMenuItem314"
         Me.ToolStripMenuItem314.Text = "Item 314"
         '
         'ToolStripMenuItem315
         '
-        Me.ToolStripMenuItem315.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem315.Name = "ToolStripMenuItem315"
         Me.ToolStripMenuItem315.Text = "Item 315"
         '
         'ToolStripMenuItem316
         '
-        Me.ToolStripMenuItem316.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem316.Name = "ToolStripMenuItem316"
         Me.ToolStripMenuItem316.Text = "Item 316"
         '
         'ToolStripMenuItem317
         '
-        Me.ToolStripMenuItem317.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem317.Name = "ToolStripMenuItem317"
         Me.ToolStripMenuItem317.Text = "Item 317"
         '
         'ToolStripMenuItem318
         '
-        Me.ToolStripMenuItem318.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem318.Name = "ToolStripMenuItem318"
         Me.ToolStripMenuItem318.Text = "Item 318"
         '
         'ToolStripMenuItem319
         '
-        Me.ToolStripMenuItem319.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem319.Name = "ToolStripMenuItem319"
         Me.ToolStripMenuItem319.Text = "Item 319"
         '
         'ToolStripMenuItem320
         '
-        Me.ToolStripMenuItem320.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem320.Name = "ToolStripMenuItem320"
         Me.ToolStripMenuItem320.Text = "Item 320"
         '
         'ToolStripMenuItem321
         '
-        Me.ToolStripMenuItem321.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem321.Name = "ToolStripMenuItem321"
         Me.ToolStripMenuItem321.Text = "Item 321"
         '
         'ToolStripMenuItem322
         '
-        Me.ToolStripMenuItem322.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem322.Name = "ToolStripMenuItem322"
         Me.ToolStripMenuItem322.Text = "Item 322"
         '
         'ToolStripMenuItem323
         '
-        Me.ToolStripMenuItem323.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem323.Name = "ToolStripMenuItem323"
         Me.ToolStripMenuItem323.Text = "Item 323"
         '
         'ToolStripMenuItem324
         '
-        Me.ToolStripMenuItem324.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem324.Name = "ToolStripMenuItem324"
         Me.ToolStripMenuItem324.Text = "Item 324"
         '
         'ToolStripMenuItem325
         '
-        Me.ToolStripMenuItem325.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem325.Name = "ToolStripMenuItem325"
         Me.ToolStripMenuItem325.Text = "Item 325"
         '
         'ToolStripMenuItem326
         '
-        Me.ToolStripMenuItem326.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem326.Name = "ToolStripMenuItem326"
         Me.ToolStripMenuItem326.Text = "Item 326"
         '
         'ToolStripMenuItem327
         '
-        Me.ToolStripMenuItem327.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem327.Name = "ToolStripMenuItem327"
         Me.ToolStripMenuItem327.Text = "Item 327"
         '
         'ToolStripMenuItem328
         '
-        Me.ToolStripMenuItem328.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem328.Name = "ToolStripMenuItem328"
         Me.ToolStripMenuItem328.Text = "Item 328"
         '
         'ToolStripMenuItem329
         '
-        Me.ToolStripMenuItem329.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem329.Name = "ToolStripMenuItem329"
         Me.ToolStripMenuItem329.Text = "Item 329"
         '
         'ToolStripMenuItem330
         '
-        Me.ToolStripMenuItem330.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem330.Name = "ToolStripMenuItem330"
         Me.ToolStripMenuItem330.Text = "Item 330"
         '
         'ToolStripMenuItem331
         '
-        Me.ToolStripMenuItem331.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem331.Name = "ToolStripMenuItem331"
         Me.ToolStripMenuItem331.Text = "Item 331"
         '
         'ToolStripMenuItem332
         '
-        Me.ToolStripMenuItem332.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem332.Name = "ToolStripMenuItem332"
         Me.ToolStripMenuItem332.Text = "Item 332"
         '
         'ToolStripMenuItem333
         '
-        Me.ToolStripMenuItem333.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem333.Name = "ToolStripMenuItem333"
         Me.ToolStripMenuItem333.Text = "Item 333"
         '
         'ToolStripMenuItem334
         '
-        Me.ToolStripMenuItem334.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem334.Name = "ToolStripMenuItem334"
         Me.ToolStripMenuItem334.Text = "Item 334"
         '
         'ToolStripMenuItem335
         '
-        Me.ToolStripMenuItem335.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem335.Name = "ToolStripMenuItem335"
         Me.ToolStripMenuItem335.Text = "Item 335"
         '
         'ToolStripMenuItem336
         '
-        Me.ToolStripMenuItem336.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem336.Name = "ToolStripMenuItem336"
         Me.ToolStripMenuItem336.Text = "Item 336"
         '
         'ToolStripMenuItem337
         '
-        Me.ToolStripMenuItem337.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem337.Name = "ToolStripMenuItem337"
         Me.ToolStripMenuItem337.Text = "Item 337"
         '
         'ToolStripMenuItem338
         '
-        Me.ToolStripMenuItem338.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem338.Name = "ToolStripMenuItem338"
         Me.ToolStripMenuItem338.Text = "Item 338"
         '
         'ToolStripMenuItem339
         '
-        Me.ToolStripMenuItem339.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem339.Name = "ToolStripMenuItem339"
         Me.ToolStripMenuItem339.Text = "Item 339"
         '
         'ToolStripMenuItem340
         '
-        Me.ToolStripMenuItem340.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem340.Name = "ToolStripMenuItem340"
         Me.ToolStripMenuItem340.Text = "Item 340"
         '
         'ToolStripMenuItem341
         '
-        Me.ToolStripMenuItem341.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem341.Name = "ToolStripMenuItem341"
         Me.ToolStripMenuItem341.Text = "Item 341"
         '
         'ToolStripMenuItem342
         '
-        Me.ToolStripMenuItem342.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem342.Name = "ToolStripMenuItem342"
         Me.ToolStripMenuItem342.Text = "Item 342"
         '
         'ToolStripMenuItem343
         '
-        Me.ToolStripMenuItem343.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem343.Name = "ToolStripMenuItem343"
         Me.ToolStripMenuItem343.Text = "Item 343"
         '
         'ToolStripMenuItem344
         '
-        Me.ToolStripMenuItem344.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem344.Name = "ToolStripMenuItem344"
         Me.ToolStripMenuItem344.Text = "Item 344"
         '
         'ToolStripMenuItem345
         '
-        Me.ToolStripMenuItem345.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem345.Name = "ToolStripMenuItem345"
         Me.ToolStripMenuItem345.Text = "Item 345"
         '
         'ToolStripMenuItem346
         '
-        Me.ToolStripMenuItem346.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem346.Name = "ToolStripMenuItem346"
         Me.ToolStripMenuItem346.Text = "Item 346"
         '
         'ToolStripMenuItem347
         '
-        Me.ToolStripMenuItem347.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem347.Name = "ToolStripMenuItem347"
         Me.ToolStripMenuItem347.Text = "Item 347"
         '
         'ToolStripMenuItem348
         '
-        Me.ToolStripMenuItem348.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem348.Name = "ToolStripMenuItem348"
         Me.ToolStripMenuItem348.Text = "Item 348"
         '
         'ToolStripMenuItem349
         '
-        Me.ToolStripMenuItem349.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem349.Name = "ToolStripMenuItem349"
         Me.ToolStripMenuItem349.Text = "Item 349"
         '
         'ToolStripMenuItem350
         '
-        Me.ToolStripMenuItem350.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem350.Name = "ToolStripMenuItem350"
         Me.ToolStripMenuItem350.Text = "Item 350"
         '
         'ToolStripMenuItem351
         '
-        Me.ToolStripMenuItem351.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem351.Name = "ToolStripMenuItem351"
         Me.ToolStripMenuItem351.Text = "Item 351"
         '
         'ToolStripMenuItem352
         '
-        Me.ToolStripMenuItem352.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem352.Name = "ToolStripMenuItem352"
         Me.ToolStripMenuItem352.Text = "Item 352"
         '
         'ToolStripMenuItem353
         '
-        Me.ToolStripMenuItem353.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem353.Name = "ToolStripMenuItem353"
         Me.ToolStripMenuItem353.Text = "Item 353"
         '
         'ToolStripMenuItem354
         '
-        Me.ToolStripMenuItem354.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem354.Name = "ToolStripMenuItem354"
         Me.ToolStripMenuItem354.Text = "Item 354"
         '
         'ToolStripMenuItem355
         '
-        Me.ToolStripMenuItem355.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem355.Name = "ToolStripMenuItem355"
         Me.ToolStripMenuItem355.Text = "Item 355"
         '
         'ToolStripMenuItem356
         '
-        Me.ToolStripMenuItem356.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem356.Name = "ToolStripMenuItem356"
         Me.ToolStripMenuItem356.Text = "Item 356"
         '
         'ToolStripMenuItem357
         '
-        Me.ToolStripMenuItem357.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem357.Name = "ToolStripMenuItem357"
         Me.ToolStripMenuItem357.Text = "Item 357"
         '
         'ToolStripMenuItem358
         '
-        Me.ToolStripMenuItem358.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem358.Name = "ToolStripMenuItem358"
         Me.ToolStripMenuItem358.Text = "Item 358"
         '
         'ToolStripMenuItem359
         '
-        Me.ToolStripMenuItem359.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem359.Name = "ToolStripMenuItem359"
         Me.ToolStripMenuItem359.Text = "Item 359"
         '
         'ToolStripMenuItem360
         '
-        Me.ToolStripMenuItem360.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem360.Name = "ToolStripMenuItem360"
         Me.ToolStripMenuItem360.Text = "Item 360"
         '
         'ToolStripMenuItem361
         '
-        Me.ToolStripMenuItem361.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem361.Name = "ToolStripMenuItem361"
         Me.ToolStripMenuItem361.Text = "Item 361"
         '
         'ToolStripMenuItem362
         '
-        Me.ToolStripMenuItem362.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem362.Name = "ToolStripMenuItem362"
         Me.ToolStripMenuItem362.Text = "Item 362"
         '
         'ToolStripMenuItem363
         '
-        Me.ToolStripMenuItem363.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem363.Name = "ToolStripMenuItem363"
         Me.ToolStripMenuItem363.Text = "Item 363"
         '
         'ToolStripMenuItem364
         '
-        Me.ToolStripMenuItem364.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem364.Name = "ToolStripMenuItem364"
         Me.ToolStripMenuItem364.Text = "Item 364"
         '
         'ToolStripMenuItem365
         '
-        Me.ToolStripMenuItem365.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem365.Name = "ToolStripMenuItem365"
         Me.ToolStripMenuItem365.Text = "Item 365"
         '
         'ToolStripMenuItem366
         '
-        Me.ToolStripMenuItem366.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem366.Name = "ToolStripMenuItem366"
         Me.ToolStripMenuItem366.Text = "Item 366"
         '
         'ToolStripMenuItem367
         '
-        Me.ToolStripMenuItem367.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem367.Name = "ToolStripMenuItem367"
         Me.ToolStripMenuItem367.Text = "Item 367"
         '
         'ToolStripMenuItem368
         '
-        Me.ToolStripMenuItem368.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem368.Name = "ToolStripMenuItem368"
         Me.ToolStripMenuItem368.Text = "Item 368"
         '
         'ToolStripMenuItem369
         '
-        Me.ToolStripMenuItem369.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem369.Name = "ToolStripMenuItem369"
         Me.ToolStripMenuItem369.Text = "Item 369"
         '
         'ToolStripMenuItem370
         '
-        Me.ToolStripMenuItem370.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem370.Name = "ToolStripMenuItem370"
         Me.ToolStripMenuItem370.Text = "Item 370"
         '
         'ToolStripMenuItem371
         '
-        Me.ToolStripMenuItem371.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem371.Name = "ToolStripMenuItem371"
         Me.ToolStripMenuItem371.Text = "Item 371"
         '
         'ToolStripMenuItem372
         '
-        Me.ToolStripMenuItem372.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem372.Name = "ToolStripMenuItem372"
         Me.ToolStripMenuItem372.Text = "Item 372"
         '
         'ToolStripMenuItem373
         '
-        Me.ToolStripMenuItem373.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem373.Name = "ToolStripMenuItem373"
         Me.ToolStripMenuItem373.Text = "Item 373"
         '
         'ToolStripMenuItem374
         '
-        Me.ToolStripMenuItem374.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem374.Name = "ToolStripMenuItem374"
         Me.ToolStripMenuItem374.Text = "Item 374"
         '
         'ToolStripMenuItem375
         '
-        Me.ToolStripMenuItem375.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem375.Name = "ToolStripMenuItem375"
         Me.ToolStripMenuItem375.Text = "Item 375"
         '
         'ToolStripMenuItem376
         '
-        Me.ToolStripMenuItem376.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem376.Name = "ToolStripMenuItem376"
         Me.ToolStripMenuItem376.Text = "Item 376"
         '
         'ToolStripMenuItem377
         '
-        Me.ToolStripMenuItem377.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem377.Name = "ToolStripMenuItem377"
         Me.ToolStripMenuItem377.Text = "Item 377"
         '
         'ToolStripMenuItem378
         '
-        Me.ToolStripMenuItem378.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem378.Name = "ToolStripMenuItem378"
         Me.ToolStripMenuItem378.Text = "Item 378"
         '
         'ToolStripMenuItem379
         '
-        Me.ToolStripMenuItem379.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem379.Name = "ToolStripMenuItem379"
         Me.ToolStripMenuItem379.Text = "Item 379"
         '
         'ToolStripMenuItem380
         '
-        Me.ToolStripMenuItem380.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem380.Name = "ToolStripMenuItem380"
         Me.ToolStripMenuItem380.Text = "Item 380"
         '
         'ToolStripMenuItem381
         '
-        Me.ToolStripMenuItem381.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem381.Name = "ToolStripMenuItem381"
         Me.ToolStripMenuItem381.Text = "Item 381"
         '
         'ToolStripMenuItem382
         '
-        Me.ToolStripMenuItem382.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem382.Name = "ToolStripMenuItem382"
         Me.ToolStripMenuItem382.Text = "Item 382"
         '
         'ToolStripMenuItem383
         '
-        Me.ToolStripMenuItem383.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem383.Name = "ToolStripMenuItem383"
         Me.ToolStripMenuItem383.Text = "Item 383"
         '
         'ToolStripMenuItem384
         '
-        Me.ToolStripMenuItem384.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem384.Name = "ToolStripMenuItem384"
         Me.ToolStripMenuItem384.Text = "Item 384"
         '
         'ToolStripMenuItem385
         '
-        Me.ToolStripMenuItem385.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem385.Name = "ToolStripMenuItem385"
         Me.ToolStripMenuItem385.Text = "Item 385"
         '
         'ToolStripMenuItem386
         '
-        Me.ToolStripMenuItem386.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem386.Name = "ToolStripMenuItem386"
         Me.ToolStripMenuItem386.Text = "Item 386"
         '
         'ToolStripMenuItem387
         '
-        Me.ToolStripMenuItem387.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem387.Name = "ToolStripMenuItem387"
         Me.ToolStripMenuItem387.Text = "Item 387"
         '
         'ToolStripMenuItem388
         '
-        Me.ToolStripMenuItem388.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem388.Name = "ToolStripMenuItem388"
         Me.ToolStripMenuItem388.Text = "Item 388"
         '
         'ToolStripMenuItem389
         '
-        Me.ToolStripMenuItem389.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem389.Name = "ToolStripMenuItem389"
         Me.ToolStripMenuItem389.Text = "Item 389"
         '
         'ToolStripMenuItem390
         '
-        Me.ToolStripMenuItem390.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem390.Name = "ToolStripMenuItem390"
         Me.ToolStripMenuItem390.Text = "Item 390"
         '
         'ToolStripMenuItem391
         '
-        Me.ToolStripMenuItem391.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem391.Name = "ToolStripMenuItem391"
         Me.ToolStripMenuItem391.Text = "Item 391"
         '
         'ToolStripMenuItem392
         '
-        Me.ToolStripMenuItem392.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem392.Name = "ToolStripMenuItem392"
         Me.ToolStripMenuItem392.Text = "Item 392"
         '
         'ToolStripMenuItem393
         '
-        Me.ToolStripMenuItem393.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem393.Name = "ToolStripMenuItem393"
         Me.ToolStripMenuItem393.Text = "Item 393"
         '
         'ToolStripMenuItem394
         '
-        Me.ToolStripMenuItem394.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem394.Name = "ToolStripMenuItem394"
         Me.ToolStripMenuItem394.Text = "Item 394"
         '
         'ToolStripMenuItem395
         '
-        Me.ToolStripMenuItem395.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem395.Name = "ToolStripMenuItem395"
         Me.ToolStripMenuItem395.Text = "Item 395"
         '
         'ToolStripMenuItem396
         '
-        Me.ToolStripMenuItem396.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem396.Name = "ToolStripMenuItem396"
         Me.ToolStripMenuItem396.Text = "Item 396"
         '
         'ToolStripMenuItem397
         '
-        Me.ToolStripMenuItem397.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem397.Name = "ToolStripMenuItem397"
         Me.ToolStripMenuItem397.Text = "Item 397"
         '
         'ToolStripMenuItem398
         '
-        Me.ToolStripMenuItem398.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem398.Name = "ToolStripMenuItem398"
         Me.ToolStripMenuItem398.Text = "Item 398"
         '
         'ToolStripMenuItem399
         '
-        Me.ToolStripMenuItem399.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem399.Name = "ToolStripMenuItem399"
         Me.ToolStripMenuItem399.Text = "Item 399"
         '
         'ToolStripMenuItem400
         '
-        Me.ToolStripMenuItem400.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem400.Name = "ToolStripMenuItem400"
         Me.ToolStripMenuItem400.Text = "Item 400"
         '
         'ToolStripMenuItem401
         '
-        Me.ToolStripMenuItem401.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem401.Name = "ToolStripMenuItem401"
         Me.ToolStripMenuItem401.Text = "Item 401"
         '
         'ToolStripMenuItem402
         '
-        Me.ToolStripMenuItem402.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem402.Name = "ToolStripMenuItem402"
         Me.ToolStripMenuItem402.Text = "Item 402"
         '
         'ToolStripMenuItem403
         '
-        Me.ToolStripMenuItem403.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem403.Name = "ToolStripMenuItem403"
         Me.ToolStripMenuItem403.Text = "Item 403"
         '
         'ToolStripMenuItem404
         '
-        Me.ToolStripMenuItem404.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem404.Name = "ToolStripMenuItem404"
         Me.ToolStripMenuItem404.Text = "Item 404"
         '
         'ToolStripMenuItem405
         '
-        Me.ToolStripMenuItem405.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem405.Name = "ToolStripMenuItem405"
         Me.ToolStripMenuItem405.Text = "Item 405"
         '
         'ToolStripMenuItem406
         '
-        Me.ToolStripMenuItem406.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem406.Name = "ToolStripMenuItem406"
         Me.ToolStripMenuItem406.Text = "Item 406"
         '
         'ToolStripMenuItem407
         '
-        Me.ToolStripMenuItem407.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem407.Name = "ToolStripMenuItem407"
         Me.ToolStripMenuItem407.Text = "Item 407"
         '
         'ToolStripMenuItem408
         '
-        Me.ToolStripMenuItem408.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem408.Name = "ToolStripMenuItem408"
         Me.ToolStripMenuItem408.Text = "Item 408"
         '
         'ToolStripMenuItem409
         '
-        Me.ToolStripMenuItem409.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem409.Name = "ToolStripMenuItem409"
         Me.ToolStripMenuItem409.Text = "Item 409"
         '
         'ToolStripMenuItem410
         '
-        Me.ToolStripMenuItem410.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem410.Name = "ToolStripMenuItem410"
         Me.ToolStripMenuItem410.Text = "Item 410"
         '
         'ToolStripMenuItem411
         '
-        Me.ToolStripMenuItem411.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem411.Name = "ToolStripMenuItem411"
         Me.ToolStripMenuItem411.Text = "Item 411"
         '
         'ToolStripMenuItem412
         '
-        Me.ToolStripMenuItem412.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem412.Name = "ToolStripMenuItem412"
         Me.ToolStripMenuItem412.Text = "Item 412"
         '
         'ToolStripMenuItem413
         '
-        Me.ToolStripMenuItem413.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem413.Name = "ToolStripMenuItem413"
         Me.ToolStripMenuItem413.Text = "Item 413"
         '
         'ToolStripMenuItem414
         '
-        Me.ToolStripMenuItem414.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem414.Name = "ToolStripMenuItem414"
         Me.ToolStripMenuItem414.Text = "Item 414"
         '
         'ToolStripMenuItem415
         '
-        Me.ToolStripMenuItem415.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem415.Name = "ToolStripMenuItem415"
         Me.ToolStripMenuItem415.Text = "Item 415"
         '
         'ToolStripMenuItem416
         '
-        Me.ToolStripMenuItem416.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem416.Name = "ToolStripMenuItem416"
         Me.ToolStripMenuItem416.Text = "Item 416"
         '
         'ToolStripMenuItem417
         '
-        Me.ToolStripMenuItem417.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem417.Name = "ToolStripMenuItem417"
         Me.ToolStripMenuItem417.Text = "Item 417"
         '
         'ToolStripMenuItem418
         '
-        Me.ToolStripMenuItem418.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem418.Name = "ToolStripMenuItem418"
         Me.ToolStripMenuItem418.Text = "Item 418"
         '
         'ToolStripMenuItem419
         '
-        Me.ToolStripMenuItem419.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem419.Name = "ToolStripMenuItem419"
         Me.ToolStripMenuItem419.Text = "Item 419"
         '
         'ToolStripMenuItem420
         '
-        Me.ToolStripMenuItem420.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem420.Name = "ToolStripMenuItem420"
         Me.ToolStripMenuItem420.Text = "Item 420"
         '
         'ToolStripMenuItem421
         '
-        Me.ToolStripMenuItem421.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem421.Name = "ToolStripMenuItem421"
         Me.ToolStripMenuItem421.Text = "Item 421"
         '
         'ToolStripMenuItem422
         '
-        Me.ToolStripMenuItem422.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem422.Name = "ToolStripMenuItem422"
         Me.ToolStripMenuItem422.Text = "Item 422"
         '
         'ToolStripMenuItem423
         '
-        Me.ToolStripMenuItem423.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem423.Name = "ToolStripMenuItem423"
         Me.ToolStripMenuItem423.Text = "Item 423"
         '
         'ToolStripMenuItem424
         '
-        Me.ToolStripMenuItem424.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem424.Name = "ToolStripMenuItem424"
         Me.ToolStripMenuItem424.Text = "Item 424"
         '
         'ToolStripMenuItem425
         '
-        Me.ToolStripMenuItem425.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem425.Name = "ToolStripMenuItem425"
         Me.ToolStripMenuItem425.Text = "Item 425"
         '
         'ToolStripMenuItem426
         '
-        Me.ToolStripMenuItem426.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem426.Name = "ToolStripMenuItem426"
         Me.ToolStripMenuItem426.Text = "Item 426"
         '
         'ToolStripMenuItem427
         '
-        Me.ToolStripMenuItem427.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem427.Name = "ToolStripMenuItem427"
         Me.ToolStripMenuItem427.Text = "Item 427"
         '
         'ToolStripMenuItem428
         '
-        Me.ToolStripMenuItem428.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem428.Name = "ToolStripMenuItem428"
         Me.ToolStripMenuItem428.Text = "Item 428"
         '
         'ToolStripMenuItem429
         '
-        Me.ToolStripMenuItem429.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem429.Name = "ToolStripMenuItem429"
         Me.ToolStripMenuItem429.Text = "Item 429"
         '
         'ToolStripMenuItem430
         '
-        Me.ToolStripMenuItem430.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem430.Name = "ToolStripMenuItem430"
         Me.ToolStripMenuItem430.Text = "Item 430"
         '
         'ToolStripMenuItem431
         '
-        Me.ToolStripMenuItem431.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem431.Name = "ToolStripMenuItem431"
         Me.ToolStripMenuItem431.Text = "Item 431"
         '
         'ToolStripMenuItem432
         '
-        Me.ToolStripMenuItem432.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem432.Name = "ToolStripMenuItem432"
         Me.ToolStripMenuItem432.Text = "Item 432"
         '
         'ToolStripMenuItem433
         '
-        Me.ToolStripMenuItem433.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem433.Name = "ToolStripMenuItem433"
         Me.ToolStripMenuItem433.Text = "Item 433"
         '
         'ToolStripMenuItem434
         '
-        Me.ToolStripMenuItem434.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem434.Name = "ToolStripMenuItem434"
         Me.ToolStripMenuItem434.Text = "Item 434"
         '
         'ToolStripMenuItem435
         '
-        Me.ToolStripMenuItem435.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem435.Name = "ToolStripMenuItem435"
         Me.ToolStripMenuItem435.Text = "Item 435"
         '
         'ToolStripMenuItem436
         '
-        Me.ToolStripMenuItem436.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem436.Name = "ToolStripMenuItem436"
         Me.ToolStripMenuItem436.Text = "Item 436"
         '
         'ToolStripMenuItem437
         '
-        Me.ToolStripMenuItem437.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem437.Name = "ToolStripMenuItem437"
         Me.ToolStripMenuItem437.Text = "Item 437"
         '
         'ToolStripMenuItem438
         '
-        Me.ToolStripMenuItem438.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem438.Name = "ToolStripMenuItem438"
         Me.ToolStripMenuItem438.Text = "Item 438"
         '
         'ToolStripMenuItem439
         '
-        Me.ToolStripMenuItem439.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem439.Name = "ToolStripMenuItem439"
         Me.ToolStripMenuItem439.Text = "Item 439"
         '
         'ToolStripMenuItem440
         '
-        Me.ToolStripMenuItem440.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem440.Name = "ToolStripMenuItem440"
         Me.ToolStripMenuItem440.Text = "Item 440"
         '
         'ToolStripMenuItem441
         '
-        Me.ToolStripMenuItem441.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem441.Name = "ToolStripMenuItem441"
         Me.ToolStripMenuItem441.Text = "Item 441"
         '
         'ToolStripMenuItem442
         '
-        Me.ToolStripMenuItem442.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem442.Name = "ToolStripMenuItem442"
         Me.ToolStripMenuItem442.Text = "Item 442"
         '
         'ToolStripMenuItem443
         '
-        Me.ToolStripMenuItem443.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem443.Name = "ToolStripMenuItem443"
         Me.ToolStripMenuItem443.Text = "Item 443"
         '
         'ToolStripMenuItem444
         '
-        Me.ToolStripMenuItem444.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem444.Name = "ToolStripMenuItem444"
         Me.ToolStripMenuItem444.Text = "Item 444"
         '
         'ToolStripMenuItem445
         '
-        Me.ToolStripMenuItem445.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem445.Name = "ToolStripMenuItem445"
         Me.ToolStripMenuItem445.Text = "Item 445"
         '
         'ToolStripMenuItem446
         '
-        Me.ToolStripMenuItem446.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem446.Name = "ToolStripMenuItem446"
         Me.ToolStripMenuItem446.Text = "Item 446"
         '
         'ToolStripMenuItem447
         '
-        Me.ToolStripMenuItem447.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem447.Name = "ToolStripMenuItem447"
         Me.ToolStripMenuItem447.Text = "Item 447"
         '
         'ToolStripMenuItem448
         '
-        Me.ToolStripMenuItem448.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem448.Name = "ToolStripMenuItem448"
         Me.ToolStripMenuItem448.Text = "Item 448"
         '
         'ToolStripMenuItem449
         '
-        Me.ToolStripMenuItem449.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem449.Name = "ToolStripMenuItem449"
         Me.ToolStripMenuItem449.Text = "Item 449"
         '
         'ToolStripMenuItem450
         '
-        Me.ToolStripMenuItem450.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem450.Name = "ToolStripMenuItem450"
         Me.ToolStripMenuItem450.Text = "Item 450"
         '
         'ToolStripMenuItem451
         '
-        Me.ToolStripMenuItem451.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem451.Name = "ToolStripMenuItem451"
         Me.ToolStripMenuItem451.Text = "Item 451"
         '
         'ToolStripMenuItem452
         '
-        Me.ToolStripMenuItem452.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem452.Name = "ToolStripMenuItem452"
         Me.ToolStripMenuItem452.Text = "Item 452"
         '
         'ToolStripMenuItem453
         '
-        Me.ToolStripMenuItem453.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem453.Name = "ToolStripMenuItem453"
         Me.ToolStripMenuItem453.Text = "Item 453"
         '
         'ToolStripMenuItem454
         '
-        Me.ToolStripMenuItem454.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem454.Name = "ToolStripMenuItem454"
         Me.ToolStripMenuItem454.Text = "Item 454"
         '
         'ToolStripMenuItem455
         '
-        Me.ToolStripMenuItem455.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem455.Name = "ToolStripMenuItem455"
         Me.ToolStripMenuItem455.Text = "Item 455"
         '
         'ToolStripMenuItem456
         '
-        Me.ToolStripMenuItem456.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem456.Name = "ToolStripMenuItem456"
         Me.ToolStripMenuItem456.Text = "Item 456"
         '
         'ToolStripMenuItem271
         '
-        Me.ToolStripMenuItem271.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem271.Name = "ToolStripMenuItem271"
         Me.ToolStripMenuItem271.Text = "Item 271"
         '
         'ToolStripMenuItem269
         '
-        Me.ToolStripMenuItem269.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem269.Name = "ToolStripMenuItem269"
         Me.ToolStripMenuItem269.Text = "Item 269"
         '
         'ToolStripMenuItem177
         '
-        Me.ToolStripMenuItem177.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem177.Name = "ToolStripMenuItem177"
         Me.ToolStripMenuItem177.Text = "Item 177"
         '
         'ToolStripMenuItem185
         '
-        Me.ToolStripMenuItem185.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem185.Name = "ToolStripMenuItem185"
         Me.ToolStripMenuItem185.Text = "Item 185"
         '
         'ToolStripMenuItem178
         '
-        Me.ToolStripMenuItem178.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem178.Name = "ToolStripMenuItem178"
         Me.ToolStripMenuItem178.Text = "Item 178"
         '
         'ToolStripMenuItem176
         '
-        Me.ToolStripMenuItem176.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem176.Name = "ToolStripMenuItem176"
         Me.ToolStripMenuItem176.Text = "Item 176"
         '
         'ToolStripMenuItem175
         '
-        Me.ToolStripMenuItem175.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem175.Name = "ToolStripMenuItem175"
         Me.ToolStripMenuItem175.Text = "Item 175"
         '
         'ToolStripMenuItem172
         '
-        Me.ToolStripMenuItem172.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem172.Name = "ToolStripMenuItem172"
         Me.ToolStripMenuItem172.Text = "Item 172"
         '
         'ToolStripMenuItem173
         '
-        Me.ToolStripMenuItem173.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem173.Name = "ToolStripMenuItem173"
         Me.ToolStripMenuItem173.Text = "Item 173"
         '
         'ToolStripMenuItem179
         '
-        Me.ToolStripMenuItem179.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem179.Name = "ToolStripMenuItem179"
         Me.ToolStripMenuItem179.Text = "Item 179"
         '
         'ToolStripMenuItem180
         '
-        Me.ToolStripMenuItem180.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem180.Name = "ToolStripMenuItem180"
         Me.ToolStripMenuItem180.Text = "Item 180"
         '
         'ToolStripMenuItem181
         '
-        Me.ToolStripMenuItem181.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem181.Name = "ToolStripMenuItem181"
         Me.ToolStripMenuItem181.Text = "Item 181"
         '
         'ToolStripMenuItem182
         '
-        Me.ToolStripMenuItem182.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem182.Name = "ToolStripMenuItem182"
         Me.ToolStripMenuItem182.Text = "Item 182"
         '
         'ToolStripMenuItem183
         '
-        Me.ToolStripMenuItem183.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem183.Name = "ToolStripMenuItem183"
         Me.ToolStripMenuItem183.Text = "Item 183"
         '
         'ToolStripMenuItem184
         '
-        Me.ToolStripMenuItem184.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem184.Name = "ToolStripMenuItem184"
         Me.ToolStripMenuItem184.Text = "Item 184"
         '
         'ToolStripMenuItem187
         '
-        Me.ToolStripMenuItem187.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem187.Name = "ToolStripMenuItem187"
         Me.ToolStripMenuItem187.Text = "Item 187"
         '
         'ToolStripMenuItem186
         '
-        Me.ToolStripMenuItem186.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem186.Name = "ToolStripMenuItem186"
         Me.ToolStripMenuItem186.Text = "Item 186"
         '
         'ToolStripMenuItem188
         '
-        Me.ToolStripMenuItem188.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem188.Name = "ToolStripMenuItem188"
         Me.ToolStripMenuItem188.Text = "Item 188"
         '
         'ToolStripMenuItem174
         '
-        Me.ToolStripMenuItem174.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem174.Name = "ToolStripMenuItem174"
         Me.ToolStripMenuItem174.Text = "Item 174"
         '
         'ToolStripMenuItem171
         '
-        Me.ToolStripMenuItem171.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem171.Name = "ToolStripMenuItem171"
         Me.ToolStripMenuItem171.Text = "Item 171"
         '
         'ToolStripMenuItem169
         '
-        Me.ToolStripMenuItem169.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem169.Name = "ToolStripMenuItem169"
         Me.ToolStripMenuItem169.Text = "Item 169"
         '
         'ToolStripMenuItem141
         '
-        Me.ToolStripMenuItem141.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem141.Name = "ToolStripMenuItem141"
         Me.ToolStripMenuItem141.Text = "Item 141"
         '
         'ToolStripMenuItem144
         '
-        Me.ToolStripMenuItem144.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem144.Name = "ToolStripMenuItem144"
         Me.ToolStripMenuItem144.Text = "Item 144"
         '
         'ToolStripMenuItem142
         '
-        Me.ToolStripMenuItem142.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem142.Name = "ToolStripMenuItem142"
         Me.ToolStripMenuItem142.Text = "Item 142"
         '
         'ToolStripMenuItem140
         '
-        Me.ToolStripMenuItem140.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem140.Name = "ToolStripMenuItem140"
         Me.ToolStripMenuItem140.Text = "Item 140"
         '
         'ToolStripMenuItem138
         '
-        Me.ToolStripMenuItem138.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem138.Name = "ToolStripMenuItem138"
         Me.ToolStripMenuItem138.Text = "Item 138"
         '
         'ToolStripMenuItem136
         '
-        Me.ToolStripMenuItem136.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem136.Name = "ToolStripMenuItem136"
         Me.ToolStripMenuItem136.Text = "Item 136"
         '
         'ToolStripMenuItem139
         '
-        Me.ToolStripMenuItem139.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem139.Name = "ToolStripMenuItem139"
         Me.ToolStripMenuItem139.Text = "Item 139"
         '
         'ToolStripMenuItem143
         '
-        Me.ToolStripMenuItem143.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem143.Name = "ToolStripMenuItem143"
         Me.ToolStripMenuItem143.Text = "Item 143"
         '
         'ToolStripMenuItem146
         '
-        Me.ToolStripMenuItem146.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem146.Name = "ToolStripMenuItem146"
         Me.ToolStripMenuItem146.Text = "Item 146"
         '
         'ToolStripMenuItem167
         '
-        Me.ToolStripMenuItem167.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem167.Name = "ToolStripMenuItem167"
         Me.ToolStripMenuItem167.Text = "Item 167"
         '
         'ToolStripMenuItem170
         '
-        Me.ToolStripMenuItem170.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem170.Name = "ToolStripMenuItem170"
         Me.ToolStripMenuItem170.Text = "Item 170"
         '
         'ToolStripMenuItem168
         '
-        Me.ToolStripMenuItem168.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem168.Name = "ToolStripMenuItem168"
         Me.ToolStripMenuItem168.Text = "Item 168"
         '
         'ToolStripMenuItem149
         '
-        Me.ToolStripMenuItem149.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem149.Name = "ToolStripMenuItem149"
         Me.ToolStripMenuItem149.Text = "Item 149"
         '
         'ToolStripMenuItem147
         '
-        Me.ToolStripMenuItem147.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem147.Name = "ToolStripMenuItem147"
         Me.ToolStripMenuItem147.Text = "Item 147"
         '
         'ToolStripMenuItem145
         '
-        Me.ToolStripMenuItem145.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem145.Name = "ToolStripMenuItem145"
         Me.ToolStripMenuItem145.Text = "Item 145"
         '
         'ToolStripMenuItem148
         '
-        Me.ToolStripMenuItem148.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem148.Name = "ToolStripMenuItem148"
         Me.ToolStripMenuItem148.Text = "Item 148"
         '
         'ToolStripMenuItem150
         '
-        Me.ToolStripMenuItem150.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem150.Name = "ToolStripMenuItem150"
         Me.ToolStripMenuItem150.Text = "Item 150"
         '
         'ToolStripMenuItem151
         '
-        Me.ToolStripMenuItem151.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem151.Name = "ToolStripMenuItem151"
         Me.ToolStripMenuItem151.Text = "Item 151"
         '
         'ToolStripMenuItem152
         '
-        Me.ToolStripMenuItem152.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem152.Name = "ToolStripMenuItem152"
         Me.ToolStripMenuItem152.Text = "Item 152"
         '
         'ToolStripMenuItem153
         '
-        Me.ToolStripMenuItem153.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem153.Name = "ToolStripMenuItem153"
         Me.ToolStripMenuItem153.Text = "Item 153"
         '
         'ToolStripMenuItem154
         '
-        Me.ToolStripMenuItem154.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem154.Name = "ToolStripMenuItem154"
         Me.ToolStripMenuItem154.Text = "Item 154"
         '
         'ToolStripMenuItem155
         '
-        Me.ToolStripMenuItem155.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem155.Name = "ToolStripMenuItem155"
         Me.ToolStripMenuItem155.Text = "Item 155"
         '
         'ToolStripMenuItem156
         '
-        Me.ToolStripMenuItem156.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem156.Name = "ToolStripMenuItem156"
         Me.ToolStripMenuItem156.Text = "Item 156"
         '
         'ToolStripMenuItem157
         '
-        Me.ToolStripMenuItem157.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem157.Name = "ToolStripMenuItem157"
         Me.ToolStripMenuItem157.Text = "Item 157"
         '
         'ToolStripMenuItem158
         '
-        Me.ToolStripMenuItem158.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem158.Name = "ToolStripMenuItem158"
         Me.ToolStripMenuItem158.Text = "Item 158"
         '
         'ToolStripMenuItem159
         '
-        Me.ToolStripMenuItem159.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem159.Name = "ToolStripMenuItem159"
         Me.ToolStripMenuItem159.Text = "Item 159"
         '
         'ToolStripMenuItem160
         '
-        Me.ToolStripMenuItem160.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem160.Name = "ToolStripMenuItem160"
         Me.ToolStripMenuItem160.Text = "Item 160"
         '
         'ToolStripMenuItem161
         '
-        Me.ToolStripMenuItem161.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem161.Name = "ToolStripMenuItem161"
         Me.ToolStripMenuItem161.Text = "Item 161"
         '
         'ToolStripMenuItem162
         '
-        Me.ToolStripMenuItem162.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem162.Name = "ToolStripMenuItem162"
         Me.ToolStripMenuItem162.Text = "Item 162"
         '
         'ToolStripMenuItem163
         '
-        Me.ToolStripMenuItem163.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem163.Name = "ToolStripMenuItem163"
         Me.ToolStripMenuItem163.Text = "Item 163"
         '
         'ToolStripMenuItem164
         '
-        Me.ToolStripMenuItem164.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem164.Name = "ToolStripMenuItem164"
         Me.ToolStripMenuItem164.Text = "Item 164"
         '
         'ToolStripMenuItem165
         '
-        Me.ToolStripMenuItem165.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem165.Name = "ToolStripMenuItem165"
         Me.ToolStripMenuItem165.Text = "Item 165"
         '
         'ToolStripMenuItem166
         '
-        Me.ToolStripMenuItem166.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem166.Name = "ToolStripMenuItem166"
         Me.ToolStripMenuItem166.Text = "Item 166"
         '
         'ToolStripMenuItem208
         '
-        Me.ToolStripMenuItem208.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem208.Name = "ToolStripMenuItem208"
         Me.ToolStripMenuItem208.Text = "Item 208"
         '
         'ToolStripMenuItem207
         '
-        Me.ToolStripMenuItem207.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem207.Name = "ToolStripMenuItem207"
         Me.ToolStripMenuItem207.Text = "Item 207"
         '
         'ToolStripMenuItem206
         '
-        Me.ToolStripMenuItem206.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem206.Name = "ToolStripMenuItem206"
         Me.ToolStripMenuItem206.Text = "Item 206"
         '
         'ToolStripMenuItem204
         '
-        Me.ToolStripMenuItem204.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem204.Name = "ToolStripMenuItem204"
         Me.ToolStripMenuItem204.Text = "Item 204"
         '
         'ToolStripMenuItem193
         '
-        Me.ToolStripMenuItem193.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem193.Name = "ToolStripMenuItem193"
         Me.ToolStripMenuItem193.Text = "Item 193"
         '
         'ToolStripMenuItem196
         '
-        Me.ToolStripMenuItem196.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem196.Name = "ToolStripMenuItem196"
         Me.ToolStripMenuItem196.Text = "Item 196"
         '
         'ToolStripMenuItem194
         '
-        Me.ToolStripMenuItem194.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem194.Name = "ToolStripMenuItem194"
         Me.ToolStripMenuItem194.Text = "Item 194"
         '
         'ToolStripMenuItem192
         '
-        Me.ToolStripMenuItem192.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem192.Name = "ToolStripMenuItem192"
         Me.ToolStripMenuItem192.Text = "Item 192"
         '
         'ToolStripMenuItem190
         '
-        Me.ToolStripMenuItem190.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem190.Name = "ToolStripMenuItem190"
         Me.ToolStripMenuItem190.Text = "Item 190"
         '
         'ToolStripMenuItem189
         '
-        Me.ToolStripMenuItem189.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem189.Name = "ToolStripMenuItem189"
         Me.ToolStripMenuItem189.Text = "Item 189"
         '
         'ToolStripMenuItem191
         '
-        Me.ToolStripMenuItem191.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem191.Name = "ToolStripMenuItem191"
         Me.ToolStripMenuItem191.Text = "Item 191"
         '
         'ToolStripMenuItem195
         '
-        Me.ToolStripMenuItem195.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem195.Name = "ToolStripMenuItem195"
         Me.ToolStripMenuItem195.Text = "Item 195"
         '
         'ToolStripMenuItem198
         '
-        Me.ToolStripMenuItem198.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem198.Name = "ToolStripMenuItem198"
         Me.ToolStripMenuItem198.Text = "Item 198"
         '
         'ToolStripMenuItem202
         '
-        Me.ToolStripMenuItem202.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem202.Name = "ToolStripMenuItem202"
         Me.ToolStripMenuItem202.Text = "Item 202"
         '
         'ToolStripMenuItem205
         '
-        Me.ToolStripMenuItem205.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem205.Name = "ToolStripMenuItem205"
         Me.ToolStripMenuItem205.Text = "Item 205"
         '
         'ToolStripMenuItem203
         '
-        Me.ToolStripMenuItem203.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem203.Name = "ToolStripMenuItem203"
         Me.ToolStripMenuItem203.Text = "Item 203"
         '
         'ToolStripMenuItem201
         '
-        Me.ToolStripMenuItem201.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem201.Name = "ToolStripMenuItem201"
         Me.ToolStripMenuItem201.Text = "Item 201"
         '
         'ToolStripMenuItem199
         '
-        Me.ToolStripMenuItem199.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem199.Name = "ToolStripMenuItem199"
         Me.ToolStripMenuItem199.Text = "Item 199"
         '
         'ToolStripMenuItem197
         '
-        Me.ToolStripMenuItem197.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem197.Name = "ToolStripMenuItem197"
         Me.ToolStripMenuItem197.Text = "Item 197"
         '
         'ToolStripMenuItem200
         '
-        Me.ToolStripMenuItem200.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem200.Name = "ToolStripMenuItem200"
         Me.ToolStripMenuItem200.Text = "Item 200"
         '
         'ToolStripMenuItem137
         '
-        Me.ToolStripMenuItem137.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem137.Name = "ToolStripMenuItem137"
         Me.ToolStripMenuItem137.Text = "Item 137"
         '
         'ToolStripMenuItem135
         '
-        Me.ToolStripMenuItem135.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem135.Name = "ToolStripMenuItem135"
         Me.ToolStripMenuItem135.Text = "Item 135"
         '
         'ToolStripMenuItem134
         '
-        Me.ToolStripMenuItem134.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem134.Name = "ToolStripMenuItem134"
         Me.ToolStripMenuItem134.Text = "Item 134"
         '
         'ToolStripMenuItem128
         '
-        Me.ToolStripMenuItem128.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem128.Name = "ToolStripMenuItem128"
         Me.ToolStripMenuItem128.Text = "Item 128"
         '
         'ToolStripMenuItem130
         '
-        Me.ToolStripMenuItem130.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem130.Name = "ToolStripMenuItem130"
         Me.ToolStripMenuItem130.Text = "Item 130"
         '
         'ToolStripMenuItem129
         '
-        Me.ToolStripMenuItem129.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem129.Name = "ToolStripMenuItem129"
         Me.ToolStripMenuItem129.Text = "Item 129"
         '
         'ToolStripMenuItem127
         '
-        Me.ToolStripMenuItem127.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem127.Name = "ToolStripMenuItem127"
         Me.ToolStripMenuItem127.Text = "Item 127"
         '
         'ToolStripMenuItem119
         '
-        Me.ToolStripMenuItem119.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem119.Name = "ToolStripMenuItem119"
         Me.ToolStripMenuItem119.Text = "Item 119"
         '
         'ToolStripMenuItem117
         '
-        Me.ToolStripMenuItem117.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem117.Name = "ToolStripMenuItem117"
         Me.ToolStripMenuItem117.Text = "Item 117"
         '
         'ToolStripMenuItem120
         '
-        Me.ToolStripMenuItem120.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem120.Name = "ToolStripMenuItem120"
         Me.ToolStripMenuItem120.Text = "Item 120"
         '
         'ToolStripMenuItem121
         '
-        Me.ToolStripMenuItem121.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem121.Name = "ToolStripMenuItem121"
         Me.ToolStripMenuItem121.Text = "Item 121"
         '
         'ToolStripMenuItem122
         '
-        Me.ToolStripMenuItem122.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem122.Name = "ToolStripMenuItem122"
         Me.ToolStripMenuItem122.Text = "Item 122"
         '
         'ToolStripMenuItem123
         '
-        Me.ToolStripMenuItem123.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem123.Name = "ToolStripMenuItem123"
         Me.ToolStripMenuItem123.Text = "Item 123"
         '
         'ToolStripMenuItem124
         '
-        Me.ToolStripMenuItem124.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem124.Name = "ToolStripMenuItem124"
         Me.ToolStripMenuItem124.Text = "Item 124"
         '
         'ToolStripMenuItem125
         '
-        Me.ToolStripMenuItem125.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem125.Name = "ToolStripMenuItem125"
         Me.ToolStripMenuItem125.Text = "Item 125"
         '
         'ToolStripMenuItem126
         '
-        Me.ToolStripMenuItem126.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem126.Name = "ToolStripMenuItem126"
         Me.ToolStripMenuItem126.Text = "Item 126"
         '
         'ToolStripMenuItem132
         '
-        Me.ToolStripMenuItem132.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem132.Name = "ToolStripMenuItem132"
         Me.ToolStripMenuItem132.Text = "Item 132"
         '
         'ToolStripMenuItem131
         '
-        Me.ToolStripMenuItem131.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem131.Name = "ToolStripMenuItem131"
         Me.ToolStripMenuItem131.Text = "Item 131"
         '
         'ToolStripMenuItem133
         '
-        Me.ToolStripMenuItem133.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem133.Name = "ToolStripMenuItem133"
         Me.ToolStripMenuItem133.Text = "Item 133"
         '
         'ToolStripMenuItem118
         '
-        Me.ToolStripMenuItem118.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem118.Name = "ToolStripMenuItem118"
         Me.ToolStripMenuItem118.Text = "Item 118"
         '
         'ToolStripMenuItem116
         '
-        Me.ToolStripMenuItem116.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem116.Name = "ToolStripMenuItem116"
         Me.ToolStripMenuItem116.Text = "Item 116"
         '
         'ToolStripMenuItem114
         '
-        Me.ToolStripMenuItem114.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem114.Name = "ToolStripMenuItem114"
         Me.ToolStripMenuItem114.Text = "Item 114"
         '
         'ToolStripMenuItem15
         '
-        Me.ToolStripMenuItem15.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
         Me.ToolStripMenuItem15.Text = "Item 15"
         '
         'ToolStripMenuItem19
         '
-        Me.ToolStripMenuItem19.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem19.Name = "ToolStripMenuItem19"
         Me.ToolStripMenuItem19.Text = "Item 19"
         '
         'ToolStripMenuItem16
         '
-        Me.ToolStripMenuItem16.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem16.Name = "ToolStripMenuItem16"
         Me.ToolStripMenuItem16.Text = "Item 16"
         '
         'ToolStripMenuItem14
         '
-        Me.ToolStripMenuItem14.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem14.Name = "ToolStripMenuItem14"
         Me.ToolStripMenuItem14.Text = "Item 14"
         '
         'ToolStripMenuItem12
         '
-        Me.ToolStripMenuItem12.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
         Me.ToolStripMenuItem12.Text = "Item 12"
         '
         'ToolStripMenuItem3
         '
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Text = "Item 3"
         '
         'ToolStripMenuItem13
         '
-        Me.ToolStripMenuItem13.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
         Me.ToolStripMenuItem13.Text = "Item 13"
         '
@@ -8491,6 +7857,7 @@ Partial Class Form2
         'ComboBoxLOG
         '
         Me.ComboBoxLOG.FormattingEnabled = True
+        Me.ComboBoxLOG.Items.AddRange(New Object() {"Parameters", "States", "Faults"})
         Me.ComboBoxLOG.Location = New System.Drawing.Point(60, 10)
         Me.ComboBoxLOG.Name = "ComboBoxLOG"
         Me.ComboBoxLOG.Size = New System.Drawing.Size(150, 21)
@@ -8501,7 +7868,7 @@ Partial Class Form2
         Me.Button4.Location = New System.Drawing.Point(380, 9)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(75, 23)
-        Me.Button4.Text = "Open"
+        Me.Button4.Text = "Save"
         '
         'Button3
         '
@@ -9562,286 +8929,238 @@ Partial Class Form2
         '
         'EngineECULucasDieselToolStripMenuItem3
         '
-        Me.EngineECULucasDieselToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.EngineECULucasDieselToolStripMenuItem3.Name = "EngineECULucasDieselToolStripMenuItem3"
         Me.EngineECULucasDieselToolStripMenuItem3.Text = "Engine ECU Lucas Diesel"
         '
         'InstrumentPanelToolStripMenuItem1
         '
-        Me.InstrumentPanelToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.InstrumentPanelToolStripMenuItem1.Name = "InstrumentPanelToolStripMenuItem1"
         Me.InstrumentPanelToolStripMenuItem1.Text = "Instrument Panel"
         '
         'EngineECUBoschDieselToolStripMenuItem1
         '
-        Me.EngineECUBoschDieselToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschDieselToolStripMenuItem1.Name = "EngineECUBoschDieselToolStripMenuItem1"
         Me.EngineECUBoschDieselToolStripMenuItem1.Text = "Engine ECU Bosch Diesel"
         '
         'EngineECUBoschDieselToolStripMenuItem2
         '
-        Me.EngineECUBoschDieselToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschDieselToolStripMenuItem2.Name = "EngineECUBoschDieselToolStripMenuItem2"
         Me.EngineECUBoschDieselToolStripMenuItem2.Text = "Engine ECU Bosch Diesel"
         '
         'MasterToolStripMenuItem
         '
         Me.MasterToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ABSTevesToolStripMenuItem4, Me.ABSTevesToolStripMenuItem5, Me.EngineECUBoschDieselToolStripMenuItem3, Me.SeatsToolStripMenuItem5, Me.ABSBosch4x4ToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem3, Me.InfraredKeyToolStripMenuItem1, Me.InfraredKeyToolStripMenuItem5, Me.InfraredKeyToolStripMenuItem7, Me.ABSBendixToolStripMenuItem1, Me.ABSBendixToolStripMenuItem, Me.ABSBendixToolStripMenuItem2, Me.AutomatedClutchToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem3, Me.AirconToolStripMenuItem5, Me.SteeringToolStripMenuItem3, Me.TalkingModuleToolStripMenuItem1, Me.RadioTelephoneToolStripMenuItem2, Me.EngineECUBiturboToolStripMenuItem, Me.EngineECUToolStripMenuItem2, Me.ToolStripMenuItem17, Me.EngineECUBoschMotronicToolStripMenuItem1, Me.HeadlightToolStripMenuItem1, Me.EngineECUFenix5ToolStripMenuItem, Me.EngineECUBoschToolStripMenuItem2, Me.AirconditioningToolStripMenuItem1, Me.ABSTevesToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem4, Me.EngineECULucasDieselToolStripMenuItem5, Me.UbicToolStripMenuItem, Me.AirbagToolStripMenuItem4, Me.ABSToolStripMenuItem3, Me.ImmobiliserToolStripMenuItem4, Me.SpeedControllerToolStripMenuItem5, Me.CabrioControlToolStripMenuItem, Me.AirconToolStripMenuItem9, Me.EngineECUSiemensToolStripMenuItem1, Me.SeatsToolStripMenuItem3, Me.AirconToolStripMenuItem4, Me.SuspensionToolStripMenuItem1, Me.SteeringToolStripMenuItem2, Me.EngineECUToolStripMenuItem1, Me.ABSTevesToolStripMenuItem1, Me.InstrumentPanelToolStripMenuItem2, Me.EngineECUSagemDieselToolStripMenuItem, Me.InfraredKeyToolStripMenuItem, Me.EngineECULucasDieselToolStripMenuItem2, Me.EngineECUBoschMotronicToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem4, Me.EngineECUACDelcoToolStripMenuItem1, Me.EngineECUMagnetiMarelliToolStripMenuItem2, Me.BVAMToolStripMenuItem2, Me.EngineECUSagemSafirToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem5, Me.InfraredKeyToolStripMenuItem6, Me.ElectricVehicleToolStripMenuItem, Me.ElectricVehicleToolStripMenuItem1, Me.EngineECULucasDieselToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem8, Me.ImmobiliserToolStripMenuItem3, Me.UCHToolStripMenuItem2, Me.GearboxToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem9, Me.InstrumentPanelToolStripMenuItem3, Me.EngineECUDieselToolStripMenuItem2, Me.TransponderIRToolStripMenuItem, Me.TransponderRFToolStripMenuItem, Me.GearboxToolStripMenuItem2, Me.GearboxToolStripMenuItem3, Me.SpeedControlToolStripMenuItem2, Me.SpeedControlToolStripMenuItem3, Me.ABSToolStripMenuItem1, Me.ABSToolStripMenuItem2, Me.SpeedControlToolStripMenuItem1, Me.SpeedControlToolStripMenuItem4})
-        Me.MasterToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.MasterToolStripMenuItem.Name = "MasterToolStripMenuItem"
         Me.MasterToolStripMenuItem.Text = "Master"
         '
         'ABSTevesToolStripMenuItem4
         '
-        Me.ABSTevesToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.ABSTevesToolStripMenuItem4.Name = "ABSTevesToolStripMenuItem4"
         Me.ABSTevesToolStripMenuItem4.Text = "ABS Teves"
         '
         'ABSTevesToolStripMenuItem5
         '
-        Me.ABSTevesToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.ABSTevesToolStripMenuItem5.Name = "ABSTevesToolStripMenuItem5"
         Me.ABSTevesToolStripMenuItem5.Text = "ABS Teves"
         '
         'EngineECUBoschDieselToolStripMenuItem3
         '
-        Me.EngineECUBoschDieselToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschDieselToolStripMenuItem3.Name = "EngineECUBoschDieselToolStripMenuItem3"
         Me.EngineECUBoschDieselToolStripMenuItem3.Text = "Engine ECU Bosch Diesel"
         '
         'SeatsToolStripMenuItem5
         '
-        Me.SeatsToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.SeatsToolStripMenuItem5.Name = "SeatsToolStripMenuItem5"
         Me.SeatsToolStripMenuItem5.Text = "Seats"
         '
         'ABSBosch4x4ToolStripMenuItem2
         '
-        Me.ABSBosch4x4ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ABSBosch4x4ToolStripMenuItem2.Name = "ABSBosch4x4ToolStripMenuItem2"
         Me.ABSBosch4x4ToolStripMenuItem2.Text = "ABS Bosch 4x 4"
         '
         'InfraredKeyToolStripMenuItem2
         '
-        Me.InfraredKeyToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem2.Name = "InfraredKeyToolStripMenuItem2"
         Me.InfraredKeyToolStripMenuItem2.Text = "Infrared Key"
         '
         'InfraredKeyToolStripMenuItem3
         '
-        Me.InfraredKeyToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem3.Name = "InfraredKeyToolStripMenuItem3"
         Me.InfraredKeyToolStripMenuItem3.Text = "Infrared Key"
         '
         'InfraredKeyToolStripMenuItem1
         '
-        Me.InfraredKeyToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem1.Name = "InfraredKeyToolStripMenuItem1"
         Me.InfraredKeyToolStripMenuItem1.Text = "Infrared Key"
         '
         'InfraredKeyToolStripMenuItem5
         '
-        Me.InfraredKeyToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem5.Name = "InfraredKeyToolStripMenuItem5"
         Me.InfraredKeyToolStripMenuItem5.Text = "Infrared Key"
         '
         'InfraredKeyToolStripMenuItem7
         '
-        Me.InfraredKeyToolStripMenuItem7.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem7.Name = "InfraredKeyToolStripMenuItem7"
         Me.InfraredKeyToolStripMenuItem7.Text = "Infrared Key"
         '
         'ABSBendixToolStripMenuItem1
         '
-        Me.ABSBendixToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.ABSBendixToolStripMenuItem1.Name = "ABSBendixToolStripMenuItem1"
         Me.ABSBendixToolStripMenuItem1.Text = "ABS Bendix"
         '
         'ABSBendixToolStripMenuItem
         '
-        Me.ABSBendixToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ABSBendixToolStripMenuItem.Name = "ABSBendixToolStripMenuItem"
         Me.ABSBendixToolStripMenuItem.Text = "ABS Bendix"
         '
         'ABSBendixToolStripMenuItem2
         '
-        Me.ABSBendixToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ABSBendixToolStripMenuItem2.Name = "ABSBendixToolStripMenuItem2"
         Me.ABSBendixToolStripMenuItem2.Text = "ABS Bendix"
         '
         'AutomatedClutchToolStripMenuItem1
         '
-        Me.AutomatedClutchToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.AutomatedClutchToolStripMenuItem1.Name = "AutomatedClutchToolStripMenuItem1"
         Me.AutomatedClutchToolStripMenuItem1.Text = "Automated Clutch"
         '
         'Language
         '
         Me.Language.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FrToolStripMenuItem, Me.GbToolStripMenuItem, Me.GermanToolStripMenuItem, Me.ItalianToolStripMenuItem, Me.SpanishToolStripMenuItem})
-        Me.Language.Size = New System.Drawing.Size(180, 22)
         Me.Language.Name = "Language"
         Me.Language.Text = "Language"
         '
         'FrToolStripMenuItem
         '
-        Me.FrToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.FrToolStripMenuItem.Name = "FrToolStripMenuItem"
         Me.FrToolStripMenuItem.Text = "Fr"
         '
         'GbToolStripMenuItem
         '
-        Me.GbToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.GbToolStripMenuItem.Name = "GbToolStripMenuItem"
         Me.GbToolStripMenuItem.Text = "Gb"
         '
         'GermanToolStripMenuItem
         '
-        Me.GermanToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.GermanToolStripMenuItem.Name = "GermanToolStripMenuItem"
         Me.GermanToolStripMenuItem.Text = "German"
         '
         'ItalianToolStripMenuItem
         '
-        Me.ItalianToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.ItalianToolStripMenuItem.Name = "ItalianToolStripMenuItem"
         Me.ItalianToolStripMenuItem.Text = "Italian"
         '
         'SpanishToolStripMenuItem
         '
-        Me.SpanishToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SpanishToolStripMenuItem.Name = "SpanishToolStripMenuItem"
         Me.SpanishToolStripMenuItem.Text = "Spanish"
         '
         'EngineECUFenixToolStripMenuItem3
         '
-        Me.EngineECUFenixToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenixToolStripMenuItem3.Name = "EngineECUFenixToolStripMenuItem3"
         Me.EngineECUFenixToolStripMenuItem3.Text = "Engine ECU Fenix"
         '
         'AirconToolStripMenuItem5
         '
-        Me.AirconToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.AirconToolStripMenuItem5.Name = "AirconToolStripMenuItem5"
         Me.AirconToolStripMenuItem5.Text = "Aircon"
         '
         'SteeringToolStripMenuItem3
         '
-        Me.SteeringToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.SteeringToolStripMenuItem3.Name = "SteeringToolStripMenuItem3"
         Me.SteeringToolStripMenuItem3.Text = "Steering"
         '
         'TalkingModuleToolStripMenuItem1
         '
-        Me.TalkingModuleToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.TalkingModuleToolStripMenuItem1.Name = "TalkingModuleToolStripMenuItem1"
         Me.TalkingModuleToolStripMenuItem1.Text = "Talking Module"
         '
         'RadioTelephoneToolStripMenuItem2
         '
-        Me.RadioTelephoneToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.RadioTelephoneToolStripMenuItem2.Name = "RadioTelephoneToolStripMenuItem2"
         Me.RadioTelephoneToolStripMenuItem2.Text = "Radio Telephone"
         '
         'EngineECUBiturboToolStripMenuItem
         '
-        Me.EngineECUBiturboToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBiturboToolStripMenuItem.Name = "EngineECUBiturboToolStripMenuItem"
         Me.EngineECUBiturboToolStripMenuItem.Text = "Engine ECU Biturbo"
         '
         'EngineECUToolStripMenuItem2
         '
-        Me.EngineECUToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUToolStripMenuItem2.Name = "EngineECUToolStripMenuItem2"
         Me.EngineECUToolStripMenuItem2.Text = "Engine ECU"
         '
         'ToolStripMenuItem17
         '
-        Me.ToolStripMenuItem17.Size = New System.Drawing.Size(180, 22)
         Me.ToolStripMenuItem17.Name = "ToolStripMenuItem17"
         Me.ToolStripMenuItem17.Text = "Fiche 39"
         '
         'EngineECUBoschMotronicToolStripMenuItem1
         '
-        Me.EngineECUBoschMotronicToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschMotronicToolStripMenuItem1.Name = "EngineECUBoschMotronicToolStripMenuItem1"
         Me.EngineECUBoschMotronicToolStripMenuItem1.Text = "Engine ECU Bosch Motronic"
         '
         'HeadlightToolStripMenuItem1
         '
-        Me.HeadlightToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.HeadlightToolStripMenuItem1.Name = "HeadlightToolStripMenuItem1"
         Me.HeadlightToolStripMenuItem1.Text = "Headlight"
         '
         'EngineECUFenix5ToolStripMenuItem
         '
-        Me.EngineECUFenix5ToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUFenix5ToolStripMenuItem.Name = "EngineECUFenix5ToolStripMenuItem"
         Me.EngineECUFenix5ToolStripMenuItem.Text = "Engine ECU Fenix 5"
         '
         'EngineECUBoschToolStripMenuItem2
         '
-        Me.EngineECUBoschToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.EngineECUBoschToolStripMenuItem2.Name = "EngineECUBoschToolStripMenuItem2"
         Me.EngineECUBoschToolStripMenuItem2.Text = "Engine ECU Bosch"
         '
         'AirconditioningToolStripMenuItem1
         '
-        Me.AirconditioningToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.AirconditioningToolStripMenuItem1.Name = "AirconditioningToolStripMenuItem1"
         Me.AirconditioningToolStripMenuItem1.Text = "Airconditioning"
         '
         'ABSTevesToolStripMenuItem2
         '
-        Me.ABSTevesToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
         Me.ABSTevesToolStripMenuItem2.Name = "ABSTevesToolStripMenuItem2"
         Me.ABSTevesToolStripMenuItem2.Text = "ABS Teves"
         '
         'InfraredKeyToolStripMenuItem4
         '
-        Me.InfraredKeyToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.InfraredKeyToolStripMenuItem4.Name = "InfraredKeyToolStripMenuItem4"
         Me.InfraredKeyToolStripMenuItem4.Text = "Infrared Key"
         '
         'EngineECULucasDieselToolStripMenuItem5
         '
-        Me.EngineECULucasDieselToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.EngineECULucasDieselToolStripMenuItem5.Name = "EngineECULucasDieselToolStripMenuItem5"
         Me.EngineECULucasDieselToolStripMenuItem5.Text = "Engine ECU Lucas Diesel"
         '
         'UbicToolStripMenuItem
         '
-        Me.UbicToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.UbicToolStripMenuItem.Name = "UbicToolStripMenuItem"
         Me.UbicToolStripMenuItem.Text = "Ubic"
         '
         'AirbagToolStripMenuItem4
         '
-        Me.AirbagToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.AirbagToolStripMenuItem4.Name = "AirbagToolStripMenuItem4"
         Me.AirbagToolStripMenuItem4.Text = "Airbag"
         '
         'ABSToolStripMenuItem3
         '
-        Me.ABSToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
         Me.ABSToolStripMenuItem3.Name = "ABSToolStripMenuItem3"
         Me.ABSToolStripMenuItem3.Text = "ABS"
         '
         'ImmobiliserToolStripMenuItem4
         '
-        Me.ImmobiliserToolStripMenuItem4.Size = New System.Drawing.Size(180, 22)
         Me.ImmobiliserToolStripMenuItem4.Name = "ImmobiliserToolStripMenuItem4"
         Me.ImmobiliserToolStripMenuItem4.Text = "Immobiliser"
         '
         'SpeedControllerToolStripMenuItem5
         '
-        Me.SpeedControllerToolStripMenuItem5.Size = New System.Drawing.Size(180, 22)
         Me.SpeedControllerToolStripMenuItem5.Name = "SpeedControllerToolStripMenuItem5"
         Me.SpeedControllerToolStripMenuItem5.Text = "Speed Controller"
         '
         'Form2
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1180, 740)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Controls.Add(Me.MenuStrip1)

@@ -196,7 +196,7 @@ Partial Public Class Form2
         MaskedTextBox1.Text = key_c
     End Sub
 
-    Private Sub Button_fence_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_fence_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_fence.Click
         Console.Beep(800, 200)
 
         key = "#"
@@ -204,23 +204,23 @@ Partial Public Class Form2
         fence = ""
         MaskedTextBox1.Text = key_c
     End Sub
-    Private Sub Button_V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_V.Click
         Console.Beep(800, 200)
         key = "V"
     End Sub
-    Private Sub Button_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_C.Click
         Console.Beep(800, 200)
         key = "C"
     End Sub
 
-    Private Sub Button_G_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_G_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_G.Click
         Console.Beep(800, 200)
         key = "G"
-        key_c = key_c + key
+        key_c = key
         fence = ""
         MaskedTextBox1.Text = key_c
     End Sub
-    Private Sub Button_D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_D.Click
         Console.Beep(800, 200)
         key = "D"
     End Sub
