@@ -1419,7 +1419,7 @@ Partial Class Form2
         'AboutXR25PCToolStripMenuItem
         '
         Me.AboutXR25PCToolStripMenuItem.Name = "AboutXR25PCToolStripMenuItem"
-        Me.AboutXR25PCToolStripMenuItem.Text = "About XR25PC"
+        Me.AboutXR25PCToolStripMenuItem.Text = "About XR25 PC"
         '
         'OpenProjectToolStripMenuItem
         '
@@ -1539,7 +1539,7 @@ Partial Class Form2
         'XR25ManualToolStripMenuItem
         '
         Me.XR25ManualToolStripMenuItem.Name = "XR25ManualToolStripMenuItem"
-        Me.XR25ManualToolStripMenuItem.Text = "XR25Manual"
+        Me.XR25ManualToolStripMenuItem.Text = "XR25 Manual"
         '
         'InterfaceToolStripMenuItem
         '
@@ -1613,7 +1613,7 @@ Partial Class Form2
         'XR25PCManualToolStripMenuItem
         '
         Me.XR25PCManualToolStripMenuItem.Name = "XR25PCManualToolStripMenuItem"
-        Me.XR25PCManualToolStripMenuItem.Text = "XR25PC Manual"
+        Me.XR25PCManualToolStripMenuItem.Text = "XR25 PC Manual"
         '
         'VersionsToolStripMenuItem
         '
@@ -1928,7 +1928,7 @@ Partial Class Form2
         'Laguna1SafraneToolStripMenuItem
         '
         Me.Laguna1SafraneToolStripMenuItem.Name = "Laguna1SafraneToolStripMenuItem"
-        Me.Laguna1SafraneToolStripMenuItem.Text = "Laguna 1Safrane"
+        Me.Laguna1SafraneToolStripMenuItem.Text = "Laguna 1 Safrane"
         '
         'Megane1ToolStripMenuItem
         '
@@ -2061,7 +2061,7 @@ Partial Class Form2
         'Megane127Fenix5ToolStripMenuItem
         '
         Me.Megane127Fenix5ToolStripMenuItem.Name = "Megane127Fenix5ToolStripMenuItem"
-        Me.Megane127Fenix5ToolStripMenuItem.Text = "Megane 127Fenix 5"
+        Me.Megane127Fenix5ToolStripMenuItem.Text = "Megane 127 Fenix 5"
         '
         'IntrumentPanelToolStripMenuItem
         '
@@ -2077,7 +2077,7 @@ Partial Class Form2
         'Laguna1X5632ToolStripMenuItem
         '
         Me.Laguna1X5632ToolStripMenuItem.Name = "Laguna1X5632ToolStripMenuItem"
-        Me.Laguna1X5632ToolStripMenuItem.Text = "Laguna 1X5632"
+        Me.Laguna1X5632ToolStripMenuItem.Text = "Laguna 1 X5632"
         '
         'Laguna1ToolStripMenuItem1
         '
@@ -2092,7 +2092,7 @@ Partial Class Form2
         'Master36BoschToolStripMenuItem
         '
         Me.Master36BoschToolStripMenuItem.Name = "Master36BoschToolStripMenuItem"
-        Me.Master36BoschToolStripMenuItem.Text = "Master 36Bosch"
+        Me.Master36BoschToolStripMenuItem.Text = "Master 36 Bosch"
         '
         'SteeringToolStripMenuItem
         '
@@ -2123,12 +2123,12 @@ Partial Class Form2
         'Renault25X298VDOToolStripMenuItem
         '
         Me.Renault25X298VDOToolStripMenuItem.Name = "Renault25X298VDOToolStripMenuItem"
-        Me.Renault25X298VDOToolStripMenuItem.Text = "Renault 25X298VDO"
+        Me.Renault25X298VDOToolStripMenuItem.Text = "Renault 25 X298 VDO"
         '
         'Renault25X299ToolStripMenuItem
         '
         Me.Renault25X299ToolStripMenuItem.Name = "Renault25X299ToolStripMenuItem"
-        Me.Renault25X299ToolStripMenuItem.Text = "Renault 25X299"
+        Me.Renault25X299ToolStripMenuItem.Text = "Renault 25 X299"
         '
         'Laguna1ToolStripMenuItem2
         '
@@ -2138,42 +2138,42 @@ Partial Class Form2
         'Renault53FenixToolStripMenuItem
         '
         Me.Renault53FenixToolStripMenuItem.Name = "Renault53FenixToolStripMenuItem"
-        Me.Renault53FenixToolStripMenuItem.Text = "Renault 53Fenix"
+        Me.Renault53FenixToolStripMenuItem.Text = "Renault 53 Fenix"
         '
         'Renault93FenixToolStripMenuItem
         '
         Me.Renault93FenixToolStripMenuItem.Name = "Renault93FenixToolStripMenuItem"
-        Me.Renault93FenixToolStripMenuItem.Text = "Renault 93Fenix"
+        Me.Renault93FenixToolStripMenuItem.Text = "Renault 93 Fenix"
         '
         'Renault113FenixToolStripMenuItem
         '
         Me.Renault113FenixToolStripMenuItem.Name = "Renault113FenixToolStripMenuItem"
-        Me.Renault113FenixToolStripMenuItem.Text = "Renault 113Fenix"
+        Me.Renault113FenixToolStripMenuItem.Text = "Renault 113 Fenix"
         '
         'Renault193FenixToolStripMenuItem
         '
         Me.Renault193FenixToolStripMenuItem.Name = "Renault193FenixToolStripMenuItem"
-        Me.Renault193FenixToolStripMenuItem.Text = "Renault 193Fenix"
+        Me.Renault193FenixToolStripMenuItem.Text = "Renault 193 Fenix"
         '
         'Renault213FenixToolStripMenuItem
         '
         Me.Renault213FenixToolStripMenuItem.Name = "Renault213FenixToolStripMenuItem"
-        Me.Renault213FenixToolStripMenuItem.Text = "Renault 213Fenix"
+        Me.Renault213FenixToolStripMenuItem.Text = "Renault 213 Fenix"
         '
         'Renault253FenixToolStripMenuItem
         '
         Me.Renault253FenixToolStripMenuItem.Name = "Renault253FenixToolStripMenuItem"
-        Me.Renault253FenixToolStripMenuItem.Text = "Renault 253Fenix"
+        Me.Renault253FenixToolStripMenuItem.Text = "Renault 253 Fenix"
         '
         'Espace13FenixToolStripMenuItem
         '
         Me.Espace13FenixToolStripMenuItem.Name = "Espace13FenixToolStripMenuItem"
-        Me.Espace13FenixToolStripMenuItem.Text = "Espace 13Fenix"
+        Me.Espace13FenixToolStripMenuItem.Text = "Espace 13 Fenix"
         '
         'Espace23FenixToolStripMenuItem
         '
         Me.Espace23FenixToolStripMenuItem.Name = "Espace23FenixToolStripMenuItem"
-        Me.Espace23FenixToolStripMenuItem.Text = "Espace 23Fenix"
+        Me.Espace23FenixToolStripMenuItem.Text = "Espace 23 Fenix"
         '
         'M24ToolStripMenuItem
         '
@@ -2183,7 +2183,7 @@ Partial Class Form2
         'Laguna1X5619ToolStripMenuItem
         '
         Me.Laguna1X5619ToolStripMenuItem.Name = "Laguna1X5619ToolStripMenuItem"
-        Me.Laguna1X5619ToolStripMenuItem.Text = "Laguna 1X5619"
+        Me.Laguna1X5619ToolStripMenuItem.Text = "Laguna 1 X5619"
         '
         'ClioToolStripMenuItem
         '
@@ -2193,7 +2193,7 @@ Partial Class Form2
         'Express3FenixToolStripMenuItem
         '
         Me.Express3FenixToolStripMenuItem.Name = "Express3FenixToolStripMenuItem"
-        Me.Express3FenixToolStripMenuItem.Text = "Express 3Fenix"
+        Me.Express3FenixToolStripMenuItem.Text = "Express 3 Fenix"
         '
         'Renault219ToolStripMenuItem
         '
@@ -2229,7 +2229,7 @@ Partial Class Form2
         'Laguna111BoscToolStripMenuItem
         '
         Me.Laguna111BoscToolStripMenuItem.Name = "Laguna111BoscToolStripMenuItem"
-        Me.Laguna111BoscToolStripMenuItem.Text = "Laguna 111Bosc"
+        Me.Laguna111BoscToolStripMenuItem.Text = "Laguna 111 Bosc"
         '
         'Safrane18ToolStripMenuItem
         '
@@ -2301,7 +2301,7 @@ Partial Class Form2
         'Laguna13FenixToolStripMenuItem
         '
         Me.Laguna13FenixToolStripMenuItem.Name = "Laguna13FenixToolStripMenuItem"
-        Me.Laguna13FenixToolStripMenuItem.Text = "Laguna 13Fenix"
+        Me.Laguna13FenixToolStripMenuItem.Text = "Laguna 13 Fenix"
         '
         'EVEToolStripMenuItem
         '
@@ -2333,7 +2333,7 @@ Partial Class Form2
         'Megane148AutolivToolStripMenuItem
         '
         Me.Megane148AutolivToolStripMenuItem.Name = "Megane148AutolivToolStripMenuItem"
-        Me.Megane148AutolivToolStripMenuItem.Text = "Megane 148Autoliv"
+        Me.Megane148AutolivToolStripMenuItem.Text = "Megane 148 Autoliv"
         '
         'ToolStripMenuItem5
         '
@@ -2396,7 +2396,7 @@ Partial Class Form2
         'A1OxygenSensorToolStripMenuItem
         '
         Me.A1OxygenSensorToolStripMenuItem.Name = "A1OxygenSensorToolStripMenuItem"
-        Me.A1OxygenSensorToolStripMenuItem.Text = "A1Oxygen Sensor"
+        Me.A1OxygenSensorToolStripMenuItem.Text = "A1 Oxygen Sensor"
         '
         'BVAMBMJToolStripMenuItem
         '
@@ -2448,17 +2448,17 @@ Partial Class Form2
         'ABSBosch4x2ToolStripMenuItem
         '
         Me.ABSBosch4x2ToolStripMenuItem.Name = "ABSBosch4x2ToolStripMenuItem"
-        Me.ABSBosch4x2ToolStripMenuItem.Text = "ABS Bosch 4x 2"
+        Me.ABSBosch4x2ToolStripMenuItem.Text = "ABS Bosch 4x2"
         '
         'ABSBosch4x4ToolStripMenuItem
         '
         Me.ABSBosch4x4ToolStripMenuItem.Name = "ABSBosch4x4ToolStripMenuItem"
-        Me.ABSBosch4x4ToolStripMenuItem.Text = "ABS Bosch 4x 4"
+        Me.ABSBosch4x4ToolStripMenuItem.Text = "ABS Bosch 4x4"
         '
         'EngineECU4inj50OctetToolStripMenuItem
         '
         Me.EngineECU4inj50OctetToolStripMenuItem.Name = "EngineECU4inj50OctetToolStripMenuItem"
-        Me.EngineECU4inj50OctetToolStripMenuItem.Text = "Engine ECU4inj 50Octet"
+        Me.EngineECU4inj50OctetToolStripMenuItem.Text = "Engine ECU 4inj 50 Octet"
         '
         'BVAA41ToolStripMenuItem
         '
@@ -2498,7 +2498,7 @@ Partial Class Form2
         'EngineECUACDelcoToolStripMenuItem
         '
         Me.EngineECUACDelcoToolStripMenuItem.Name = "EngineECUACDelcoToolStripMenuItem"
-        Me.EngineECUACDelcoToolStripMenuItem.Text = "Engine ECUAC Delco"
+        Me.EngineECUACDelcoToolStripMenuItem.Text = "Engine ECU AC Delco"
         '
         'BVAMToolStripMenuItem
         '
@@ -2563,7 +2563,7 @@ Partial Class Form2
         'EngineECUBoschDieselMasterS9UToolStripMenuItem
         '
         Me.EngineECUBoschDieselMasterS9UToolStripMenuItem.Name = "EngineECUBoschDieselMasterS9UToolStripMenuItem"
-        Me.EngineECUBoschDieselMasterS9UToolStripMenuItem.Text = "Engine ECU Bosch Diesel Master S9U"
+        Me.EngineECUBoschDieselMasterS9UToolStripMenuItem.Text = "Engine ECU Bosch Diesel Master S9 U"
         '
         'SteeringControlToolStripMenuItem1
         '
@@ -2746,42 +2746,49 @@ Partial Class Form2
         '
         'R5ToolStripMenuItem
         '
+        Me.R5ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SpeedControllerToolStripMenuItem3, Me.SpeedControllerToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem3})
         Me.R5ToolStripMenuItem.Name = "R5ToolStripMenuItem"
         Me.R5ToolStripMenuItem.Text = "R5"
         '
         'R19ToolStripMenuItem
         '
+        Me.R19ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShockAbsorberToolStripMenuItem, Me.SteeringToolStripMenuItem1, Me.ABS4x2BoschToolStripMenuItem, Me.ABS4x4BoschToolStripMenuItem})
         Me.R19ToolStripMenuItem.Name = "R19ToolStripMenuItem"
         Me.R19ToolStripMenuItem.Text = "R19"
         '
         'R21ToolStripMenuItem3
         '
+        Me.R21ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AirconToolStripMenuItem7, Me.ABSBosch4x3ToolStripMenuItem, Me.ABSBosch4x4ToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem8, Me.ImmobiliserToolStripMenuItem3, Me.UCHToolStripMenuItem2, Me.GearboxToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem9, Me.InstrumentPanelToolStripMenuItem3, Me.EngineECUDieselToolStripMenuItem2, Me.TransponderIRToolStripMenuItem, Me.TransponderRFToolStripMenuItem, Me.GearboxToolStripMenuItem2, Me.GearboxToolStripMenuItem3, Me.SpeedControlToolStripMenuItem2, Me.SpeedControlToolStripMenuItem3, Me.ABSToolStripMenuItem1, Me.ABSToolStripMenuItem2, Me.SpeedControlToolStripMenuItem1, Me.SpeedControlToolStripMenuItem4})
         Me.R21ToolStripMenuItem3.Name = "R21ToolStripMenuItem3"
         Me.R21ToolStripMenuItem3.Text = "R21"
         '
         'R25ToolStripMenuItem3
         '
+        Me.R25ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUFenixToolStripMenuItem2, Me.BVAMBMJToolStripMenuItem1, Me.InfraredKeyToolStripMenuItem1})
         Me.R25ToolStripMenuItem3.Name = "R25ToolStripMenuItem3"
         Me.R25ToolStripMenuItem3.Text = "R25"
         '
         'Clio1ToolStripMenuItem
         '
+        Me.Clio1ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SeatsToolStripMenuItem1, Me.BVAMBMJToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem5})
         Me.Clio1ToolStripMenuItem.Name = "Clio1ToolStripMenuItem"
         Me.Clio1ToolStripMenuItem.Text = "Clio 1"
         '
         'Laguna1ToolStripMenuItem3
         '
+        Me.Laguna1ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenixToolStripMenuItem2, Me.SeatsToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem7})
         Me.Laguna1ToolStripMenuItem3.Name = "Laguna1ToolStripMenuItem3"
         Me.Laguna1ToolStripMenuItem3.Text = "Laguna 1"
         '
         'Safrane1ToolStripMenuItem
         '
+        Me.Safrane1ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenixToolStripMenuItem1, Me.BVAMToolStripMenuItem4, Me.ABSBendixToolStripMenuItem1})
         Me.Safrane1ToolStripMenuItem.Name = "Safrane1ToolStripMenuItem"
         Me.Safrane1ToolStripMenuItem.Text = "Safrane 1"
         '
         'EspaceToolStripMenuItem
         '
-        Me.EspaceToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenix202230ToolStripMenuItem, Me.AirconToolStripMenuItem3})
+        Me.EspaceToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenix202230ToolStripMenuItem, Me.AirconToolStripMenuItem3, Me.ABSBendixToolStripMenuItem})
         Me.EspaceToolStripMenuItem.Name = "EspaceToolStripMenuItem"
         Me.EspaceToolStripMenuItem.Text = "Espace"
         '
@@ -2797,7 +2804,7 @@ Partial Class Form2
         '
         'Megane1ToolStripMenuItem3
         '
-        Me.Megane1ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenixToolStripMenuItem, Me.EngineFenixToolStripMenuItem1, Me.EngineFenixToolStripMenuItem2, Me.SeatsToolStripMenuItem2, Me.SeatsToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem2})
+        Me.Megane1ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineFenixToolStripMenuItem, Me.BVAMToolStripMenuItem8, Me.ABSBendixToolStripMenuItem2, Me.AutomatedClutchToolStripMenuItem1})
         Me.Megane1ToolStripMenuItem3.Name = "Megane1ToolStripMenuItem3"
         Me.Megane1ToolStripMenuItem3.Text = "Megane 1"
         '
@@ -2833,7 +2840,7 @@ Partial Class Form2
         '
         'Twingo1ToolStripMenuItem
         '
-        Me.Twingo1ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUMagnetiMarelliToolStripMenuItem, Me.AirconToolStripMenuItem7, Me.ABSBosch4x3ToolStripMenuItem, Me.ABSBosch4x4ToolStripMenuItem1, Me.ShockAbsorberToolStripMenuItem, Me.SteeringToolStripMenuItem1, Me.ABS4x2BoschToolStripMenuItem, Me.ABS4x4BoschToolStripMenuItem})
+        Me.Twingo1ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUMagnetiMarelliToolStripMenuItem, Me.EngineECUAXToolStripMenuItem, Me.EngineECUBoschToolStripMenuItem})
         Me.Twingo1ToolStripMenuItem.Name = "Twingo1ToolStripMenuItem"
         Me.Twingo1ToolStripMenuItem.Text = "Twingo 1"
         '
@@ -2850,12 +2857,12 @@ Partial Class Form2
         'ABSBosch4x3ToolStripMenuItem
         '
         Me.ABSBosch4x3ToolStripMenuItem.Name = "ABSBosch4x3ToolStripMenuItem"
-        Me.ABSBosch4x3ToolStripMenuItem.Text = "ABS Bosch 4x 3"
+        Me.ABSBosch4x3ToolStripMenuItem.Text = "ABS Bosch 4x3"
         '
         'ABSBosch4x4ToolStripMenuItem1
         '
         Me.ABSBosch4x4ToolStripMenuItem1.Name = "ABSBosch4x4ToolStripMenuItem1"
-        Me.ABSBosch4x4ToolStripMenuItem1.Text = "ABS Bosch 4x 4"
+        Me.ABSBosch4x4ToolStripMenuItem1.Text = "ABS Bosch 4x4"
         '
         'ShockAbsorberToolStripMenuItem
         '
@@ -2870,26 +2877,28 @@ Partial Class Form2
         'ABS4x2BoschToolStripMenuItem
         '
         Me.ABS4x2BoschToolStripMenuItem.Name = "ABS4x2BoschToolStripMenuItem"
-        Me.ABS4x2BoschToolStripMenuItem.Text = "ABS4x 2Bosch"
+        Me.ABS4x2BoschToolStripMenuItem.Text = "ABS 4x2 Bosch"
         '
         'ABS4x4BoschToolStripMenuItem
         '
         Me.ABS4x4BoschToolStripMenuItem.Name = "ABS4x4BoschToolStripMenuItem"
-        Me.ABS4x4BoschToolStripMenuItem.Text = "ABS4x 4Bosch"
+        Me.ABS4x4BoschToolStripMenuItem.Text = "ABS 4x4 Bosch"
         '
         'Clio2ToolStripMenuItem
         '
+        Me.Clio2ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSiriusToolStripMenuItem3, Me.EngineECUSagemSafirToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem3, Me.AirconToolStripMenuItem5, Me.SteeringToolStripMenuItem3, Me.TalkingModuleToolStripMenuItem1, Me.RadioTelephoneToolStripMenuItem2, Me.EngineECUBiturboToolStripMenuItem, Me.EngineECUToolStripMenuItem2, Me.ToolStripMenuItem17, Me.EngineECUBoschMotronicToolStripMenuItem1, Me.HeadlightToolStripMenuItem1})
         Me.Clio2ToolStripMenuItem.Name = "Clio2ToolStripMenuItem"
         Me.Clio2ToolStripMenuItem.Text = "Clio 2"
         '
         'Megane2ToolStripMenuItem
         '
+        Me.Megane2ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSiriusToolStripMenuItem2, Me.EngineECUSiemensToolStripMenuItem, Me.EngineECUMagnetiMarelliToolStripMenuItem3, Me.EngineECUSagemToolStripMenuItem1})
         Me.Megane2ToolStripMenuItem.Name = "Megane2ToolStripMenuItem"
         Me.Megane2ToolStripMenuItem.Text = "Megane 2"
         '
         'Laguna2ToolStripMenuItem
         '
-        Me.Laguna2ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSiriusToolStripMenuItem1, Me.EngineECUSiriusToolStripMenuItem2, Me.EngineECUSiriusToolStripMenuItem3})
+        Me.Laguna2ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSiriusToolStripMenuItem1, Me.EngineECUACDelcoToolStripMenuItem2, Me.EngineECUBoscjToolStripMenuItem})
         Me.Laguna2ToolStripMenuItem.Name = "Laguna2ToolStripMenuItem"
         Me.Laguna2ToolStripMenuItem.Text = "Laguna 2"
         '
@@ -2910,14 +2919,14 @@ Partial Class Form2
         '
         'Espace2ToolStripMenuItem1
         '
-        Me.Espace2ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AutomatedClutchToolStripMenuItem, Me.SpeedControllerToolStripMenuItem3, Me.SpeedControllerToolStripMenuItem2, Me.BVAMBMJToolStripMenuItem1, Me.BVAMBMJToolStripMenuItem2})
+        Me.Espace2ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AutomatedClutchToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem7, Me.ToolStripMenuItem11, Me.EngineECUBoschMotronicToolStripMenuItem2, Me.EngineECULucasDieselToolStripMenuItem4})
         Me.Espace2ToolStripMenuItem1.Name = "Espace2ToolStripMenuItem1"
         Me.Espace2ToolStripMenuItem1.Text = "Espace 2"
         '
         'AboutXR25PCToolStripMenuItem1
         '
         Me.AboutXR25PCToolStripMenuItem1.Name = "AboutXR25PCToolStripMenuItem1"
-        Me.AboutXR25PCToolStripMenuItem1.Text = "About XR25PC"
+        Me.AboutXR25PCToolStripMenuItem1.Text = "About XR25 PC"
         '
         'ManualToolStripMenuItem
         '
@@ -2947,7 +2956,7 @@ Partial Class Form2
         'Connect12PinFTDIInterfaceToolStripMenuItem
         '
         Me.Connect12PinFTDIInterfaceToolStripMenuItem.Name = "Connect12PinFTDIInterfaceToolStripMenuItem"
-        Me.Connect12PinFTDIInterfaceToolStripMenuItem.Text = "Connect 12Pin FTDI Interface"
+        Me.Connect12PinFTDIInterfaceToolStripMenuItem.Text = "Connect 12 Pin FTDI Interface"
         '
         'ConnectVAGCOMInterfaceToolStripMenuItem
         '
@@ -2976,7 +2985,7 @@ Partial Class Form2
         '
         'R9ToolStripMenuItem
         '
-        Me.R9ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem5})
+        Me.R9ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem5, Me.EngineECULucasDieselToolStripMenuItem3, Me.InstrumentPanelToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem1})
         Me.R9ToolStripMenuItem.Name = "R9ToolStripMenuItem"
         Me.R9ToolStripMenuItem.Text = "R9"
         '
@@ -2987,7 +2996,7 @@ Partial Class Form2
         '
         'R18ToolStripMenuItem
         '
-        Me.R18ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem6, Me.BVAMToolStripMenuItem3})
+        Me.R18ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem6, Me.BVAMToolStripMenuItem3, Me.EngineECUFenix5ToolStripMenuItem, Me.EngineECUBoschToolStripMenuItem2, Me.AirconditioningToolStripMenuItem1, Me.ABSTevesToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem4, Me.EngineECULucasDieselToolStripMenuItem5, Me.UbicToolStripMenuItem, Me.AirbagToolStripMenuItem4, Me.ABSToolStripMenuItem3, Me.ImmobiliserToolStripMenuItem4, Me.SpeedControllerToolStripMenuItem5, Me.CabrioControlToolStripMenuItem})
         Me.R18ToolStripMenuItem.Name = "R18ToolStripMenuItem"
         Me.R18ToolStripMenuItem.Text = "R18"
         '
@@ -3003,7 +3012,7 @@ Partial Class Form2
         '
         'R20ToolStripMenuItem
         '
-        Me.R20ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem7, Me.BVAMToolStripMenuItem4, Me.BVAMToolStripMenuItem8})
+        Me.R20ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BVAMToolStripMenuItem7, Me.EngineECUBoschDieselToolStripMenuItem2, Me.AirconToolStripMenuItem9, Me.EngineECUSiemensToolStripMenuItem1, Me.SeatsToolStripMenuItem3, Me.AirconToolStripMenuItem4, Me.SuspensionToolStripMenuItem1, Me.SteeringToolStripMenuItem2, Me.EngineECUToolStripMenuItem1, Me.ABSTevesToolStripMenuItem1, Me.InstrumentPanelToolStripMenuItem2, Me.EngineECUSagemDieselToolStripMenuItem, Me.InfraredKeyToolStripMenuItem, Me.EngineECULucasDieselToolStripMenuItem2, Me.EngineECUBoschMotronicToolStripMenuItem})
         Me.R20ToolStripMenuItem.Name = "R20ToolStripMenuItem"
         Me.R20ToolStripMenuItem.Text = "R20"
         '
@@ -3024,7 +3033,7 @@ Partial Class Form2
         '
         'AlpineD500ToolStripMenuItem
         '
-        Me.AlpineD500ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUFenixToolStripMenuItem6, Me.EngineECUMagnetiMarelliToolStripMenuItem1, Me.EngineECUAXToolStripMenuItem, Me.EngineECUBoschToolStripMenuItem, Me.EngineECUSagemSafirToolStripMenuItem})
+        Me.AlpineD500ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUFenixToolStripMenuItem6, Me.EngineECUMagnetiMarelliToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem4, Me.EngineECUACDelcoToolStripMenuItem1, Me.EngineECUMagnetiMarelliToolStripMenuItem2, Me.BVAMToolStripMenuItem2, Me.EngineECUSagemSafirToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem5, Me.InfraredKeyToolStripMenuItem6, Me.ElectricVehicleToolStripMenuItem, Me.ElectricVehicleToolStripMenuItem1, Me.EngineECULucasDieselToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem})
         Me.AlpineD500ToolStripMenuItem.Name = "AlpineD500ToolStripMenuItem"
         Me.AlpineD500ToolStripMenuItem.Text = "Alpine D500"
         '
@@ -3041,7 +3050,7 @@ Partial Class Form2
         'EngineECUAXToolStripMenuItem
         '
         Me.EngineECUAXToolStripMenuItem.Name = "EngineECUAXToolStripMenuItem"
-        Me.EngineECUAXToolStripMenuItem.Text = "Engine ECUAX"
+        Me.EngineECUAXToolStripMenuItem.Text = "Engine ECU AX"
         '
         'EngineECUBoschToolStripMenuItem
         '
@@ -3055,7 +3064,7 @@ Partial Class Form2
         '
         'KangooToolStripMenuItem
         '
-        Me.KangooToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSagemToolStripMenuItem, Me.EngineECUSiemensToolStripMenuItem, Me.EngineECUMagnetiMarelliToolStripMenuItem3, Me.EngineECUSagemToolStripMenuItem1, Me.EngineECUACDelcoToolStripMenuItem2, Me.EngineECUBoscjToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem7, Me.ToolStripMenuItem11, Me.EngineECUBoschMotronicToolStripMenuItem2, Me.EngineECULucasDieselToolStripMenuItem4, Me.EngineECULucasDieselToolStripMenuItem3, Me.InstrumentPanelToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem2})
+        Me.KangooToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EngineECUSagemToolStripMenuItem, Me.SeatsToolStripMenuItem5, Me.ABSBosch4x4ToolStripMenuItem2})
         Me.KangooToolStripMenuItem.Name = "KangooToolStripMenuItem"
         Me.KangooToolStripMenuItem.Text = "Kangoo"
         '
@@ -3082,7 +3091,7 @@ Partial Class Form2
         'EngineECUACDelcoToolStripMenuItem2
         '
         Me.EngineECUACDelcoToolStripMenuItem2.Name = "EngineECUACDelcoToolStripMenuItem2"
-        Me.EngineECUACDelcoToolStripMenuItem2.Text = "Engine ECUAC Delco"
+        Me.EngineECUACDelcoToolStripMenuItem2.Text = "Engine ECU AC Delco"
         '
         'EngineECUBoscjToolStripMenuItem
         '
@@ -3187,7 +3196,7 @@ Partial Class Form2
         'EngineECUACDelcoToolStripMenuItem1
         '
         Me.EngineECUACDelcoToolStripMenuItem1.Name = "EngineECUACDelcoToolStripMenuItem1"
-        Me.EngineECUACDelcoToolStripMenuItem1.Text = "Engine ECUAC Delco"
+        Me.EngineECUACDelcoToolStripMenuItem1.Text = "Engine ECU AC Delco"
         '
         'EngineECUMagnetiMarelliToolStripMenuItem2
         '
@@ -3237,17 +3246,17 @@ Partial Class Form2
         'EDC16BoschToolStripMenuItem
         '
         Me.EDC16BoschToolStripMenuItem.Name = "EDC16BoschToolStripMenuItem"
-        Me.EDC16BoschToolStripMenuItem.Text = "EDC16Bosch"
+        Me.EDC16BoschToolStripMenuItem.Text = "EDC16 Bosch"
         '
         'S3000SagemToolStripMenuItem
         '
         Me.S3000SagemToolStripMenuItem.Name = "S3000SagemToolStripMenuItem"
-        Me.S3000SagemToolStripMenuItem.Text = "S3000Sagem"
+        Me.S3000SagemToolStripMenuItem.Text = "S3000 Sagem"
         '
         'SID301SiemensToolStripMenuItem
         '
         Me.SID301SiemensToolStripMenuItem.Name = "SID301SiemensToolStripMenuItem"
-        Me.SID301SiemensToolStripMenuItem.Text = "SID301Siemens"
+        Me.SID301SiemensToolStripMenuItem.Text = "SID301 Siemens"
         '
         'FicheIVToolStripMenuItem
         '
@@ -5596,8 +5605,8 @@ Partial Class Form2
         Me.Label25.AutoSize = True
         Me.Label25.Location = New System.Drawing.Point(580, 479)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(42, 15)
-        Me.Label25.Text = "Frames"
+        Me.Label25.Size = New System.Drawing.Size(70, 15)
+        Me.Label25.Text = "Frames 2-4"
         '
         'Label24
         '
@@ -6098,8 +6107,8 @@ Partial Class Form2
         Me.Label36.AutoSize = True
         Me.Label36.Location = New System.Drawing.Point(580, 419)
         Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(56, 15)
-        Me.Label36.Text = "TextBox5"
+        Me.Label36.Size = New System.Drawing.Size(42, 15)
+        Me.Label36.Text = "Serial"
         '
         'CheckBox1
         '
@@ -6122,10 +6131,10 @@ Partial Class Form2
         'Label28
         '
         Me.Label28.AutoSize = True
-        Me.Label28.Location = New System.Drawing.Point(800, 419)
+        Me.Label28.Location = New System.Drawing.Point(810, 419)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(56, 15)
-        Me.Label28.Text = "TextBox6"
+        Me.Label28.Size = New System.Drawing.Size(77, 15)
+        Me.Label28.Text = "Description"
         '
         'Label27
         '
@@ -6271,7 +6280,7 @@ Partial Class Form2
         'Label35
         '
         Me.Label35.AutoSize = True
-        Me.Label35.Location = New System.Drawing.Point(800, 447)
+        Me.Label35.Location = New System.Drawing.Point(810, 447)
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(49, 15)
         Me.Label35.Text = "Frame 1"
@@ -6322,9 +6331,9 @@ Partial Class Form2
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(640, 444)
+        Me.TextBox7.Location = New System.Drawing.Point(660, 444)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox7.Size = New System.Drawing.Size(130, 20)
         '
         'Label29
         '
@@ -6336,9 +6345,9 @@ Partial Class Form2
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(640, 360)
+        Me.TextBox1.Location = New System.Drawing.Point(660, 360)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(130, 20)
         '
         'TreeView1
         '
@@ -6349,10 +6358,10 @@ Partial Class Form2
         'Label33
         '
         Me.Label33.AutoSize = True
-        Me.Label33.Location = New System.Drawing.Point(800, 391)
+        Me.Label33.Location = New System.Drawing.Point(810, 391)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(56, 15)
-        Me.Label33.Text = "TextBox4"
+        Me.Label33.Size = New System.Drawing.Size(49, 15)
+        Me.Label33.Text = "Devices"
         '
         'Label32
         '
@@ -6365,10 +6374,10 @@ Partial Class Form2
         'Label31
         '
         Me.Label31.AutoSize = True
-        Me.Label31.Location = New System.Drawing.Point(800, 363)
+        Me.Label31.Location = New System.Drawing.Point(810, 363)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(30, 15)
-        Me.Label31.Text = "Code"
+        Me.Label31.Size = New System.Drawing.Size(56, 15)
+        Me.Label31.Text = "Received"
         '
         'Label30
         '
@@ -6380,29 +6389,29 @@ Partial Class Form2
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(860, 360)
+        Me.TextBox2.Location = New System.Drawing.Point(890, 360)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox_CHASSISXR25
         '
-        Me.TextBox_CHASSISXR25.Location = New System.Drawing.Point(860, 270)
+        Me.TextBox_CHASSISXR25.Location = New System.Drawing.Point(890, 270)
         Me.TextBox_CHASSISXR25.Name = "TextBox_CHASSISXR25"
-        Me.TextBox_CHASSISXR25.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox_CHASSISXR25.Size = New System.Drawing.Size(130, 20)
         '
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(800, 273)
+        Me.Label39.Location = New System.Drawing.Point(810, 273)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(49, 15)
         Me.Label39.Text = "Chassis"
         '
         'TextBox_VINXR25
         '
-        Me.TextBox_VINXR25.Location = New System.Drawing.Point(640, 298)
+        Me.TextBox_VINXR25.Location = New System.Drawing.Point(660, 298)
         Me.TextBox_VINXR25.Name = "TextBox_VINXR25"
-        Me.TextBox_VINXR25.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox_VINXR25.Size = New System.Drawing.Size(130, 20)
         '
         'Label37
         '
@@ -6422,33 +6431,33 @@ Partial Class Form2
         '
         'TextBox_CARXR25
         '
-        Me.TextBox_CARXR25.Location = New System.Drawing.Point(640, 270)
+        Me.TextBox_CARXR25.Location = New System.Drawing.Point(660, 270)
         Me.TextBox_CARXR25.Name = "TextBox_CARXR25"
-        Me.TextBox_CARXR25.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox_CARXR25.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(860, 416)
+        Me.TextBox6.Location = New System.Drawing.Point(890, 416)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox6.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(640, 416)
+        Me.TextBox5.Location = New System.Drawing.Point(660, 416)
         Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox5.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(860, 388)
+        Me.TextBox4.Location = New System.Drawing.Point(890, 388)
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox4.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(640, 388)
+        Me.TextBox3.Location = New System.Drawing.Point(660, 388)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox3.Size = New System.Drawing.Size(130, 20)
         '
         'Button_star
         '
@@ -6476,35 +6485,35 @@ Partial Class Form2
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(940, 476)
+        Me.TextBox11.Location = New System.Drawing.Point(950, 476)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox11.Size = New System.Drawing.Size(135, 20)
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(860, 444)
+        Me.TextBox8.Location = New System.Drawing.Point(890, 444)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox8.Size = New System.Drawing.Size(130, 20)
         '
         'Label42
         '
         Me.Label42.AutoSize = True
-        Me.Label42.Location = New System.Drawing.Point(800, 329)
+        Me.Label42.Location = New System.Drawing.Point(810, 329)
         Me.Label42.Name = "Label42"
         Me.Label42.Size = New System.Drawing.Size(35, 15)
         Me.Label42.Text = "Fenix"
         '
         'TextBox_FENIXXR25
         '
-        Me.TextBox_FENIXXR25.Location = New System.Drawing.Point(860, 326)
+        Me.TextBox_FENIXXR25.Location = New System.Drawing.Point(890, 326)
         Me.TextBox_FENIXXR25.Name = "TextBox_FENIXXR25"
-        Me.TextBox_FENIXXR25.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox_FENIXXR25.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox_ENGINEXR25
         '
-        Me.TextBox_ENGINEXR25.Location = New System.Drawing.Point(640, 326)
+        Me.TextBox_ENGINEXR25.Location = New System.Drawing.Point(660, 326)
         Me.TextBox_ENGINEXR25.Name = "TextBox_ENGINEXR25"
-        Me.TextBox_ENGINEXR25.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox_ENGINEXR25.Size = New System.Drawing.Size(130, 20)
         '
         'Label41
         '
@@ -6517,28 +6526,28 @@ Partial Class Form2
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(800, 301)
+        Me.Label40.Location = New System.Drawing.Point(810, 301)
         Me.Label40.Name = "Label40"
         Me.Label40.Size = New System.Drawing.Size(30, 15)
         Me.Label40.Text = "Year"
         '
         'TextBox_YEARXR25
         '
-        Me.TextBox_YEARXR25.Location = New System.Drawing.Point(860, 298)
+        Me.TextBox_YEARXR25.Location = New System.Drawing.Point(890, 298)
         Me.TextBox_YEARXR25.Name = "TextBox_YEARXR25"
-        Me.TextBox_YEARXR25.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox_YEARXR25.Size = New System.Drawing.Size(130, 20)
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(790, 476)
+        Me.TextBox10.Location = New System.Drawing.Point(805, 476)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox10.Size = New System.Drawing.Size(135, 20)
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(640, 476)
+        Me.TextBox9.Location = New System.Drawing.Point(660, 476)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.Size = New System.Drawing.Size(140, 20)
+        Me.TextBox9.Size = New System.Drawing.Size(135, 20)
         '
         'CheckBox12
         '
@@ -7227,7 +7236,7 @@ Partial Class Form2
         'Label104
         '
         Me.Label104.AutoSize = True
-        Me.Label104.Location = New System.Drawing.Point(12, 104)
+        Me.Label104.Location = New System.Drawing.Point(26, 104)
         Me.Label104.Name = "Label104"
         Me.Label104.Size = New System.Drawing.Size(30, 15)
         Me.Label104.Text = "L1"
@@ -7235,7 +7244,7 @@ Partial Class Form2
         'Label105
         '
         Me.Label105.AutoSize = True
-        Me.Label105.Location = New System.Drawing.Point(62, 104)
+        Me.Label105.Location = New System.Drawing.Point(76, 104)
         Me.Label105.Name = "Label105"
         Me.Label105.Size = New System.Drawing.Size(30, 15)
         Me.Label105.Text = "L2"
@@ -7243,7 +7252,7 @@ Partial Class Form2
         'Label106
         '
         Me.Label106.AutoSize = True
-        Me.Label106.Location = New System.Drawing.Point(112, 104)
+        Me.Label106.Location = New System.Drawing.Point(126, 104)
         Me.Label106.Name = "Label106"
         Me.Label106.Size = New System.Drawing.Size(30, 15)
         Me.Label106.Text = "L3"
@@ -7251,7 +7260,7 @@ Partial Class Form2
         'Label107
         '
         Me.Label107.AutoSize = True
-        Me.Label107.Location = New System.Drawing.Point(162, 104)
+        Me.Label107.Location = New System.Drawing.Point(176, 104)
         Me.Label107.Name = "Label107"
         Me.Label107.Size = New System.Drawing.Size(30, 15)
         Me.Label107.Text = "L4"
@@ -7259,7 +7268,7 @@ Partial Class Form2
         'Label108
         '
         Me.Label108.AutoSize = True
-        Me.Label108.Location = New System.Drawing.Point(212, 104)
+        Me.Label108.Location = New System.Drawing.Point(226, 104)
         Me.Label108.Name = "Label108"
         Me.Label108.Size = New System.Drawing.Size(30, 15)
         Me.Label108.Text = "L5"
@@ -7267,7 +7276,7 @@ Partial Class Form2
         'Label109
         '
         Me.Label109.AutoSize = True
-        Me.Label109.Location = New System.Drawing.Point(262, 104)
+        Me.Label109.Location = New System.Drawing.Point(276, 104)
         Me.Label109.Name = "Label109"
         Me.Label109.Size = New System.Drawing.Size(30, 15)
         Me.Label109.Text = "L6"
@@ -7275,7 +7284,7 @@ Partial Class Form2
         'Label110
         '
         Me.Label110.AutoSize = True
-        Me.Label110.Location = New System.Drawing.Point(312, 104)
+        Me.Label110.Location = New System.Drawing.Point(326, 104)
         Me.Label110.Name = "Label110"
         Me.Label110.Size = New System.Drawing.Size(30, 15)
         Me.Label110.Text = "L7"
@@ -7283,7 +7292,7 @@ Partial Class Form2
         'Label111
         '
         Me.Label111.AutoSize = True
-        Me.Label111.Location = New System.Drawing.Point(362, 104)
+        Me.Label111.Location = New System.Drawing.Point(376, 104)
         Me.Label111.Name = "Label111"
         Me.Label111.Size = New System.Drawing.Size(30, 15)
         Me.Label111.Text = "L8"
@@ -7291,7 +7300,7 @@ Partial Class Form2
         'Label112
         '
         Me.Label112.AutoSize = True
-        Me.Label112.Location = New System.Drawing.Point(412, 104)
+        Me.Label112.Location = New System.Drawing.Point(426, 104)
         Me.Label112.Name = "Label112"
         Me.Label112.Size = New System.Drawing.Size(30, 15)
         Me.Label112.Text = "L9"
@@ -7299,7 +7308,7 @@ Partial Class Form2
         'Label113
         '
         Me.Label113.AutoSize = True
-        Me.Label113.Location = New System.Drawing.Point(462, 104)
+        Me.Label113.Location = New System.Drawing.Point(476, 104)
         Me.Label113.Name = "Label113"
         Me.Label113.Size = New System.Drawing.Size(30, 15)
         Me.Label113.Text = "L10"
@@ -7307,7 +7316,7 @@ Partial Class Form2
         'Label114
         '
         Me.Label114.AutoSize = True
-        Me.Label114.Location = New System.Drawing.Point(512, 104)
+        Me.Label114.Location = New System.Drawing.Point(526, 104)
         Me.Label114.Name = "Label114"
         Me.Label114.Size = New System.Drawing.Size(30, 15)
         Me.Label114.Text = "L11"
@@ -7315,7 +7324,7 @@ Partial Class Form2
         'Label115
         '
         Me.Label115.AutoSize = True
-        Me.Label115.Location = New System.Drawing.Point(562, 104)
+        Me.Label115.Location = New System.Drawing.Point(576, 104)
         Me.Label115.Name = "Label115"
         Me.Label115.Size = New System.Drawing.Size(30, 15)
         Me.Label115.Text = "L12"
@@ -7323,7 +7332,7 @@ Partial Class Form2
         'Label116
         '
         Me.Label116.AutoSize = True
-        Me.Label116.Location = New System.Drawing.Point(612, 104)
+        Me.Label116.Location = New System.Drawing.Point(626, 104)
         Me.Label116.Name = "Label116"
         Me.Label116.Size = New System.Drawing.Size(30, 15)
         Me.Label116.Text = "L13"
@@ -7348,7 +7357,7 @@ Partial Class Form2
         'Label117
         '
         Me.Label117.AutoSize = True
-        Me.Label117.Location = New System.Drawing.Point(662, 104)
+        Me.Label117.Location = New System.Drawing.Point(676, 104)
         Me.Label117.Name = "Label117"
         Me.Label117.Size = New System.Drawing.Size(30, 15)
         Me.Label117.Text = "L14"
@@ -8949,7 +8958,7 @@ Partial Class Form2
         '
         'MasterToolStripMenuItem
         '
-        Me.MasterToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ABSTevesToolStripMenuItem4, Me.ABSTevesToolStripMenuItem5, Me.EngineECUBoschDieselToolStripMenuItem3, Me.SeatsToolStripMenuItem5, Me.ABSBosch4x4ToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem3, Me.InfraredKeyToolStripMenuItem1, Me.InfraredKeyToolStripMenuItem5, Me.InfraredKeyToolStripMenuItem7, Me.ABSBendixToolStripMenuItem1, Me.ABSBendixToolStripMenuItem, Me.ABSBendixToolStripMenuItem2, Me.AutomatedClutchToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem3, Me.AirconToolStripMenuItem5, Me.SteeringToolStripMenuItem3, Me.TalkingModuleToolStripMenuItem1, Me.RadioTelephoneToolStripMenuItem2, Me.EngineECUBiturboToolStripMenuItem, Me.EngineECUToolStripMenuItem2, Me.ToolStripMenuItem17, Me.EngineECUBoschMotronicToolStripMenuItem1, Me.HeadlightToolStripMenuItem1, Me.EngineECUFenix5ToolStripMenuItem, Me.EngineECUBoschToolStripMenuItem2, Me.AirconditioningToolStripMenuItem1, Me.ABSTevesToolStripMenuItem2, Me.InfraredKeyToolStripMenuItem4, Me.EngineECULucasDieselToolStripMenuItem5, Me.UbicToolStripMenuItem, Me.AirbagToolStripMenuItem4, Me.ABSToolStripMenuItem3, Me.ImmobiliserToolStripMenuItem4, Me.SpeedControllerToolStripMenuItem5, Me.CabrioControlToolStripMenuItem, Me.AirconToolStripMenuItem9, Me.EngineECUSiemensToolStripMenuItem1, Me.SeatsToolStripMenuItem3, Me.AirconToolStripMenuItem4, Me.SuspensionToolStripMenuItem1, Me.SteeringToolStripMenuItem2, Me.EngineECUToolStripMenuItem1, Me.ABSTevesToolStripMenuItem1, Me.InstrumentPanelToolStripMenuItem2, Me.EngineECUSagemDieselToolStripMenuItem, Me.InfraredKeyToolStripMenuItem, Me.EngineECULucasDieselToolStripMenuItem2, Me.EngineECUBoschMotronicToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem4, Me.EngineECUACDelcoToolStripMenuItem1, Me.EngineECUMagnetiMarelliToolStripMenuItem2, Me.BVAMToolStripMenuItem2, Me.EngineECUSagemSafirToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem5, Me.InfraredKeyToolStripMenuItem6, Me.ElectricVehicleToolStripMenuItem, Me.ElectricVehicleToolStripMenuItem1, Me.EngineECULucasDieselToolStripMenuItem1, Me.EngineECUBoschDieselToolStripMenuItem, Me.EngineECUFenixToolStripMenuItem8, Me.ImmobiliserToolStripMenuItem3, Me.UCHToolStripMenuItem2, Me.GearboxToolStripMenuItem1, Me.EngineECUFenixToolStripMenuItem9, Me.InstrumentPanelToolStripMenuItem3, Me.EngineECUDieselToolStripMenuItem2, Me.TransponderIRToolStripMenuItem, Me.TransponderRFToolStripMenuItem, Me.GearboxToolStripMenuItem2, Me.GearboxToolStripMenuItem3, Me.SpeedControlToolStripMenuItem2, Me.SpeedControlToolStripMenuItem3, Me.ABSToolStripMenuItem1, Me.ABSToolStripMenuItem2, Me.SpeedControlToolStripMenuItem1, Me.SpeedControlToolStripMenuItem4})
+        Me.MasterToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ABSTevesToolStripMenuItem4, Me.ABSTevesToolStripMenuItem5, Me.EngineECUBoschDieselToolStripMenuItem3})
         Me.MasterToolStripMenuItem.Name = "MasterToolStripMenuItem"
         Me.MasterToolStripMenuItem.Text = "Master"
         '
@@ -8976,7 +8985,7 @@ Partial Class Form2
         'ABSBosch4x4ToolStripMenuItem2
         '
         Me.ABSBosch4x4ToolStripMenuItem2.Name = "ABSBosch4x4ToolStripMenuItem2"
-        Me.ABSBosch4x4ToolStripMenuItem2.Text = "ABS Bosch 4x 4"
+        Me.ABSBosch4x4ToolStripMenuItem2.Text = "ABS Bosch 4x4"
         '
         'InfraredKeyToolStripMenuItem2
         '
