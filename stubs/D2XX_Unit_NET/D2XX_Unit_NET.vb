@@ -2,16 +2,17 @@
 ' car's unit behind it. It reports one device. What the program reads is the bytes of the stream
 ' file named by the environment variable FTDI_STREAM: hex text, one answer per line ('#' starts a
 ' comment), read in order and repeated when it ends. The rest of the current line is what
-' FT_GetStatus reports as waiting. With no stream named, reads return nothing, as an unplugged car
-' would. Every byte written and every break on/off is appended as hex to the log file named by
-' FTDI_LOG (ftdi.log in the working folder when unset).
+' FT_GetStatus reports as waiting, and what a purge of the receive queue drops once the line is
+' begun. With no stream named, reads return nothing, as an unplugged car would. Every byte written,
+' baud rate and break on/off is appended as text to the log file named by FTDI_LOG (ftdi.log in
+' the working folder when unset).
 Imports System.Collections.Generic
 Imports System.IO
 
 Namespace Global
 Public Module D2XX_Unit_NET
     Public Const FT_OK As Integer = 0
-    Public Const FT_DEVICE_NOT_OPENED As Integer = 3
+    Private Const FT_DEVICE_NOT_OPENED As Integer = 3
     Public Const FT_LIST_BY_INDEX As Integer = &H40000000
     Public Const FT_OPEN_BY_SERIAL_NUMBER As Integer = 1
     Public Const FT_OPEN_BY_DESCRIPTION As Integer = 2
@@ -22,8 +23,8 @@ Public Module D2XX_Unit_NET
     Public Const FT_PARITY_NONE As Byte = 0
     Public Const FT_FLOW_NONE As Short = 0
 
-    Public Const DeviceSerialNumber As String = "FTSTAND1"
-    Public Const DeviceDescription As String = "FT232R USB UART"
+    Private Const DeviceSerialNumber As String = "FTSTAND1"
+    Private Const DeviceDescription As String = "FT232R USB UART"
 
     Public FT_Status As Integer
     Public FT_Handle As Integer
@@ -108,8 +109,15 @@ Public Module D2XX_Unit_NET
         Return Checked(handle)
     End Function
 
+    ''' <summary>Purging the receive queue drops the rest of a line already begun, so the next read starts on the next line.</summary>
     Public Function FT_Purge(ByVal handle As Integer, ByVal mask As Integer) As Integer
-        Return Checked(handle)
+        If Checked(handle) <> FT_OK Then Return Checked(handle)
+        LoadStream()
+        If (mask And FT_PURGE_RX) <> 0 AndAlso lines.Count > 0 AndAlso linePosition > 0 Then
+            lineIndex = (lineIndex + 1) Mod lines.Count
+            linePosition = 0
+        End If
+        Return FT_OK
     End Function
 
     Public Function FT_SetBaudRate(ByVal handle As Integer, ByVal baudRate As Integer) As Integer
