@@ -148,14 +148,17 @@ Public Module D2XX_Unit_NET
         Return Checked(handle)
     End Function
 
-    ''' <summary>Puts up to count stream bytes, one character each, at the start of buffer.</summary>
+    ''' <summary>
+    ''' Puts up to count stream bytes at the start of buffer, each as the character of the ANSI code
+    ''' page (Chr), which is what the callers' Asc turns back into the byte.
+    ''' </summary>
     Public Function FT_Read_String(ByVal handle As Integer, ByRef buffer As String, ByVal count As Integer, ByRef bytesRead As Integer) As Integer
         bytesRead = 0
         If Checked(handle) <> FT_OK Then Return Checked(handle)
         Dim chars = If(buffer, "").PadRight(count).ToCharArray()
         Dim value As Byte
         While bytesRead < count AndAlso NextByte(value)
-            chars(bytesRead) = ChrW(value)
+            chars(bytesRead) = Chr(value)
             bytesRead += 1
         End While
         buffer = New String(chars)
