@@ -8,10 +8,16 @@ Partial Public Class Form2
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        ' The tree is cleared before any branch runs. A sheet that adds no nodes, such as "16-2"
-        ' (no Init or Tree call) or "17" (Init only), then shows an empty tree instead of the
-        ' previous sheet's nodes.
+        ' The tree and the OBD grids are cleared before any branch runs. A sheet that adds no
+        ' nodes, such as "16-2" (no Init or Tree call) or "17" (Init only), then shows an empty tree
+        ' instead of the previous sheet's nodes, and each sheet's rows start at row 0, where its
+        ' Fill writes.
         TREE_OBD.Nodes.Clear()
+        Grid_OBD_ID.Rows.Clear()
+        Grid_OBD_PL.Rows.Clear()
+        Grid_OBD_FP.Rows.Clear()
+        Grid_OBD_ET.Rows.Clear()
+        Grid_OBD_Op.Rows.Clear()
         ' idset goes back to 0 on every pick, before the chosen sheet's Init call runs.
         idset = 0
         ' This reset means text matching no branch leaves the connector at "Empty", so the final
@@ -795,6 +801,7 @@ Partial Public Class Form2
             fiche = "67"
             ComboBox2.Text = "OBD"
             fiche_67.Init_Fiche_67()
+            fiche_67.Tree_Fiche_67()
         ElseIf ComboBox1.Text = "68" Then
             CheckBox17.CheckState = CheckState.Checked
             PictureBox1.Image = Image.FromFile("C:\website\CLIP\Resources\xr2568.gif")

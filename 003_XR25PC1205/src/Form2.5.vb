@@ -25,7 +25,7 @@ Partial Public Class Form2
         If ComboBox1.Text = "24" Then Fill_Fiche_24_F()
         If ComboBox1.Text = "26" Then Fill_Fiche_26_F()
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Sirius 32" Then Fill_Fiche_27_F()
-        If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "FENIX5" Then Fill_Fiche_27A_F()
+        If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Fenix 5" Then Fill_Fiche_27A_F()
         If ComboBox1.Text = "29" Then Fill_Fiche_29_F()
         If ComboBox1.Text = "30" Then Fill_Fiche_30_F()
         If ComboBox1.Text = "31" Then Fill_Fiche_31_F()
@@ -59,8 +59,8 @@ Partial Public Class Form2
         If ComboBox1.Text = "61" Then Fill_Fiche_61_F()
         If ComboBox1.Text = "62" Then Fill_Fiche_62_F()
         If ComboBox1.Text = "63-1" Then Fill_Fiche_63_F()
-        If ComboBox1.Text = "64" Then Fill_Fiche_64_F()
-        If ComboBox1.Text = "65" Then Fill_Fiche_65_F()
+        If ComboBox1.Text = "64-1" Then Fill_Fiche_64_F()
+        If ComboBox1.Text = "65-1" Then Fill_Fiche_65_F()
         If ComboBox1.Text = "66" Then Fill_Fiche_66_F()
         If ComboBox1.Text = "67" Then Fill_Fiche_67_F()
     End Sub
@@ -85,14 +85,14 @@ Partial Public Class Form2
         TextBox_Obd_Blink.BackColor = Color.Gray
 
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Sirius 32" Then Fill_Fiche_27_S()
-        If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "FENIX 5" Then Fill_Fiche_27A_S()
+        If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Fenix 5" Then Fill_Fiche_27A_S()
         If ComboBox1.Text = "45-1" Then Fill_Fiche_45_S()
 
     End Sub
 
     Private Sub Grid_OBD_Op_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid_OBD_Op.CellContentClick
         If ComboBox1.Text = "6" Then Call OUTPUT_FICHE_6(e)
-        If ComboBox1.Text = "16" Then Call OUTPUT_FICHE_16(e)
+        If ComboBox1.Text = "16-1" Then Call OUTPUT_FICHE_16(e)
         If ComboBox1.Text = "17" Then Call OUTPUT_FICHE_17(e)
         If ComboBox1.Text = "20" Then Call OUTPUT_FICHE_20(e)
         If ComboBox1.Text = "23" Then Call OUTPUT_FICHE_23(e)
@@ -102,6 +102,17 @@ Partial Public Class Form2
         If ComboBox1.Text = "47-1" Or ComboBox1.Text = "47-2" Then Call OUTPUT_FICHE_47(e)
         If ComboBox1.Text = "49" Then Call OUTPUT_FICHE_49(e)
         If ComboBox1.Text = "53" Then Call OUTPUT_FICHE_53(e)
+        If ComboBox1.Text = "11" Then Call OUTPUT_FICHE_11(e)
+        If ComboBox1.Text = "18" Then Call OUTPUT_FICHE_18(e)
+        If ComboBox1.Text = "19" Then Call OUTPUT_FICHE_19(e)
+        If ComboBox1.Text = "29" Then Call OUTPUT_FICHE_29(e)
+        If ComboBox1.Text = "32" Then Call OUTPUT_FICHE_32(e)
+        If ComboBox1.Text = "35" Then Call OUTPUT_FICHE_35(e)
+        If ComboBox1.Text = "46-1" Then Call OUTPUT_FICHE_46(e)
+        If ComboBox1.Text = "52" Then Call OUTPUT_FICHE_52(e)
+        If ComboBox1.Text = "55" Then Call OUTPUT_FICHE_55(e)
+        If ComboBox1.Text = "58" Then Call OUTPUT_FICHE_58(e)
+        If ComboBox1.Text = "63-1" Then Call OUTPUT_FICHE_63(e)
 
     End Sub
 

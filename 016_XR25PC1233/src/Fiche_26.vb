@@ -164,8 +164,8 @@ Module Fiche_26
             ' 0480.
             Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "Régime moteur:  " & Format(CDec("&h" & Mid(TRAME_ID, 24, 2)) * 32, "#0000")
             Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Reference Renault:  " & Format(CDec("&h" & Mid(TRAME_ID, 27, 2)), "#000")
-            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Throttle pos bruto:  " & Format(CDec("&h" & Mid(TRAME_ID, 4, 2)) * 32, "#000")
-            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Throttle pos trans:  " & Format(CDec("&h" & Mid(TRAME_ID, 4, 2)) * 32, "#000")
+            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Throttle pos bruto:  " & Format(CDec("&h" & Mid(TRAME_ID, 30, 2)) * 32, "#000")
+            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Throttle pos trans:  " & Format(CDec("&h" & Mid(TRAME_ID, 33, 2)) * 32, "#000")
             Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "-:  " & Mid(TRAME_ID, 36, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Gear:  " & Mid(TRAME_ID, 39, 2)
 

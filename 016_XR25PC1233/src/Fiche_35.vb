@@ -378,14 +378,14 @@ Module Fiche_35
             ' as a decimal value: the text "10" matches 10, which is the hex byte 10. Only the
             ' listed single-bit values match. Any other value leaves Vent2 empty, and the label
             ' ends at the colon.
-            If Mid(TRAME_3151, 81, 2) = 0 Then Vent2 = "3Hr.0"
-            If Mid(TRAME_3151, 81, 2) = 1 Then Vent2 = "3Hr.r"
-            If Mid(TRAME_3151, 81, 2) = 2 Then Vent2 = "3Hr.n"
-            If Mid(TRAME_3151, 81, 2) = 4 Then Vent2 = "3Hr.n"
-            If Mid(TRAME_3151, 81, 2) = 8 Then Vent2 = "3Hr.3"
-            If Mid(TRAME_3151, 81, 2) = 10 Then Vent2 = "3Hr.2"
-            If Mid(TRAME_3151, 81, 2) = 20 Then Vent2 = "3Hr.1"
-            If Mid(TRAME_3151, 81, 2) = 40 Then Vent2 = "3Hr.P"
+            If Mid(TRAME_3151, 81, 2) = "00" Then Vent2 = "3Hr.0"
+            If Mid(TRAME_3151, 81, 2) = "01" Then Vent2 = "3Hr.r"
+            If Mid(TRAME_3151, 81, 2) = "02" Then Vent2 = "3Hr.n"
+            If Mid(TRAME_3151, 81, 2) = "04" Then Vent2 = "3Hr.n"
+            If Mid(TRAME_3151, 81, 2) = "08" Then Vent2 = "3Hr.3"
+            If Mid(TRAME_3151, 81, 2) = "10" Then Vent2 = "3Hr.2"
+            If Mid(TRAME_3151, 81, 2) = "20" Then Vent2 = "3Hr.1"
+            If Mid(TRAME_3151, 81, 2) = "40" Then Vent2 = "3Hr.P"
 
             Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Selected drive:" + Vent2
             Form2.TREE_OBD.Nodes(4).Nodes(16).Text = "-:" + Mid(TRAME_3151, 84, 2)

@@ -54,6 +54,22 @@ Module Fiche_46
 
         Form2.TREE_OBD.Nodes(3).Nodes.Add("ECU:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Diag:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Supplier:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Hardware:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Program:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Version:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration:")
+        Form2.Grid_OBD_ID.Rows.Add("0", "ECU", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("1", "Diag", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("2", "Supplier", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("3", "Hardware", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("4", "Program", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("5", "Version", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("6", "Calibration", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("7", "Calibration", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("8", "Calibration", "-", "-")
 
         Form2.TREE_OBD.Nodes.Add("Trame 2183:")
 
@@ -86,16 +102,16 @@ Module Fiche_46
         ' longer reply, Mid returns a shortened or empty string past its end, so those fields show
         ' blank.
         If Len(TRAME_ID) > 20 Then
-            Form2.TREE_OBD.Nodes(0).Text = "Trame 2180:" + TRAME_ID
-            Form2.TREE_OBD.Nodes(0).Nodes(0).Text = "ECU:" + Mid(TRAME_ID, 36, 14)
-            Form2.TREE_OBD.Nodes(0).Nodes(1).Text = "Diag:" + Mid(TRAME_ID, 48, 2)
-            Form2.TREE_OBD.Nodes(0).Nodes(2).Text = "Supplier:" + Mid(TRAME_ID, 51, 4)
-            Form2.TREE_OBD.Nodes(0).Nodes(3).Text = "Hardware:" + Mid(TRAME_ID, 54, 8)
-            Form2.TREE_OBD.Nodes(0).Nodes(4).Text = "Program:" + Mid(TRAME_ID, 63, 14)
-            Form2.TREE_OBD.Nodes(0).Nodes(5).Text = "Version:" + Mid(TRAME_ID, 78, 5)
-            Form2.TREE_OBD.Nodes(0).Nodes(6).Text = "Calibration:" + Mid(TRAME_ID, 84, 5)
-            Form2.TREE_OBD.Nodes(0).Nodes(7).Text = "Calibration:" + Mid(TRAME_ID, 90, 2)
-            Form2.TREE_OBD.Nodes(0).Nodes(8).Text = "Calibration:" + Mid(TRAME_ID, 93, 2)
+            Form2.TREE_OBD.Nodes(3).Text = "Trame 2180:" + TRAME_ID
+            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "ECU:" + Mid(TRAME_ID, 36, 14)
+            Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Diag:" + Mid(TRAME_ID, 48, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Supplier:" + Mid(TRAME_ID, 51, 4)
+            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Hardware:" + Mid(TRAME_ID, 54, 8)
+            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Program:" + Mid(TRAME_ID, 63, 14)
+            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version:" + Mid(TRAME_ID, 78, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Calibration:" + Mid(TRAME_ID, 84, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration:" + Mid(TRAME_ID, 90, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Calibration:" + Mid(TRAME_ID, 93, 2)
 
 
             Form2.Grid_OBD_ID.Rows(0).Cells(2).Value() = Mid(TRAME_ID, 36, 14)

@@ -62,6 +62,8 @@ Module Fiche_62
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration nr:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("BVA group:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("Indice Version Calibration:")
+        Form2.TREE_OBD.Nodes(3).Nodes.Add("No BVA:")
         Form2.Grid_OBD_ID.Rows.Add("0", "ECU", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("1", "Supplier", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("2", "Hardware", "-", "-")

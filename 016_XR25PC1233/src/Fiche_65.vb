@@ -38,7 +38,9 @@ Module Fiche_65
         Form2.TextBox_Bd.Text = "10400,N,8,1"
     End Sub
     Sub Tree_Fiche_65()
-
+        ' Fill_Fiche_65_F writes the nodes and rows of the Sirius 32 sheet, so this is its tree.
+        Tree_Fiche_27_Sirius()
+        datagrid()
     End Sub
     ''' <summary>
     ''' Decodes frames 21A9 and 21AA into tree nodes 10 and 11 and the grid. It then sets the lamp
