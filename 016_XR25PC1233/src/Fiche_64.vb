@@ -534,33 +534,33 @@ Module Fiche_64
             Next
 
             For I = 0 To 7
-                ' The value column of Grid_OBD_ET is filled from TRAME_ID at the same offsets and
+                ' The value column of Grid_OBD_ET is filled from frame 3151 at the same offsets and
                 ' bit positions used for the tree leaves above.
-                Form2.Grid_OBD_ET.Rows(I + 0).Cells(2).Value = binval(Mid(TRAME_ID, 36, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 0).Cells(2).Value = binval(Mid(TRAME_3151, 36, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 8).Cells(2).Value = binval(Mid(TRAME_ID, 39, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 8).Cells(2).Value = binval(Mid(TRAME_3151, 39, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 16).Cells(2).Value = binval(Mid(TRAME_ID, 42, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 16).Cells(2).Value = binval(Mid(TRAME_3151, 42, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 24).Cells(2).Value = binval(Mid(TRAME_ID, 45, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 24).Cells(2).Value = binval(Mid(TRAME_3151, 45, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 32).Cells(2).Value = binval(Mid(TRAME_ID, 48, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 32).Cells(2).Value = binval(Mid(TRAME_3151, 48, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 40).Cells(2).Value = binval(Mid(TRAME_ID, 51, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 40).Cells(2).Value = binval(Mid(TRAME_3151, 51, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 48).Cells(2).Value = binval(Mid(TRAME_ID, 54, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 48).Cells(2).Value = binval(Mid(TRAME_3151, 54, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 56).Cells(2).Value = binval(Mid(TRAME_ID, 57, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 56).Cells(2).Value = binval(Mid(TRAME_3151, 57, 2), I + 1)
             Next
             For I = 0 To 7
-                Form2.Grid_OBD_ET.Rows(I + 64).Cells(2).Value = binval(Mid(TRAME_ID, 60, 2), I + 1)
+                Form2.Grid_OBD_ET.Rows(I + 64).Cells(2).Value = binval(Mid(TRAME_3151, 60, 2), I + 1)
             Next
 
             ' ComboBox1 selects which dashboard layout the lamp fields L1G..L20D describe. Only
