@@ -442,7 +442,7 @@ Module Fiche_29
         Form2.L19G = Mid(etain3, 6, 2)
         Form2.L19D = Mid(etain1, 2, 2)
         ' L20
-        Form2.L20G = Mid(flgpp3, 3, 1)
+        Form2.L20G = Mid(flgp3, 3, 1)
         If Mid(flgm3, 3, 1) = "1" And Form2.Timer2.Enabled = "1" Then Form2.L20G = "0" Else If Mid(flgm3, 3, 1) = "1" Then Form2.L20G = "1"
         Form2.L20D = "0"
 

@@ -1,0 +1,124 @@
+Imports System.Reflection
+
+''' <summary>
+''' The unit sheets: choosing one in Form2.ComboBox1 wakes its unit through the FTDI stand-in and
+''' builds its tree, the timers' fills decode the answers; ECU detect scans; and the rules they
+''' decode by.
+''' </summary>
+Public Class SheetsTests
+    Implements IDisposable
+
+    Private ReadOnly main As XR25_PC1_205.Form2 = XR25_PC1_205.My.MyProject.Forms.Form2
+    Private ReadOnly stream As String = IO.Path.GetTempFileName()
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("FTDI_LOG", stream & ".log")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.ComboBox1.SelectedIndex = -1
+        For Each timer In {main.Timer1, main.Timer2, main.Timer4A, main.Timer5A, main.Timer11}
+            timer.Enabled = False
+        Next
+        Environment.SetEnvironmentVariable("FTDI_STREAM", Nothing)
+        Environment.SetEnvironmentVariable("FTDI_LOG", Nothing)
+        IO.File.Delete(stream)
+        IO.File.Delete(stream & ".log")
+    End Sub
+
+    ''' <summary>Names a stream holding the unit's answers, one a line; none is a unit that is silent.</summary>
+    Private Sub Answers(ByVal ParamArray lines As String())
+        IO.File.WriteAllLines(stream, lines)
+        Environment.SetEnvironmentVariable("FTDI_STREAM", If(lines.Length > 0, stream, Nothing))
+    End Sub
+
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>An answer to the request 31 + nn as the fills read it: 11 bytes of echo and header, then the data.</summary>
+    Private Shared Function Frame(ByVal nn As String, ByVal data As String) As String
+        Return "02 31 33 02 " & nn & " 00 02 71 73 0A " & nn & " " & data & " 00"
+    End Function
+
+    <Fact>
+    Public Sub ChoosingTheUchSheetWakesItsUnitAndFillsTreeGridsAndLamps()
+        Answers("00 00 00 55 49 86", Frame("50", "77 01 23 45 12 03"),
+                Frame("51", "85 00 00 20 00 00 00 00 00"), Frame("52", "00"), Frame("50", "77 01 23 45 12 03"))
+        main.ComboBox1.SelectedItem = "45-1"
+        Assert.Equal("UCH X64", main.ComboBox_Soft.Text)
+        Assert.Equal(13, main.TREE_OBD.Nodes.Count)
+        ' Address AE = 10101110 goes out after the start bit low first, a 0 bit as break on.
+        Dim breaks = IO.File.ReadAllLines(stream & ".log").Where(Function(l) l.StartsWith("break")).Take(10)
+        Assert.Equal("on on off off off on off on off off", String.Join(" ", breaks.Select(Function(l) l.Substring(6))))
+
+        Raise(main.Timer4A, "OnTick")
+        Raise(main.Timer5A, "OnTick")
+        Assert.Equal("Etat1:85", main.TREE_OBD.Nodes(4).Nodes(0).Text)
+        Assert.Equal("10000101", main.Grid_OBD_ET.Rows(0).Cells(2).Value)
+        Assert.Equal("Reference Renault:77", main.TREE_OBD.Nodes(3).Nodes(0).Text)
+        Assert.Equal("45", main.Grid_OBD_ID.Rows(3).Cells(2).Value)
+        ' Etat1 bit 8 lights L2G and L12D, bit 5 is off; Etat4 bit 3 (a turn stalk) lights L18D.
+        Assert.Equal("1 1 0 1", String.Join(" ", main.L2G, main.L12D, main.L5G, main.L18D))
+    End Sub
+
+    <Fact>
+    Public Sub SilentUnitLeavesTheSheetTreeBuiltAndUnfilled()
+        Answers()
+        main.ComboBox1.SelectedItem = "29"
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal(10, main.TREE_OBD.Nodes.Count)
+        Assert.Equal("Trame 3150: (identification)", main.TREE_OBD.Nodes(3).Text)
+        Assert.Equal("Clutch position:", main.TREE_OBD.Nodes(5).Nodes(0).Text)
+    End Sub
+
+    <Fact>
+    Public Sub EcuDetectListsTheUnitThatAnswers()
+        Answers("00 00 55 E9 8F", "02 3F 41")
+        main.ComboBox_Entry.SelectedItem = "Megane 1"
+        Raise(main.Button_ECUDetect, "OnClick")
+        XR25_PC1_205.Adress_call.i1 = 20
+        Raise(main.Timer11, "OnTick")
+        Dim unit = main.TreeView_ECU_List.Nodes(0)
+        Assert.Equal("Address: 33", unit.Text)
+        Assert.Equal("Function: Tacho|Baudrate:  10400|Keyword1: E9|Keyword2: 8F|ECU id: SAGEM",
+                     String.Join("|", unit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)))
+        Assert.Equal("Tacho", main.DataGridView_ECU.Rows(0).Cells(1).Value)
+        Assert.True(main.CheckBox_Tacho.Checked)
+
+        XR25_PC1_205.Adress_call.i1 = 1
+        XR25_PC1_205.Adress_call.k = 0
+        XR25_PC1_205.Adress_call.y1 = 1
+        main.TreeView_ECU_List.Nodes.Clear()
+        main.DataGridView_ECU.Rows.Clear()
+        main.CheckBox_Tacho.Checked = False
+        main.ComboBox_Entry.SelectedIndex = -1
+    End Sub
+
+    <Theory>
+    <InlineData("A5", "10100101", 1, "1")>
+    <InlineData("A5", "10100101", 2, "0")>
+    <InlineData("1A5", "10100101", 8, "1")>
+    <InlineData("3C ", "00111100", 3, "1")>
+    <InlineData("", "00000000", 1, "0")>
+    Public Sub HexByteGivesItsBitsMostSignificantFirst(ByVal hex As String, ByVal bits As String, ByVal pos As Integer, ByVal bit As String)
+        Assert.Equal(bits, XR25_PC1_205.Adress_call.HexToBin(hex))
+        Assert.Equal(bit, XR25_PC1_205.Adress_call.binval(hex, pos))
+    End Sub
+
+    <Theory>
+    <InlineData("044001", "45")>
+    <InlineData("FF02", "01")>
+    <InlineData("0102", "3")>
+    Public Sub ChecksumIsTheLowByteOfTheSum(ByVal frame As String, ByVal sum As String)
+        Assert.Equal(sum, XR25_PC1_205.Adress_call.cs(frame))
+    End Sub
+
+    <Fact>
+    Public Sub AnswerIsReadAsHexPairsAfterThePrompt()
+        Answers("83 0A 85 8F")
+        XR25_PC1_205.Adress_call.comopen()
+        ' The reading buffer is one character longer than the answer, hence the closing 20.
+        Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
+    End Sub
+End Class
