@@ -21,7 +21,7 @@ Partial Public Class Form2
         If ComboBox1.Text = "19" Then Fill_Fiche_19_F()
         If ComboBox1.Text = "20" Then Fill_Fiche_20_F()
         If ComboBox1.Text = "21" Then Fill_Fiche_21_F()
-        If ComboBox1.Text = "23" Then Fill_Fiche_23_F()
+        If ComboBox1.Text = "23" And ComboBox_Soft.Text <> "Safir" Then Fill_Fiche_23_F()
         If ComboBox1.Text = "24" Then Fill_Fiche_24_F()
         If ComboBox1.Text = "26" Then Fill_Fiche_26_F()
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Sirius 32" Then Fill_Fiche_27_F()

@@ -766,17 +766,17 @@ Module Fiche_16
 
         '*****************************************************************************************************************
         If Len(TRAME_4300) > 10 Then
-            Form2.txt_key_01 = Format(CDec("&h" + Mid(TRAME_4300, 36, 2) + (Mid(TRAME_4300, 39, 2)) / 64000), "#000")
-            Form2.txt_key_02 = Format(CDec("&h" + Mid(TRAME_4300, 48, 2) + (Mid(TRAME_4300, 51, 2)) / 64000), "#00000")
+            Form2.txt_key_01 = Format(CDec("&h" + Mid(TRAME_4300, 36, 2) + Mid(TRAME_4300, 39, 2)) / 64000, "#000")
+            Form2.txt_key_02 = Format(CDec("&h" + Mid(TRAME_4300, 48, 2) + Mid(TRAME_4300, 51, 2)) / 64000, "#00000")
             Form2.txt_key_03 = "1"
-            Form2.txt_key_04 = Format(CDec("&h" + Mid(TRAME_4300, 42, 2) + (Mid(TRAME_4300, 45, 2)) / 64000), "#00000")
-            Form2.txt_key_05 = Format(CDec("&h" + Mid(TRAME_4300, 54, 2) + (Mid(TRAME_4300, 57, 2)) / 64000), "#00000")
+            Form2.txt_key_04 = Format(CDec("&h" + Mid(TRAME_4300, 42, 2) + Mid(TRAME_4300, 45, 2)) / 64000, "#00000")
+            Form2.txt_key_05 = Format(CDec("&h" + Mid(TRAME_4300, 54, 2) + Mid(TRAME_4300, 57, 2)) / 64000, "#00000")
             Form2.txt_key_06 = "1"
 
-            Form2.txt_key_09 = Format(CDec("&h" + (Mid(TRAME_4300, 60, 2)) / 256), "#000")
-            Form2.txt_key_10 = Format(CDec("&h" + (Mid(TRAME_4300, 63, 2)) / 256), "#000")
-            Form2.txt_key_11 = Format(CDec("&h" + (Mid(TRAME_4300, 66, 2)) / 256), "#000")
-            Form2.txt_key_12 = Format(CDec("&h" + (Mid(TRAME_4300, 69, 2)) / 256), "#000")
+            Form2.txt_key_09 = Format(CDec("&h" + Mid(TRAME_4300, 60, 2)) / 256, "#000")
+            Form2.txt_key_10 = Format(CDec("&h" + Mid(TRAME_4300, 63, 2)) / 256, "#000")
+            Form2.txt_key_11 = Format(CDec("&h" + Mid(TRAME_4300, 66, 2)) / 256, "#000")
+            Form2.txt_key_12 = Format(CDec("&h" + Mid(TRAME_4300, 69, 2)) / 256, "#000")
 
             Form2.TREE_OBD.Nodes(8).Text = "Trame 4300: (Config)" + TRAME_4300
             ' The tree shows key 04 for the backrest and key 02 for the front lift. Tree order
