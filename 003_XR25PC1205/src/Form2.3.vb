@@ -559,7 +559,7 @@ Partial Public Class Form2
     ''' the user dismisses the wiring message. Unchecking leaves ComboBox1.Text as it is, so 14
     ''' stays until another entry changes it.
     ''' </summary>
-    Private Sub CheckBox10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
         ' CheckedChanged also fires when Checked is set from code, so setting it that way shows
         ' the message too.
         If Me.CheckBox10.CheckState = CheckState.Checked Then
@@ -578,7 +578,7 @@ Partial Public Class Form2
     ''' Runs only on checking. The code is written after the message is dismissed, and unchecking
     ''' leaves it unchanged.
     ''' </summary>
-    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
         If Me.CheckBox9.CheckState = CheckState.Checked Then
 
             MsgBox("Connect Fenix interface to pin 7    only for MJ 3TA1 type")
@@ -593,7 +593,7 @@ Partial Public Class Form2
     ''' Runs only on checking. The code is written after the message is dismissed, and unchecking
     ''' leaves it unchanged.
     ''' </summary>
-    Private Sub CheckBox11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
         If Me.CheckBox11.CheckState = CheckState.Checked Then
             MsgBox("Connect Fenix interface to pin 4    only for R25 type")
             ' Same code 2 as the SpeedController menu entries.
@@ -984,7 +984,7 @@ Partial Public Class Form2
     ''' Runs only on checking. The code is written after the message is dismissed, and unchecking
     ''' leaves it unchanged.
     ''' </summary>
-    Private Sub CheckBox13_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox13_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
         If Me.CheckBox13.CheckState = CheckState.Checked Then
 
 
