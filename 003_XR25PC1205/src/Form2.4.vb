@@ -20,6 +20,10 @@ Partial Public Class Form2
         Grid_OBD_Op.Rows.Clear()
         ' idset goes back to 0 on every pick, before the chosen sheet's Init call runs.
         idset = 0
+        ' The previous sheet's polling stops while the new sheet is set up (a wiring message box
+        ' below would otherwise let it fill the emptied tree); the new sheet's Init restarts it.
+        Timer4A.Enabled = False
+        Timer5A.Enabled = False
         ' This reset means text matching no branch leaves the connector at "Empty", so the final
         ' check does not touch Timer1. "A1" also keeps "Empty", because its branch sets no
         ' connector.
