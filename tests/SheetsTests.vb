@@ -17,6 +17,7 @@ Public Class SheetsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         main.ComboBox1.SelectedIndex = -1
+        main.ComboBox2.SelectedIndex = -1
         For Each timer In {main.Timer1, main.Timer2, main.Timer4A, main.Timer5A, main.Timer11}
             timer.Enabled = False
         Next
