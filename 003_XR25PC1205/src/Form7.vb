@@ -9,6 +9,7 @@ Public Class Form7
         Dim temp_can_string As String = ""
         Dim temp_can_data As String = ""
         Dim temp_can_checksum As String = ""
+        Dim k As Integer
 
         temp_can_string = temp_can_string + Mid(HexToBin(ADDRESS), 5, 11)
         temp_can_string = temp_can_string + "0"
@@ -19,11 +20,15 @@ Public Class Form7
         temp_can_string = temp_can_string + "0"
         temp_can_string = temp_can_string + "0"
 
-        temp_can_data = temp_can_data + data
+        ' Eight bits for each pair of hex digits of the data.
+        For k = 1 To Len(data) Step 2
+            temp_can_data = temp_can_data + Mid(HexToBin(Mid(data, k, 2)), 8, 8)
+        Next k
+        temp_can_checksum = checksum(temp_can_string + temp_can_data)
 
         TextBox1.Text = "init CAN > " + vbLf + vbCr
 
-        TextBox1.Text = TextBox1.Text + temp_can_string
+        TextBox1.Text = TextBox1.Text + temp_can_string + " " + temp_can_data + " " + temp_can_checksum
 
 
     End Sub
@@ -41,28 +46,38 @@ Public Class Form7
         Next thisBit
 
     End Function
+    ' Bit number place (14 is the highest) of the 15-bit register value.
     Function fcrcreg(ByVal place As Integer, ByVal value As Integer) As Boolean
-        If Mid(HexToBin(Hex(value)), place, 1) = "1" Then
+        If Mid(HexToBin(Hex(value)), 15 - place, 1) = "1" Then
             fcrcreg = True
         Else
             fcrcreg = False
         End If
     End Function
+    ' CAN CRC-15 of the bit string var_1 ("0"/"1" characters), as 15 bits.
     Function checksum(ByVal var_1 As String) As String
         Dim crcreg As Integer
         Dim crcbitin As Boolean = False
         Dim crcbitout As Boolean = False
+        Dim k As Integer
 
         crcreg = 0
 
-        Do
+        For k = 1 To Len(var_1)
+            crcbitin = Mid(var_1, k, 1) = "1"
             crcbitout = crcbitin Xor fcrcreg(14, crcreg)
-            crcreg = crcreg / 2
+            crcreg = (crcreg * 2) And &H7FFF
             If crcbitout Then crcreg = crcreg Xor 17817
 
-        Loop
+        Next k
 
+        checksum = HexToBin(Hex(crcreg))
     End Function
+
+    ' The identifier and the data typed give their message at once.
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged, TextBox4.TextChanged
+        can_message(TextBox2.Text, TextBox4.Text)
+    End Sub
 
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged

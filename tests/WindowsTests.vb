@@ -1,0 +1,138 @@
+Imports System.Reflection
+Imports XR25_PC1_205.My.MyProject
+
+''' <summary>The OBD-DIAG window (Form4), the charts window (Form5) and the CAN window (Form7).</summary>
+Public Class WindowsTests
+
+    ''' <summary>Pumps the window messages until cond holds or ms have passed.</summary>
+    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), ByVal ms As Integer) As Boolean
+        Dim watch = Diagnostics.Stopwatch.StartNew()
+        Do Until cond() OrElse watch.ElapsedMilliseconds > ms
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return cond()
+    End Function
+
+    ''' <summary>Answers Form4's "Connect the AGV4500" message box as a user would.</summary>
+    Private Shared Function MessageBoxCloser() As Timer
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.Close())
+        closer.Start()
+        Return closer
+    End Function
+
+    ''' <summary>A stream file whose every answer is the given hex line.</summary>
+    Private Shared Sub Stream(ByVal line As String)
+        Dim path = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, line & vbLf)
+        Environment.SetEnvironmentVariable("FTDI_STREAM", path)
+        Environment.SetEnvironmentVariable("FTDI_LOG", path & ".log")
+    End Sub
+
+    <Fact>
+    Public Sub OBDConnectionShowsTheUnitTreeFilledByTimer4()
+        Dim main = Forms.Form2
+        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled}
+        Dim unit = main.ComboBox1.Text
+        Stream(String.Join(" ", Enumerable.Repeat("4B", 32)))
+        main.ComboBox1.Text = "5"
+        Using closer = MessageBoxCloser()
+            main.OBDConnectionToolStripMenuItem2.PerformClick()
+            Dim diag = Forms.Form4
+            Try
+                ' Load builds the ABS Bendix tree; Timer2 inits the unit and starts Timer4, whose
+                ' tick reads frame 51 and writes its sixth byte into the first identification node
+                ' (every byte is 4B: Form2's own polling, that the init restarts, reads the stream too).
+                Assert.Equal("Identification Calculateur:", diag.TreeView1.Nodes(3).Nodes(0).Text)
+                Assert.True(WaitFor(Function() diag.DataGridView3.Rows(0).Cells(2).Value = "4B", 15000))
+                Assert.Equal("Identification Calculateur:  4B", diag.TreeView1.Nodes(3).Nodes(0).Text)
+            Finally
+                diag.Close()
+                main.ComboBox1.Text = unit
+                main.Timer1.Enabled = timers(0)
+                main.Timer2.Enabled = timers(1)
+                FT_Close(FT_Handle)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Units whose Timer4 fields were moved to the nodes that 007's trees give them.</summary>
+    <Theory>
+    <InlineData("39", "tree_TIR_IR", 4, "No Hardware:   ")>
+    <InlineData("41", "tree_charger", 6, "Calibration:")>
+    <InlineData("48", "tree_AIRBAG", 4, "No Renault:   ")>
+    Public Sub Timer4WritesIntoTheNodesOfThisCopysTrees(ByVal unit As String, ByVal tree As String, ByVal child As Integer, ByVal label As String)
+        Stream(String.Join(" ", Enumerable.Range(0, 40).Select(Function(k) "3" & (k Mod 10))))
+        Dim chosen = Forms.Form2.ComboBox1.Text
+        Forms.Form2.ComboBox1.Text = unit
+        Dim diag As New XR25_PC1_205.Form4
+        Try
+            CallByName(diag, tree, CallType.Method)
+            diag.comopen()
+            GetType(XR25_PC1_205.Form4).GetMethod("Timer4_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(diag, {Nothing, EventArgs.Empty})
+            Assert.StartsWith(label, diag.TreeView1.Nodes(3).Nodes(child).Text)
+        Finally
+            diag.Dispose()
+            Forms.Form2.ComboBox1.Text = chosen
+            FT_Close(FT_Handle)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DialsPlotTheValuesTheSheetsSet()
+        Dim main = Forms.Form2
+        main.txt_key_01 = "1234"
+        main.DialsToolStripMenuItem.PerformClick()
+        Dim charts = Forms.Form5
+        Try
+            Assert.True(WaitFor(Function() charts.TextBox1.Text = "1234", 3000))
+            charts.AxMSChart1.Row = 1
+            Assert.Equal(1234.0, charts.AxMSChart1.Data)
+            charts.AxMSChart1.Row = 2
+            Assert.Equal(1100.0, charts.AxMSChart1.Data)
+        Finally
+            charts.Close()
+            main.txt_key_01 = "000"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TypedAddressAndDataGiveCanBitsAndChecksum()
+        Dim can = Forms.Form7
+        Try
+            can.TextBox4.Text = "0221800000000000"
+            can.TextBox2.Text = "7E0"
+            Assert.Equal("init CAN > " & vbLf & vbCr & "111111000000001000 " &
+                         "0000001000100001100000000000000000000000000000000000000000000000 111100101101001", can.TextBox1.Text)
+        Finally
+            can.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChecksumIsTheCanCrc15()
+        ' The CRC-15 of CAN gives 059E for the bits of the ASCII text "123456789".
+        Dim bits = String.Concat("123456789".Select(Function(c) Convert.ToString(AscW(c), 2).PadLeft(8, "0"c)))
+        Assert.Equal("000010110011110", Forms.Form7.checksum(bits))
+        Forms.Form7.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EveryControllerStillGivesItsMessage()
+        Dim can = Forms.Form7
+        Try
+            For Each controller In can.ComboBox1.Items
+                can.ComboBox1.SelectedIndex = -1
+                can.ComboBox1.SelectedItem = controller
+                Assert.Equal("7E0", can.TextBox2.Text)
+                Assert.EndsWith(" 0010000110000000 111011001000110", can.TextBox1.Text)
+            Next
+            can.TextBox2.Text = "7e0"
+            Assert.StartsWith("init CAN > " & vbLf & vbCr & "111111000000001000 ", can.TextBox1.Text)
+        Finally
+            can.Close()
+        End Try
+    End Sub
+
+End Class
