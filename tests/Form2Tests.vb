@@ -29,6 +29,7 @@ Public Class Form2Tests
     Public Sub LogPanelStartsStopsAndWritesTheLogFile()
         Dim file = "c:\website\clip\Resources\log.txt"
         main.ComboBoxLOG.Text = "Parameters"
+        main.Grid_OBD_PL.Rows.Clear()
         main.Grid_OBD_PL.Rows.Add("#04", "Battery voltage", "13.8", "V")
         Press(main.Button2)
         Assert.True(main.TimerLOG.Enabled)

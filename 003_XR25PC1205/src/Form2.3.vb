@@ -538,15 +538,18 @@ Partial Public Class Form2
 
     Private Sub EDC16BoschToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EDC16BoschToolStripMenuItem.Click
         Me.ComboBox1.Text = "64"
+        Form7.Show()
     End Sub
 
     Private Sub S3000SagemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S3000SagemToolStripMenuItem.Click
         Me.ComboBox1.Text = "65"
+        Form7.Show()
     End Sub
 
     Private Sub SID301SiemensToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SID301SiemensToolStripMenuItem.Click
         ' Code 66 is also set by ABSJ66ToolStripMenuItem.
         Me.ComboBox1.Text = "66"
+        Form7.Show()
 
     End Sub
 
