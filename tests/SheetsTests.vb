@@ -75,16 +75,21 @@ Public Class SheetsTests
 
     <Fact>
     Public Sub EcuDetectListsTheUnitThatAnswers()
-        Answers("00 00 55 E9 8F", "02 3F 41")
+        Answers("# unit 33", "00 00 55 E9 8F", "02 3F 41")
         main.ComboBox_Entry.SelectedItem = "Megane 1"
         Raise(main.Button_ECUDetect, "OnClick")
+        XR25_PC1_205.Adress_call.i1 = 19
+        Raise(main.Timer11, "OnTick")
+        ' A silent address is listed in the grid as not available, and gets no node.
+        Assert.Equal("not available", main.DataGridView_ECU.Rows(0).Cells(7).Value)
+        Assert.Equal(0, main.TreeView_ECU_List.Nodes.Count)
         XR25_PC1_205.Adress_call.i1 = 20
         Raise(main.Timer11, "OnTick")
         Dim unit = main.TreeView_ECU_List.Nodes(0)
         Assert.Equal("Address: 33", unit.Text)
         Assert.Equal("Function: Tacho|Baudrate:  10400|Keyword1: E9|Keyword2: 8F|ECU id: SAGEM",
                      String.Join("|", unit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)))
-        Assert.Equal("Tacho", main.DataGridView_ECU.Rows(0).Cells(1).Value)
+        Assert.Equal("Tacho", main.DataGridView_ECU.Rows(1).Cells(1).Value)
         Assert.True(main.CheckBox_Tacho.Checked)
 
         XR25_PC1_205.Adress_call.i1 = 1

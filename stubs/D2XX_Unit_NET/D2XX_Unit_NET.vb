@@ -1,7 +1,10 @@
 ' Stand-in for the FTDI D2XX driver module (D2XX_Unit_NET) and for the FTDI USB interface and the
 ' car's unit behind it. It reports one device. What the program reads is the bytes of the stream
 ' file named by the environment variable FTDI_STREAM: hex text, one answer per line ('#' starts a
-' comment), read in order and repeated when it ends. The rest of the current line is what
+' comment), read in order and repeated when it ends, from the line after a line "# repeat" where
+' there is one. A line "# unit XX" makes it the unit at address XX (hex): once a 5-baud wake-up
+' (start bit, eight bits least significant first, stop bit, sent as break on = line low) has
+' named another address, reads return nothing until XX is woken. The rest of the current line is what
 ' FT_GetStatus reports as waiting, and what a purge of the receive queue drops once the line is
 ' begun. With no stream named, reads return nothing, as an unplugged car would. Every byte written,
 ' baud rate and break on/off is appended as text to the log file named by FTDI_LOG (ftdi.log in
@@ -37,6 +40,10 @@ Public Module D2XX_Unit_NET
     Private lines As New List(Of Byte())
     Private lineIndex As Integer
     Private linePosition As Integer
+    Private repeatFrom As Integer
+    Private unitAddress As Integer
+    Private wokenAddress As Integer
+    Private ReadOnly breaks As New List(Of Boolean)
     Private opened As Boolean
 
     ''' <summary>Loads the stream file again when FTDI_STREAM names another file.</summary>
@@ -47,19 +54,43 @@ Public Module D2XX_Unit_NET
         lines = New List(Of Byte())
         lineIndex = 0
         linePosition = 0
+        repeatFrom = 0
+        unitAddress = -1
+        wokenAddress = -1
         If String.IsNullOrEmpty(path) OrElse Not File.Exists(path) Then Return
         For Each line In File.ReadAllLines(path)
             Dim hexText = line.Split("#"c)(0).Split(New Char() {" "c, ","c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
-            If hexText.Length > 0 Then lines.Add(hexText.Select(Function(h) Convert.ToByte(h, 16)).ToArray())
+            Dim comment = line.Substring(line.IndexOf("#"c) + 1).Trim().ToLowerInvariant()
+            If hexText.Length > 0 Then
+                lines.Add(hexText.Select(Function(h) Convert.ToByte(h, 16)).ToArray())
+            ElseIf comment = "repeat" Then
+                repeatFrom = lines.Count
+            ElseIf comment.StartsWith("unit ") Then
+                unitAddress = Convert.ToInt32(comment.Substring(5).Trim(), 16)
+            End If
         Next
+        If repeatFrom >= lines.Count Then repeatFrom = 0
+    End Sub
+
+    ''' <summary>The address of the last 5-baud wake-up, read from its ten break slots once they are all sent.</summary>
+    Private Sub ReadWakeUp()
+        If breaks.Count < 10 Then Return
+        wokenAddress = 0
+        For bit = 0 To 7
+            If Not breaks(breaks.Count - 9 + bit) Then wokenAddress = wokenAddress Or (1 << bit)
+        Next
+        breaks.Clear()
     End Sub
 
     ''' <summary>Bytes waiting: the rest of the current line, moving to the next line (or back to the first) once it is read.</summary>
     Private Function Waiting() As Integer
         LoadStream()
+        ReadWakeUp()
         If lines.Count = 0 Then Return 0
+        If unitAddress >= 0 AndAlso wokenAddress >= 0 AndAlso wokenAddress <> unitAddress Then Return 0
         If linePosition >= lines(lineIndex).Length Then
-            lineIndex = (lineIndex + 1) Mod lines.Count
+            lineIndex = lineIndex + 1
+            If lineIndex >= lines.Count Then lineIndex = repeatFrom
             linePosition = 0
         End If
         Return lines(lineIndex).Length - linePosition
@@ -113,10 +144,7 @@ Public Module D2XX_Unit_NET
     Public Function FT_Purge(ByVal handle As Integer, ByVal mask As Integer) As Integer
         If Checked(handle) <> FT_OK Then Return Checked(handle)
         LoadStream()
-        If (mask And FT_PURGE_RX) <> 0 AndAlso lines.Count > 0 AndAlso linePosition > 0 Then
-            lineIndex = (lineIndex + 1) Mod lines.Count
-            linePosition = 0
-        End If
+        If (mask And FT_PURGE_RX) <> 0 AndAlso linePosition > 0 Then linePosition = lines(lineIndex).Length
         Return FT_OK
     End Function
 
@@ -180,12 +208,12 @@ Public Module D2XX_Unit_NET
     End Function
 
     Public Function FT_SetBreakOn(ByVal handle As Integer) As Integer
-        If Checked(handle) = FT_OK Then Log("break on")
+        If Checked(handle) = FT_OK Then Log("break on") : breaks.Add(True)
         Return Checked(handle)
     End Function
 
     Public Function FT_SetBreakOff(ByVal handle As Integer) As Integer
-        If Checked(handle) = FT_OK Then Log("break off")
+        If Checked(handle) = FT_OK Then Log("break off") : breaks.Add(False)
         Return Checked(handle)
     End Function
 End Module
