@@ -2,12 +2,14 @@ Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The connector chosen by hand follows the rule of the sheet choice: an OBD or K-line
-    ''' connector stops the 12 PIN polling of Form1.
+    ''' An OBD or K-line connector, chosen by hand or set by a sheet's branch before its Init runs,
+    ''' stops the 12 PIN polling of Form1 and opens the FTDI interface (Obd_5baud_init), so the
+    ''' Init's 5-baud wake-up and frames reach the unit.
     ''' </summary>
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         If ComboBox2.Text = "OBD" Or ComboBox2.Text = "12 PIN K-line" Then
             Form1.Timer1.Enabled = False
+            Obd_5baud_init()
         End If
     End Sub
 

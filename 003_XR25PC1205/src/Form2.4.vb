@@ -836,13 +836,4 @@ Partial Public Class Form2
         End If
     End Sub
 
-    ''' <summary>
-    ''' A K-line or OBD connector, which each such sheet's branch sets before its Init runs, opens
-    ''' the FTDI interface first (Obd_5baud_init), so the Init's 5-baud wake-up and frames reach the
-    ''' unit.
-    ''' </summary>
-    Private Sub ComboBox2_OpenInterface(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        If ComboBox2.Text = "OBD" Or ComboBox2.Text = "12 PIN K-line" Then Obd_5baud_init()
-    End Sub
-
 End Class
