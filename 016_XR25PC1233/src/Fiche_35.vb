@@ -374,10 +374,8 @@ Module Fiche_35
             Form2.TREE_OBD.Nodes(4).Nodes(13).Text = "Etat0:" + Mid(TRAME_3151, 75, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Temps control:" + Format(CDec("&h" + Mid(TRAME_3151, 78, 2)) * 0.4, "#000")
 
-            ' Mid returns text that is compared with a number, so the two hex characters are read
-            ' as a decimal value: the text "10" matches 10, which is the hex byte 10. Only the
-            ' listed single-bit values match. Any other value leaves Vent2 empty, and the label
-            ' ends at the colon.
+            ' The two hex characters are compared as text. Only the listed single-bit values
+            ' match. Any other value leaves Vent2 empty, and the label ends at the colon.
             If Mid(TRAME_3151, 81, 2) = "00" Then Vent2 = "3Hr.0"
             If Mid(TRAME_3151, 81, 2) = "01" Then Vent2 = "3Hr.r"
             If Mid(TRAME_3151, 81, 2) = "02" Then Vent2 = "3Hr.n"
