@@ -127,4 +127,35 @@ Public Class SheetsTests
         ' The reading buffer is one character longer than the answer, hence the closing 20.
         Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
     End Sub
+
+    <Fact>
+    Public Sub SiriusAndUbicMenuEntriesChooseTheirSheets()
+        ' An answer to the request 21 nn (unit 7A): the echo 82 7A F1 21 nn cs, then 8L F1 7A 61 nn data cs; data from the 12th byte.
+        Dim answer = Function(nn As Integer, data As String)
+                         Dim bytes = {&H82, &H7A, &HF1, &H21, nn, (&H20E + nn) And &HFF, &H82 + data.Split(" "c).Length, &HF1, &H7A, &H61, nn}.Concat(data.Split(" "c).Select(Function(h) Convert.ToInt32(h, 16))).ToList()
+                         bytes.Add(bytes.Skip(6).Sum() And &HFF)
+                         Return String.Join(" ", bytes.Select(Function(b) b.ToString("X2")))
+                     End Function
+        Dim a9 = answer(&HA9, "0B B8 C8 64 10 A0 50 50 00 00 00 00 00"), aa = answer(&HAA, "00 00 20 00 00 0F A0 00 00 00 00 00")
+        Answers({"00 00 00 55 D0 8F", "70 85", answer(&H80, "30 31 32 33 34"), a9, aa, a9, a9, aa, aa}.Concat(
+                Enumerable.Range(&HA0, 16).Where(Function(nn) nn <> &HA9 AndAlso nn <> &HAA).Select(Function(nn) answer(nn, If(nn = &HA0, "80 00 00 00 00 00", "00")))).Concat(
+                {answer(&H80, "30 31 32 33 34"), "00 00 00 55 49 86", Frame("50", "77 01 23 45 12 03")}).ToArray())
+        main.EngineECUSiriusToolStripMenuItem1.PerformClick()
+        Assert.Equal("27-1", main.ComboBox1.SelectedItem)
+        Assert.Equal("Sirius 32", main.ComboBox_Soft.Text)
+        ' Address 7A = 01111010 goes out after the start bit low first, a 0 bit as break on.
+        Dim breaks = IO.File.ReadAllLines(stream & ".log").Where(Function(l) l.StartsWith("break")).Take(10)
+        Assert.Equal("on on off on off off off off on off", String.Join(" ", breaks.Select(Function(l) l.Substring(6))))
+
+        Raise(main.Timer4A, "OnTick")
+        Raise(main.Timer5A, "OnTick")
+        Assert.Equal("RPM:   3000", main.TREE_OBD.Nodes(10).Nodes(0).Text)
+        Assert.Equal("RR:   032", main.TREE_OBD.Nodes(11).Nodes(1).Text)
+        Assert.Equal("Pannes permanente 1:80", main.TREE_OBD.Nodes(1).Nodes(0).Text)
+        Assert.Equal("30 31 32 33 34", main.Grid_OBD_ID.Rows(0).Cells(2).Value)
+
+        main.UbicToolStripMenuItem.PerformClick()
+        Assert.Equal("45-1", main.ComboBox1.SelectedItem)
+        Assert.Equal("UCH X64", main.ComboBox_Soft.Text)
+    End Sub
 End Class

@@ -168,7 +168,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub SeatsToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeatsToolStripMenuItem2.Click
-        ' Seat entries set 6 or 16 depending on the submenu, and Aircon entries set 7, 17, 30 or
+        ' Seat entries set 6 or 16-1 depending on the submenu, and Aircon entries set 7, 17, 30 or
         ' 61. The submenu decides the code, not the module name.
         Me.ComboBox1.Text = "6"
     End Sub
@@ -269,9 +269,9 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSagemSafirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSagemSafirToolStripMenuItem.Click
-        ' Code 27 is also set by the Sagem, Sirius and EngineECUFenix5 entries and
+        ' Sheet 27-1 is also set by the Sagem, Sirius and EngineECUFenix5 entries and
         ' EngineECUToolStripMenuItem2.
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub ABSTevesToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ABSTevesToolStripMenuItem5.Click
@@ -279,7 +279,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub AutomatedClutchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutomatedClutchToolStripMenuItem.Click
-        Me.ComboBox1.Text = "46"
+        Me.ComboBox1.Text = "46-1"
     End Sub
 
     Private Sub EngineECUFenixToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUFenixToolStripMenuItem4.Click
@@ -299,7 +299,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSagemSafirToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSagemSafirToolStripMenuItem1.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub EngineECUFenixToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUFenixToolStripMenuItem5.Click
@@ -336,7 +336,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub SeatsToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeatsToolStripMenuItem3.Click
-        Me.ComboBox1.Text = "16"
+        Me.ComboBox1.Text = "16-1"
     End Sub
 
     Private Sub AirconToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AirconToolStripMenuItem4.Click
@@ -376,7 +376,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUBoschMotronicToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUBoschMotronicToolStripMenuItem.Click
-        Me.ComboBox1.Text = "47"
+        Me.ComboBox1.Text = "47-1"
     End Sub
 
     Private Sub Safrane1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Safrane1ToolStripMenuItem.Click
@@ -410,7 +410,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUToolStripMenuItem2.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem17.Click
@@ -419,7 +419,7 @@ Partial Public Class Form2
 
 
     Private Sub EngineECUBoschMotronicToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUBoschMotronicToolStripMenuItem1.Click
-        Me.ComboBox1.Text = "47"
+        Me.ComboBox1.Text = "47-1"
     End Sub
 
     Private Sub HeadlightToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeadlightToolStripMenuItem1.Click
@@ -439,7 +439,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUFenix5ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUFenix5ToolStripMenuItem.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub EngineECUBoschToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUBoschToolStripMenuItem2.Click
@@ -464,8 +464,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub UbicToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UbicToolStripMenuItem.Click
-        ' Plain 45. UCHToolStripMenuItem1 uses the separate "45-1".
-        Me.ComboBox1.Text = "45"
+        Me.ComboBox1.Text = "45-1"
     End Sub
 
     Private Sub AirbagToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AirbagToolStripMenuItem4.Click
@@ -517,11 +516,11 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSiriusToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSiriusToolStripMenuItem1.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub EngineECUSagemToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSagemToolStripMenuItem1.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub EngineECULucasDieselToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECULucasDieselToolStripMenuItem3.Click
@@ -533,7 +532,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSiriusToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSiriusToolStripMenuItem2.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     Private Sub EDC16BoschToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EDC16BoschToolStripMenuItem.Click
@@ -542,7 +541,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub S3000SagemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S3000SagemToolStripMenuItem.Click
-        Me.ComboBox1.Text = "65"
+        Me.ComboBox1.Text = "65-1"
         Form7.Show()
     End Sub
 
@@ -554,7 +553,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSiriusToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSiriusToolStripMenuItem3.Click
-        Me.ComboBox1.Text = "27"
+        Me.ComboBox1.Text = "27-1"
     End Sub
 
     ''' <summary>
@@ -649,7 +648,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub DPOGearboxToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.ComboBox1.Text = "63"
+        Me.ComboBox1.Text = "63-1"
     End Sub
 
     Private Sub LightControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -707,7 +706,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
-        Me.ComboBox1.Text = "16"
+        Me.ComboBox1.Text = "16-1"
     End Sub
 
     Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
@@ -753,8 +752,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSiriusFenix5ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUSiriusFenix5ToolStripMenuItem.Click
-        ' "27-1" is a separate code from the plain "27" set by the Sirius, Sagem and Sagem Safir
-        ' entries. Any code that reads ComboBox1.Text as a whole number fails on this suffix form.
+        ' Any code that reads ComboBox1.Text as a whole number fails on this suffix form.
         Me.ComboBox1.Text = "27-1"
     End Sub
 
@@ -824,17 +822,14 @@ Partial Public Class Form2
     End Sub
 
     Private Sub UCHToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UCHToolStripMenuItem1.Click
-        ' "45-1" differs from the plain 45 that UbicToolStripMenuItem sets.
         Me.ComboBox1.Text = "45-1"
     End Sub
 
     Private Sub AutomaticClutchToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutomaticClutchToolStripMenuItem1.Click
-        ' "46-1" differs from the plain 46 that AutomatedClutchToolStripMenuItem sets.
         Me.ComboBox1.Text = "46-1"
     End Sub
 
     Private Sub EngineECUToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EngineECUToolStripMenuItem.Click
-        ' "47-1" differs from the plain 47 that the Bosch Motronic entries set.
         Me.ComboBox1.Text = "47-1"
     End Sub
 
@@ -897,7 +892,6 @@ Partial Public Class Form2
     End Sub
 
     Private Sub BVADPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BVADPOToolStripMenuItem.Click
-        ' "63-1" differs from the plain 63 that DPOGearboxToolStripMenuItem sets.
         Me.ComboBox1.Text = "63-1"
     End Sub
 
@@ -907,7 +901,6 @@ Partial Public Class Form2
     End Sub
 
     Private Sub EngineECUSirius32ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' "65-1" differs from the plain 65 that S3000SagemToolStripMenuItem sets.
         Me.ComboBox1.Text = "65-1"
     End Sub
 
