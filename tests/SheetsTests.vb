@@ -127,4 +127,19 @@ Public Class SheetsTests
         ' The reading buffer is one character longer than the answer, hence the closing 20.
         Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
     End Sub
+
+    <Fact>
+    Public Sub KeypadCommandIsSentOnceByTheSheetsPolling()
+        Answers()
+        main.ComboBox1.SelectedItem = "29"
+        For Each key In {main.Button_G, main.Button_0, main.Button_1, main.Button_star}
+            Raise(key, "OnClick")
+        Next
+        Dim sent = Function() String.Join(" ", IO.File.ReadAllLines(stream & ".log").Where(Function(l) l.StartsWith("write")).Select(Function(l) l.Substring(6)))
+        Raise(main.Timer4A, "OnTick")
+        ' G01 on sheet 29: 02 31 33, then the actuator frame 05 61 01 11 00 78.
+        Assert.Equal(1, sent().Split({"02 31 33 05 61 01 11 00 78"}, StringSplitOptions.None).Length - 1)
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal(1, sent().Split({"05 61 01 11 00 78"}, StringSplitOptions.None).Length - 1)
+    End Sub
 End Class
