@@ -127,4 +127,38 @@ Public Class SheetsTests
         ' The reading buffer is one character longer than the answer, hence the closing 20.
         Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
     End Sub
+
+    <Fact>
+    Public Sub DieselSheetsSlowFillShowsIdentificationAndFrames()
+        ' An answer to 82 7A F1 21 nn: the request's echo, the header, then the data.
+        Dim answer = Function(nn As String, data As String) String.Format("82 7A F1 21 {0} {1:X2} {2:X2} F1 7A 61 {0} {3}",
+            nn, (&HE + Convert.ToInt32(nn, 16)) Mod 256, &H82 + data.Split(" "c).Length, data)
+        Dim slow = {answer("80", "77 00 41 12 34 83 05 01 02 03 04 05 06 07 08 09 10 11 12 13")}.Concat(
+            {"A0", "A5", "A6", "A7", "AA", "AB", "AC", "AD"}.Select(Function(nn) answer(nn, "2A")))
+        ' Sheet 43's unit answers 85 to the inverted keyword 70, then the identification; sheet 51 sends 02 51 53 first.
+        Answers({"00 00 00 55 D0 8F", "70 85", slow(0)}.Concat(slow).Concat({"00 00 00 55 D0 8F", "02 51 53"}).Concat(slow).ToArray())
+        For Each sheet In {"43", "51-1"}
+            main.ComboBox1.SelectedItem = sheet
+            Raise(main.Timer5A, "OnTick")
+            Assert.Equal("ECU:77 00 41 12 34", main.TREE_OBD.Nodes(3).Nodes(0).Text)
+            Assert.Equal("Calibration sys:13", main.TREE_OBD.Nodes(3).Nodes(7).Text)
+            Assert.Equal("Trame 21AD:> " & answer("AD", "2A") & " 20 ", main.TREE_OBD.Nodes(13).Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SafraneAirconSheetFillsTheX54Tree()
+        ' The echo of 02 31 33, four header bytes, SOFT, FLGPM1-4, FLGPP1-4, TWEA, TEVA, two bytes, TFAN, MODE1-3.
+        Dim frame = "02 31 33 17 71 31 00 0B 01 00 00 00 03 00 00 00 00 64 00 00 64 42 81 10"
+        Answers("00 00 00 55 23 07", frame, frame)
+        main.ComboBox_Entry.SelectedItem = "Safrane"
+        main.ComboBox1.SelectedItem = "17"
+        Assert.Equal("CLIM X54 PH2", main.ComboBox_Soft.Text)
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal("TEMPERATURE EVAPORATEUR:068.0", main.TREE_OBD.Nodes(3).Nodes(10).Text)
+        Assert.Equal("/AUTO:1", main.TREE_OBD.Nodes(3).Nodes(14).Nodes(1).Text)
+        ' FLGPP1's bits 7 and 8 (coolant wiring) light L11G.
+        Assert.Equal("1", main.L11G)
+        main.ComboBox_Entry.SelectedIndex = -1
+    End Sub
 End Class

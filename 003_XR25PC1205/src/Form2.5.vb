@@ -17,6 +17,7 @@ Partial Public Class Form2
         If ComboBox1.Text = "14" Then Fill_Fiche_14_F()
         If ComboBox1.Text = "16-1" Then Fill_Fiche_16_F()
         If ComboBox1.Text = "17" And ComboBox_Soft.Text = "CLIM X56" Then Fill_Fiche_17_F_X56()
+        If ComboBox1.Text = "17" And (ComboBox_Soft.Text = "CLIM X54" Or ComboBox_Soft.Text = "CLIM X54 PH2") Then Fill_Fiche_17_X54()
         If ComboBox1.Text = "18" Then Fill_Fiche_18_F()
         If ComboBox1.Text = "19" Then Fill_Fiche_19_F()
         If ComboBox1.Text = "20" Then Fill_Fiche_20_F()
@@ -87,6 +88,8 @@ Partial Public Class Form2
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Sirius 32" Then Fill_Fiche_27_S()
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Fenix 5" Then Fill_Fiche_27A_S()
         If ComboBox1.Text = "45-1" Then Fill_Fiche_45_S()
+        If ComboBox1.Text = "43" Then Fill_Fiche_43_S()
+        If ComboBox1.Text = "51-1" Then Fill_Fiche_51_S()
 
     End Sub
 

@@ -348,8 +348,6 @@ Module Fiche_43
             Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Calibration nr:" & Mid(TRAME_ID, 90, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration sys:" & Mid(TRAME_ID, 93, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Config:" & Mid(TRAME_ID, 93, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "ECU:" & Mid(TRAME_ID, 93, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "ECU:" & Mid(TRAME_ID, 93, 2)
 
         End If
 

@@ -330,7 +330,6 @@ Module Fiche_51
             Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration sys:" & Mid(TRAME_ID, 93, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Config:" & Mid(TRAME_ID, 93, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "ECU:" & Mid(TRAME_ID, 93, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "ECU:" & Mid(TRAME_ID, 93, 2)
         End If
 
         ' For these frames only the parent label is refreshed with the raw frame text. Their child
