@@ -20,6 +20,7 @@ Partial Public Class Form2
         If ComboBox1.Text = "16-1" Then key_fiche_16()
         If ComboBox1.Text = "16-1" Then Fill_Fiche_16_F()
         If ComboBox1.Text = "17" And ComboBox_Soft.Text = "CLIM X56" Then Fill_Fiche_17_F_X56()
+        If ComboBox1.Text = "17" And (ComboBox_Soft.Text = "CLIM X54" Or ComboBox_Soft.Text = "CLIM X54 PH2") Then Fill_Fiche_17_X54()
         If ComboBox1.Text = "18" Then Fill_Fiche_18_F()
         If ComboBox1.Text = "18" Then key_fiche_18()
         If ComboBox1.Text = "19" Then Fill_Fiche_19_F()
@@ -102,6 +103,8 @@ Partial Public Class Form2
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Sirius 32" Then Fill_Fiche_27_S()
         If ComboBox1.Text = "27-1" And ComboBox_Soft.Text = "Fenix 5" Then Fill_Fiche_27A_S()
         If ComboBox1.Text = "45-1" Then Fill_Fiche_45_S()
+        If ComboBox1.Text = "43" Then Fill_Fiche_43_S()
+        If ComboBox1.Text = "51-1" Then Fill_Fiche_51_S()
 
     End Sub
 
