@@ -39,7 +39,7 @@ Public Class SheetsTests
 
     ''' <summary>An answer to the request 31 + nn as the fills read it: 11 bytes of echo and header, then the data.</summary>
     Private Shared Function Frame(ByVal nn As String, ByVal data As String) As String
-        Return "02 31 33 02 " & nn & " 00 02 71 73 0A " & nn & " " & data & " 00"
+        Return "02 31 33 02 " & nn & " " & (2 + Convert.ToInt32(nn, 16)).ToString("X2") & " 02 71 73 0A " & nn & " " & data & " 00"
     End Function
 
     <Fact>
@@ -126,5 +126,15 @@ Public Class SheetsTests
         XR25_PC1_205.Adress_call.comopen()
         ' The reading buffer is one character longer than the answer, hence the closing 20.
         Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
+    End Sub
+
+    <Fact>
+    Public Sub UchSheetFillsEachFrameFromItsOwnAnswerWhateverTheOrderOfTheLines()
+        Answers("00 00 00 55 49 86", Frame("50", "77 01 23 45 12 03"), Frame("52", "00"), Frame("51", "85 00 00 20 00 00 00 00 00"))
+        main.ComboBox1.SelectedItem = "45-1"
+        Raise(main.Timer5A, "OnTick")
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal("Reference Renault:77", main.TREE_OBD.Nodes(3).Nodes(0).Text)
+        Assert.Equal("Etat1:85", main.TREE_OBD.Nodes(4).Nodes(0).Text)
     End Sub
 End Class

@@ -2,7 +2,10 @@
 ' car's unit behind it. It reports one device. What the program reads is the bytes of the stream
 ' file named by the environment variable FTDI_STREAM: hex text, one answer per line ('#' starts a
 ' comment), read in order and repeated when it ends, from the line after a line "# repeat" where
-' there is one. A line "# unit XX" makes it the unit at address XX (hex): once a 5-baud wake-up
+' there is one. When the program has written bytes since its last read, the answer is the first
+' line, from the current one on in that order (a half-read one from its start), that begins with
+' exactly those bytes, as a K-line unit echoes a request before its answer; where none does, reading
+' goes on in order. A line "# unit XX" makes it the unit at address XX (hex): once a 5-baud wake-up
 ' (start bit, eight bits least significant first, stop bit, sent as break on = line low) has
 ' named another address, reads return nothing until XX is woken. The rest of the current line is what
 ' FT_GetStatus reports as waiting, and what a purge of the receive queue drops once the line is
@@ -44,6 +47,7 @@ Public Module D2XX_Unit_NET
     Private unitAddress As Integer
     Private wokenAddress As Integer
     Private ReadOnly breaks As New List(Of Boolean)
+    Private ReadOnly written As New List(Of Byte)
     Private opened As Boolean
 
     ''' <summary>Loads the stream file again when FTDI_STREAM names another file.</summary>
@@ -82,10 +86,15 @@ Public Module D2XX_Unit_NET
         breaks.Clear()
     End Sub
 
-    ''' <summary>Bytes waiting: the rest of the current line, moving to the next line (or back to the first) once it is read.</summary>
+    ''' <summary>
+    ''' Bytes waiting: the rest of the current line, moving to the next line (or back to the first) once
+    ''' it is read, or to the line that begins with the bytes written since the last read.
+    ''' </summary>
     Private Function Waiting() As Integer
         LoadStream()
         ReadWakeUp()
+        Dim asked = written.ToArray()
+        written.Clear()
         If lines.Count = 0 Then Return 0
         If unitAddress >= 0 AndAlso wokenAddress >= 0 AndAlso wokenAddress <> unitAddress Then Return 0
         If linePosition >= lines(lineIndex).Length Then
@@ -93,6 +102,11 @@ Public Module D2XX_Unit_NET
             If lineIndex >= lines.Count Then lineIndex = repeatFrom
             linePosition = 0
         End If
+        Dim look = lineIndex
+        For n = 1 To If(asked.Length > 0, lines.Count, 0)
+            If lines(look).Take(asked.Length).SequenceEqual(asked) Then lineIndex = look : linePosition = 0 : Exit For
+            look = If(look + 1 >= lines.Count, repeatFrom, look + 1)
+        Next
         Return lines(lineIndex).Length - linePosition
     End Function
 
@@ -203,6 +217,7 @@ Public Module D2XX_Unit_NET
     Public Function FT_Write_Bytes(ByVal handle As Integer, ByRef buffer As Byte, ByVal count As Integer, ByRef bytesWritten As Integer) As Integer
         If Checked(handle) <> FT_OK Then Return Checked(handle)
         Log("write " & buffer.ToString("X2"))
+        written.Add(buffer)
         bytesWritten = 1
         Return FT_OK
     End Function
