@@ -175,6 +175,21 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub KeypadCommandOfTheMotronicSheetSendsAllItsBytes()
+        Answers("00 00 00 55 B6 02", "03 31 50 84 0F 71 50 12 15 99 06 77 00 11 22 33 44 02 05 BE",
+                "03 31 51 85 1C 71 51" & String.Concat(Enumerable.Repeat(" 00", 26)),
+                "03 31 52 86 20 71 52" & String.Concat(Enumerable.Repeat(" 00", 30)),
+                "03 31 53 87 17 71 53" & String.Concat(Enumerable.Repeat(" 00", 21)))
+        main.ComboBox1.SelectedItem = "47-1"
+        For Each key In {main.Button_G, main.Button_1, main.Button_0, main.Button_star}
+            Raise(key, "OnClick")
+        Next
+        Raise(main.Timer4A, "OnTick")
+        ' G10 sends 61 00 01 through SENDKEY, its first byte too.
+        Assert.Contains("write 61" & vbLf & "write 00" & vbLf & "write 01", IO.File.ReadAllText(stream & ".log").Replace(vbCr, ""))
+    End Sub
+
+    <Fact>
     Public Sub DieselSheetsSlowFillShowsIdentificationAndFrames()
         ' An answer to 82 7A F1 21 nn: the request's echo, the header, then the data.
         Dim answer = Function(nn As String, data As String) String.Format("82 7A F1 21 {0} {1:X2} {2:X2} F1 7A 61 {0} {3}",

@@ -85,7 +85,7 @@ Partial Module Adress_call
         Dim fonction As Integer
 
         ' COMMAND_S is read as "XX XX XX", with the hex pairs at positions 1, 4 and 7.
-        If BYTES = 1 Then
+        If BYTES >= 1 Then
             FT_Write_Bytes(FT_Handle, CByte("&h" & Mid(COMMAND_S, 1, 2)), 1, 1)
         End If
         If BYTES > 1 Then
