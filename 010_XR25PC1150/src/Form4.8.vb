@@ -441,7 +441,7 @@ Partial Public Class Form4
 
         End If
 
-        If Form2.ComboBox1.Text = "16" Then
+        If Form2.ComboBox1.Text = "16-1" Or Form2.ComboBox1.Text = "16-2" Then
             TextBox4.Text = "9600,N,8,1"
             trame_id = read_trame_id_2A50()
             trame_51 = read_trame_51()
@@ -1081,25 +1081,24 @@ Partial Public Class Form4
             ' three slots, and 5 covers two slots.
             TreeView1.Nodes(3).Nodes(0).Text = "No Renault:   " & Mid((trame_id), 24, 14)
             TreeView1.Nodes(3).Nodes(1).Text = "No Supplier:   " & Mid((trame_id), 39, 8)
-            TreeView1.Nodes(3).Nodes(2).Text = "No Hardware:   " & Mid((trame_id), 48, 14)
-            TreeView1.Nodes(3).Nodes(3).Text = "No Program:   " & Mid((trame_id), 63, 5)
-            TreeView1.Nodes(3).Nodes(4).Text = "Version Program:   " & Mid((trame_id), 69, 5)
-            TreeView1.Nodes(3).Nodes(5).Text = "No Calibration:   " & Mid((trame_id), 75, 5)
-            TreeView1.Nodes(3).Nodes(6).Text = "Other:   " & Mid((trame_id), 80, 13)
+            TreeView1.Nodes(3).Nodes(4).Text = "No Hardware:   " & Mid((trame_id), 48, 14)
+            TreeView1.Nodes(3).Nodes(5).Text = "No Program:   " & Mid((trame_id), 63, 5)
+            TreeView1.Nodes(3).Nodes(6).Text = "Version Program:   " & Mid((trame_id), 69, 5)
+            TreeView1.Nodes(3).Nodes(7).Text = "No Calibration:   " & Mid((trame_id), 75, 5)
+            TreeView1.Nodes(3).Nodes(8).Text = "Other:   " & Mid((trame_id), 80, 13)
 
-            TreeView1.Nodes(4).Text = "Trame 3151: " & read_trame_2F_3151()
+            ' 007's tree holds no node for frames 3151 and 3353: 3152 is node 4, 3251 node 5.
             trame_7A_32 = read_trame_2F_3152()
-            TreeView1.Nodes(5).Text = "Trame 3152: " & trame_7A_32
+            TreeView1.Nodes(4).Text = "Trame 3152: " & trame_7A_32
             ' Three-character reads take a slot together with its trailing separator.
-            TreeView1.Nodes(5).Nodes(0).Text = "Configuration:   " & Mid((trame_7A_32), 24, 3)
-            TreeView1.Nodes(5).Nodes(1).Text = "Configuration:   " & Mid((trame_7A_32), 27, 3)
-            TreeView1.Nodes(5).Nodes(2).Text = "TMPDESAC:   " & Mid((trame_7A_32), 30, 3)
-            TreeView1.Nodes(5).Nodes(3).Text = "TMPANTSCAM:   " & Mid((trame_7A_32), 33, 3)
-            TreeView1.Nodes(5).Nodes(4).Text = "DT2:   " & Mid((trame_7A_32), 36, 3)
-            TreeView1.Nodes(5).Nodes(5).Text = "DT3:   " & Mid((trame_7A_32), 39, 3)
-            TreeView1.Nodes(5).Nodes(6).Text = "DT4:   " & Mid((trame_7A_32), 42, 3)
-            TreeView1.Nodes(6).Text = "Trame 3251: " & read_trame_2F_3251()
-            TreeView1.Nodes(7).Text = "Trame 3353: " & read_trame_2F_3353()
+            TreeView1.Nodes(4).Nodes(0).Text = "Configuration:   " & Mid((trame_7A_32), 24, 3)
+            TreeView1.Nodes(4).Nodes(1).Text = "Configuration:   " & Mid((trame_7A_32), 27, 3)
+            TreeView1.Nodes(4).Nodes(2).Text = "TMPDESAC:   " & Mid((trame_7A_32), 30, 3)
+            TreeView1.Nodes(4).Nodes(3).Text = "TMPANTSCAM:   " & Mid((trame_7A_32), 33, 3)
+            TreeView1.Nodes(4).Nodes(4).Text = "DT2:   " & Mid((trame_7A_32), 36, 3)
+            TreeView1.Nodes(4).Nodes(5).Text = "DT3:   " & Mid((trame_7A_32), 39, 3)
+            TreeView1.Nodes(4).Nodes(6).Text = "DT4:   " & Mid((trame_7A_32), 42, 3)
+            TreeView1.Nodes(5).Text = "Trame 3251: " & read_trame_2F_3251()
 
 
             ' The raw frames are appended without clearing TextBox8, so its contents grow on every
@@ -1109,18 +1108,18 @@ Partial Public Class Form4
 
         End If
 
-        If Form2.ComboBox1.Text = "40" Then
+        If Form2.ComboBox1.Text = "40-1" Or Form2.ComboBox1.Text = "40-2" Then
 
             TextBox4.Text = "10400,N,8,1"
 
-            TreeView1.Nodes(0).Text = "Trame 2180:" & trame_id
-            TreeView1.Nodes(0).Nodes(0).Text = "ECU:" & Mid((trame_id), 1, 14)
-            TreeView1.Nodes(0).Nodes(1).Text = "Diag:" & Mid((trame_id), 13, 2)
-            TreeView1.Nodes(0).Nodes(2).Text = "Supplier:" & Mid((trame_id), 16, 4)
-            TreeView1.Nodes(0).Nodes(3).Text = "Hardware:" & Mid((trame_id), 20, 8)
-            TreeView1.Nodes(0).Nodes(4).Text = "Program:" & Mid((trame_id), 28, 14)
-            TreeView1.Nodes(0).Nodes(5).Text = "Version:" & Mid((trame_id), 43, 5)
-            TreeView1.Nodes(0).Nodes(6).Text = "Calibration:" & Mid((trame_id), 49, 5)
+            TreeView1.Nodes(3).Text = "Trame 2180:" & trame_id
+            TreeView1.Nodes(3).Nodes(0).Text = "ECU:" & Mid((trame_id), 1, 14)
+            TreeView1.Nodes(3).Nodes(1).Text = "Diag:" & Mid((trame_id), 13, 2)
+            TreeView1.Nodes(3).Nodes(2).Text = "Supplier:" & Mid((trame_id), 16, 4)
+            TreeView1.Nodes(3).Nodes(3).Text = "Hardware:" & Mid((trame_id), 20, 8)
+            TreeView1.Nodes(3).Nodes(4).Text = "Program:" & Mid((trame_id), 28, 14)
+            TreeView1.Nodes(3).Nodes(5).Text = "Version:" & Mid((trame_id), 43, 5)
+            TreeView1.Nodes(3).Nodes(6).Text = "Calibration:" & Mid((trame_id), 49, 5)
 
         End If
 
@@ -1128,14 +1127,14 @@ Partial Public Class Form4
 
             TextBox4.Text = "10400,N,8,1"
 
-            TreeView1.Nodes(0).Text = "Trame 2180:" & trame_id
-            TreeView1.Nodes(0).Nodes(0).Text = "ECU:" & Mid((trame_id), 1, 14)
-            TreeView1.Nodes(0).Nodes(1).Text = "Diag:" & Mid((trame_id), 13, 2)
-            TreeView1.Nodes(0).Nodes(2).Text = "Supplier:" & Mid((trame_id), 16, 4)
-            TreeView1.Nodes(0).Nodes(3).Text = "Hardware:" & Mid((trame_id), 20, 8)
-            TreeView1.Nodes(0).Nodes(4).Text = "Program:" & Mid((trame_id), 28, 14)
-            TreeView1.Nodes(0).Nodes(5).Text = "Version:" & Mid((trame_id), 43, 5)
-            TreeView1.Nodes(0).Nodes(6).Text = "Calibration:" & Mid((trame_id), 49, 5)
+            TreeView1.Nodes(3).Text = "Trame 2180:" & trame_id
+            TreeView1.Nodes(3).Nodes(0).Text = "ECU:" & Mid((trame_id), 1, 14)
+            TreeView1.Nodes(3).Nodes(1).Text = "Diag:" & Mid((trame_id), 13, 2)
+            TreeView1.Nodes(3).Nodes(2).Text = "Supplier:" & Mid((trame_id), 16, 4)
+            TreeView1.Nodes(3).Nodes(3).Text = "Hardware:" & Mid((trame_id), 20, 8)
+            TreeView1.Nodes(3).Nodes(4).Text = "Program:" & Mid((trame_id), 28, 14)
+            TreeView1.Nodes(3).Nodes(5).Text = "Version:" & Mid((trame_id), 43, 5)
+            TreeView1.Nodes(3).Nodes(6).Text = "Calibration:" & Mid((trame_id), 49, 5)
 
         End If
 
@@ -1144,7 +1143,7 @@ Partial Public Class Form4
         If Form2.ComboBox1.Text = "45-1" Or Form2.ComboBox1.Text = "45-2" Then
 
             TextBox4.Text = "10400,N,8,1"
-            trame_id = read_trame_id_ae3150()
+            trame_id = read_trame_id_ae50()
             trame_7A_31 = read_trame_3151()
             trame_7A_32 = read_trame_3152()
             trame_3153 = read_trame_3153()
@@ -1317,16 +1316,14 @@ Partial Public Class Form4
 
             TreeView1.Nodes(3).Nodes(2).Text = "Selection Salve 1:   " & Mid((trame_id), 18, 5)
             TreeView1.Nodes(3).Nodes(2).Text = "Numero fournisseur:   " & Mid((trame_id), 24, 2)
-            TreeView1.Nodes(3).Nodes(3).Text = "Version electronique:   " & Mid((trame_id), 27, 1)
-            TreeView1.Nodes(3).Nodes(4).Text = "Version electronique:   " & Mid((trame_id), 27, 2)
-            TreeView1.Nodes(3).Nodes(5).Text = "Version electronique:   " & Mid((trame_id), 28, 1)
-            TreeView1.Nodes(3).Nodes(6).Text = "No Renault:   " & Mid((trame_id), 30, 15)
-            TreeView1.Nodes(3).Nodes(7).Text = "Indice No Renault:   " & Mid((trame_id), 45, 2)
-            TreeView1.Nodes(3).Nodes(8).Text = "Configuration du systeme:   " & Mid((trame_id), 48, 2)
-            TreeView1.Nodes(3).Nodes(9).Text = "Type vehicule hote:   " & Mid((trame_id), 51, 2)
-            TreeView1.Nodes(3).Nodes(10).Text = "Your EEPROM:   " & Mid((trame_id), 54, 2)
-            TreeView1.Nodes(3).Nodes(11).Text = "Mois EEPROM:   " & Mid((trame_id), 57, 2)
-            TreeView1.Nodes(3).Nodes(12).Text = "Annee EEPROM:   " & Mid((trame_id), 60, 2)
+            TreeView1.Nodes(3).Nodes(3).Text = "Version electronique et logiciele:   " & Mid((trame_id), 27, 2)
+            TreeView1.Nodes(3).Nodes(4).Text = "No Renault:   " & Mid((trame_id), 30, 15)
+            TreeView1.Nodes(3).Nodes(5).Text = "Indice No Renault:   " & Mid((trame_id), 45, 2)
+            TreeView1.Nodes(3).Nodes(6).Text = "Configuration du systeme:   " & Mid((trame_id), 48, 2)
+            TreeView1.Nodes(3).Nodes(7).Text = "Type vehicule hote:   " & Mid((trame_id), 51, 2)
+            TreeView1.Nodes(3).Nodes(8).Text = "Your EEPROM:   " & Mid((trame_id), 54, 2)
+            TreeView1.Nodes(3).Nodes(9).Text = "Mois EEPROM:   " & Mid((trame_id), 57, 2)
+            TreeView1.Nodes(3).Nodes(10).Text = "Annee EEPROM:   " & Mid((trame_id), 60, 2)
 
 
             trame_7A_31 = read_trame_2C_3151()
@@ -1366,16 +1363,14 @@ Partial Public Class Form4
 
             TreeView1.Nodes(3).Nodes(2).Text = "Selection Salve 1:   " & Mid((trame_id), 18, 5)
             TreeView1.Nodes(3).Nodes(2).Text = "Numero fournisseur:   " & Mid((trame_id), 24, 2)
-            TreeView1.Nodes(3).Nodes(3).Text = "Version electronique:   " & Mid((trame_id), 27, 1)
-            TreeView1.Nodes(3).Nodes(4).Text = "Version electronique:   " & Mid((trame_id), 27, 2)
-            TreeView1.Nodes(3).Nodes(5).Text = "Version electronique:   " & Mid((trame_id), 28, 1)
-            TreeView1.Nodes(3).Nodes(6).Text = "No Renault:   " & Mid((trame_id), 30, 15)
-            TreeView1.Nodes(3).Nodes(7).Text = "Indice No Renault:   " & Mid((trame_id), 45, 2)
-            TreeView1.Nodes(3).Nodes(8).Text = "Configuration du systeme:   " & Mid((trame_id), 48, 2)
-            TreeView1.Nodes(3).Nodes(9).Text = "Type vehicule hote:   " & Mid((trame_id), 51, 2)
-            TreeView1.Nodes(3).Nodes(10).Text = "Your EEPROM:   " & Mid((trame_id), 54, 2)
-            TreeView1.Nodes(3).Nodes(11).Text = "Mois EEPROM:   " & Mid((trame_id), 57, 2)
-            TreeView1.Nodes(3).Nodes(12).Text = "Anneé EEPROM:   " & Mid((trame_id), 60, 2)
+            TreeView1.Nodes(3).Nodes(3).Text = "Version electronique et logiciele:   " & Mid((trame_id), 27, 2)
+            TreeView1.Nodes(3).Nodes(4).Text = "No Renault:   " & Mid((trame_id), 30, 15)
+            TreeView1.Nodes(3).Nodes(5).Text = "Indice No Renault:   " & Mid((trame_id), 45, 2)
+            TreeView1.Nodes(3).Nodes(6).Text = "Configuration du systeme:   " & Mid((trame_id), 48, 2)
+            TreeView1.Nodes(3).Nodes(7).Text = "Type vehicule hote:   " & Mid((trame_id), 51, 2)
+            TreeView1.Nodes(3).Nodes(8).Text = "Your EEPROM:   " & Mid((trame_id), 54, 2)
+            TreeView1.Nodes(3).Nodes(9).Text = "Mois EEPROM:   " & Mid((trame_id), 57, 2)
+            TreeView1.Nodes(3).Nodes(10).Text = "Anneé EEPROM:   " & Mid((trame_id), 60, 2)
 
 
             trame_7A_31 = read_trame_2C_3151()
@@ -1779,7 +1774,7 @@ Partial Public Class Form4
 
         End If
 
-        If Form2.ComboBox1.Text = "60" Then
+        If Form2.ComboBox1.Text = "60-1" Or Form2.ComboBox1.Text = "60-2" Then
 
             TextBox4.Text = "10400,N,8,1"
             trame_id = read_trame_id()
@@ -1868,7 +1863,7 @@ Partial Public Class Form4
 
         End If
 
-        If Form2.ComboBox1.Text = "63" Then
+        If Form2.ComboBox1.Text = "63-1" Or Form2.ComboBox1.Text = "63-2" Then
             TextBox4.Text = "10400,N,8,1"
             trame_id = read_trame_id_6E2180()
 
