@@ -232,4 +232,18 @@ Public Class SheetsTests
         Assert.Equal("Reference Renault:77", main.TREE_OBD.Nodes(3).Nodes(0).Text)
         Assert.Equal("Etat1:85", main.TREE_OBD.Nodes(4).Nodes(0).Text)
     End Sub
+
+    <Fact>
+    Public Sub OutputButtonOfTheFirstRowWritesItsFrameAndOtherColumnsWriteNothing()
+        Answers("00 00 00 55 C2 C2")
+        main.ComboBox1.SelectedItem = "29"
+        Dim click = Function(column As Integer)
+                        Dim before = IO.File.ReadAllLines(stream & ".log").Length
+                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.Grid_OBD_Op, {New DataGridViewCellEventArgs(column, 0)})
+                        Return String.Join(" ", IO.File.ReadAllLines(stream & ".log").Skip(before).Where(Function(l) l.StartsWith("write")).Select(Function(l) l.Substring(6)))
+                    End Function
+        ' Row 0 is "Effacement EEPROM": its Output button sends 02 45 (sum 47).
+        Assert.Equal("02 45 47", click(4))
+        Assert.Equal("", click(1))
+    End Sub
 End Class
