@@ -52,4 +52,23 @@ Public Class Form2Tests
         Assert.False(XR25_PC1_205.My.MyProject.Forms.Form1.Timer1.Enabled)
         main.ComboBox2.SelectedIndex = -1
     End Sub
+
+    <Fact>
+    Public Sub LoginOkWithoutLicenceKeyStaysOnTheLoginPage()
+        Dim tab = main.TabControl1.SelectedTab
+        Dim texts = {main.UsernameTextBox.Text, main.PasswordTextBox.Text, main.TextBox_License.Text}
+        main.TabControl1.SelectedTab = main.TabPage2
+        main.UsernameTextBox.Text = "Admin"
+        main.PasswordTextBox.Text = "Admin"
+        main.TextBox_License.Text = "9999-0000-0000"
+        Press(main.OK)
+        Assert.Same(main.TabPage2, main.TabControl1.SelectedTab)
+        Assert.False(main.Timer1.Enabled)
+        main.Timer1.Enabled = False
+        main.Timer2.Enabled = False
+        main.UsernameTextBox.Text = texts(0)
+        main.PasswordTextBox.Text = texts(1)
+        main.TextBox_License.Text = texts(2)
+        main.TabControl1.SelectedTab = tab
+    End Sub
 End Class
