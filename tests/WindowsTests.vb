@@ -135,4 +135,33 @@ Public Class WindowsTests
         End Try
     End Sub
 
+    ''' <summary>Scan ECUs: the ticks for 7A (answering) and the next address AB (silent) add their rows.</summary>
+    <Fact>
+    Public Sub ScanTicksAddTheAnsweringAndTheSilentUnitsRows()
+        Dim path = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, "# only the engine unit answers" & vbLf & "# unit 7A" & vbLf & "00 00 55 D0 8F" & vbLf)
+        Environment.SetEnvironmentVariable("FTDI_STREAM", path)
+        Environment.SetEnvironmentVariable("FTDI_LOG", path & ".log")
+        Dim timers = {Forms.Form2.Timer1.Enabled, Forms.Form2.Timer2.Enabled}
+        Dim diag As New XR25_PC1_205.Form4
+        Try
+            diag.comopen()
+            GetType(XR25_PC1_205.Form4).GetField("I", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(diag, 28)
+            Dim tick = GetType(XR25_PC1_205.Form4).GetMethod("Timer11_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            tick.Invoke(diag, {Nothing, EventArgs.Empty})
+            tick.Invoke(diag, {Nothing, EventArgs.Empty})
+            Dim cells = Function(row As Integer) Enumerable.Range(1, 7).Select(Function(c) CStr(diag.DataGridView4.Rows(row).Cells(c).Value)).ToArray()
+            Assert.Equal({"Engine ECU", "7A", "10400", "0x55", "D0", "8F"}, cells(0).Take(6))
+            Assert.Equal({"Engine ECU", "7A", "9600", "0x55", "D0", "8F"}, cells(1).Take(6))
+            Assert.Equal({"Speed regulator", "AB", "10400", "-", "-", "-", "not available"}, cells(2))
+        Finally
+            diag.Dispose()
+            Forms.Form2.Timer1.Enabled = timers(0)
+            Forms.Form2.Timer2.Enabled = timers(1)
+            FT_Close(FT_Handle)
+            Environment.SetEnvironmentVariable("FTDI_STREAM", Nothing)
+            Environment.SetEnvironmentVariable("FTDI_LOG", Nothing)
+        End Try
+    End Sub
+
 End Class
