@@ -135,4 +135,42 @@ Public Class WindowsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Sheet32Button3WritesTheEnglishLanguageFrame()
+        ' Code 3 typed into the language row of sheet 32's configuration grid: Button3 sends frame 51 "GB".
+        Dim main = Forms.Form2
+        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
+        Dim chosen = main.ComboBox1.Text
+        Dim bare = main.CheckBox3.Checked
+        Stream("00")
+        Dim log = Environment.GetEnvironmentVariable("FTDI_LOG")
+        ' Picking the sheet on Form2 wakes its unit and starts Form2's polling (logged writes).
+        main.ComboBox1.Text = "32"
+        ' With CheckBox3 ticked Form4 opens bare (no message box, tree or init): build them here.
+        main.CheckBox3.Checked = True
+        Dim diag As New XR25_PC1_205.Form4
+        Try
+            diag.Show()
+            diag.Tree_TDB_X56()
+            diag.comopen()
+            IO.File.Delete(log)
+            diag.TabControl1.SelectedTab = diag.TabPage9
+            diag.DataGridView6.Rows(0).Cells(3).Value = "3"
+            diag.Button3.PerformClick()
+            Dim writes = IO.File.ReadAllLines(log).Where(Function(l) l.StartsWith("write ")).Select(Function(l) l.Substring(6))
+            Assert.Equal("04 40 01 01 46", String.Join(" ", writes))
+        Finally
+            diag.Close()
+            main.CheckBox3.Checked = bare
+            main.ComboBox1.Text = chosen
+            main.Timer1.Enabled = timers(0)
+            main.Timer2.Enabled = timers(1)
+            main.Timer4A.Enabled = timers(2)
+            main.Timer5A.Enabled = timers(3)
+            FT_Close(FT_Handle)
+            Environment.SetEnvironmentVariable("FTDI_STREAM", Nothing)
+            Environment.SetEnvironmentVariable("FTDI_LOG", Nothing)
+        End Try
+    End Sub
+
 End Class
