@@ -64,8 +64,6 @@ Public Class Form2Tests
         Press(main.OK)
         Assert.Same(main.TabPage2, main.TabControl1.SelectedTab)
         Assert.False(main.Timer1.Enabled)
-        main.Timer1.Enabled = False
-        main.Timer2.Enabled = False
         main.UsernameTextBox.Text = texts(0)
         main.PasswordTextBox.Text = texts(1)
         main.TextBox_License.Text = texts(2)

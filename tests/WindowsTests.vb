@@ -138,10 +138,7 @@ Public Class WindowsTests
     ''' <summary>Scan ECUs: the ticks for 7A (answering) and the next address AB (silent) add their rows.</summary>
     <Fact>
     Public Sub ScanTicksAddTheAnsweringAndTheSilentUnitsRows()
-        Dim path = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(path, "# only the engine unit answers" & vbLf & "# unit 7A" & vbLf & "00 00 55 D0 8F" & vbLf)
-        Environment.SetEnvironmentVariable("FTDI_STREAM", path)
-        Environment.SetEnvironmentVariable("FTDI_LOG", path & ".log")
+        Stream("# only the engine unit answers" & vbLf & "# unit 7A" & vbLf & "00 00 55 D0 8F")
         Dim timers = {Forms.Form2.Timer1.Enabled, Forms.Form2.Timer2.Enabled}
         Dim diag As New XR25_PC1_205.Form4
         Try
