@@ -91,11 +91,10 @@ public partial class Form4 : Form
 					frame_id_name = read_trame_id_293251();
 					frame_1_name = read_trame_293250();
 					frame_2_name = read_trame_293152();
-					// Only the identification frame's length is tested here. The decoding of
-					// frame_1_name and frame_2_name inside this block assumes those frames are
-					// also long enough. The numeric fields go up to position 76, and a Mid past
-					// the end gives "", so "&h" alone reaches ToDecimal.
-					if (Strings.Len(frame_id_name) > 20) {
+					// The identification frame and both data frames are length-tested here. The
+					// numeric fields go up to position 76 in frame_1_name and 61 in frame_2_name,
+					// and a Mid past the end gives "", so "&h" alone would reach ToDecimal.
+					if (Strings.Len(frame_id_name) > 20 & Strings.Len(frame_1_name) > 75 & Strings.Len(frame_2_name) > 60) {
 
 						TreeView1.Nodes[3].Text = "Trame 3251: (identification) " + frame_id_name;
 						// Fields sit three characters apart: two hex digits and one separator per
@@ -306,10 +305,10 @@ public partial class Form4 : Form
 						TreeView1.Nodes[3].Nodes[4].Text = "HARD:   " + Strings.Mid(frame_id_name, 36, 2);
 						}
 
-					// The length test only proves the frame has more than 20 characters. The
-					// fields below go up to position 76, and a shorter frame makes the "&h"
-					// conversion fail on an empty byte.
-					if (Strings.Len(frame_1_name) > 20) {
+					// The length test makes sure the frame reaches position 76, where the last
+					// field below ends; a shorter frame would make the "&h" conversion fail on an
+					// empty byte.
+					if (Strings.Len(frame_1_name) > 75) {
 						TreeView1.Nodes[4].Text = "Trame 3151:  " + frame_1_name;
 						TreeView1.Nodes[4].Nodes[0].Text = "CODE:   " + Strings.Mid(frame_1_name, 18, 2);
 						TreeView1.Nodes[4].Nodes[1].Text = "REPONSE TRAME 50H:   " + Strings.Mid(frame_1_name, 21, 2);
@@ -418,8 +417,7 @@ public partial class Form4 : Form
 							My.MyProject.Forms.Form2.L11D = "0";
 							}
 
-						// L12G is assigned here and again by the test on bin_01_5 just below. The
-						// later assignment decides the value the lamp keeps.
+						// L12G is assigned here and L12D by the test on bin_01_5 just below.
 						if (Strings.Mid(bin_01_1, 2, 1) == "1" | Strings.Mid(bin_01_1, 3, 1) == "1") {
 							My.MyProject.Forms.Form2.L12G = "1";
 							}
@@ -428,10 +426,10 @@ public partial class Form4 : Form
 							}
 
 						if (Strings.Mid(bin_01_5, 7, 1) == "1" | Strings.Mid(bin_01_5, 8, 1) == "1") {
-							My.MyProject.Forms.Form2.L12G = "1";
+							My.MyProject.Forms.Form2.L12D = "1";
 							}
 						else {
-							My.MyProject.Forms.Form2.L12G = "0";
+							My.MyProject.Forms.Form2.L12D = "0";
 							}
 						My.MyProject.Forms.Form2.L13G = "0";
 						My.MyProject.Forms.Form2.L13D = Strings.Mid(bin_01_2, 4, 1);
@@ -519,7 +517,7 @@ public partial class Form4 : Form
 						bin_01_2 = HexToBin(Strings.Mid(frame_1_name, 30, 2));
 					}
 
-					if (Strings.Len(frame_2_name) > 20) {
+					if (Strings.Len(frame_2_name) > 102) {
 						TreeView1.Nodes[5].Text = "Trame 3152:  " + frame_2_name;
 						TreeView1.Nodes[5].Nodes[0].Text = "FLGPP1:" + Strings.Mid(frame_2_name, 24, 2);
 						TreeView1.Nodes[5].Nodes[1].Text = "FLGPM1:" + Strings.Mid(frame_2_name, 27, 2);
@@ -676,8 +674,8 @@ public partial class Form4 : Form
 
 
 					// The last field read ends at position 124, so the frame must reach that
-					// length. A guard of more than 20 characters does not ensure it.
-					if (Strings.Len(frame_2_name) > 20) {
+					// length. The guard below ensures it.
+					if (Strings.Len(frame_2_name) > 123) {
 						TreeView1.Nodes[2].Text = "Trame 3152:" + frame_2_name;
 						TreeView1.Nodes[2].Nodes[0].Text = "DEF:   " + Strings.Mid(frame_2_name, 24, 2);
 						TreeView1.Nodes[2].Nodes[1].Text = "ETALOG:   " + Strings.Mid(frame_2_name, 27, 2);
@@ -871,13 +869,12 @@ public partial class Form4 : Form
 
 					if (Strings.Len(frame_2_name) > 20) {
 						TreeView1.Nodes[5].Text = "Trame 3152:  " + frame_2_name;
-						TreeView1.Nodes[5].Nodes[0].Text = "ETAIN1:" + Strings.Mid(frame_1_name, 27, 2);
-						TreeView1.Nodes[5].Nodes[1].Text = "ETAIN2:" + Strings.Mid(frame_1_name, 30, 2);
-						TreeView1.Nodes[5].Nodes[2].Text = "ETALOG1:" + Strings.Mid(frame_1_name, 33, 2);
-						TreeView1.Nodes[5].Nodes[3].Text = "ETALOG2:" + Strings.Mid(frame_1_name, 36, 2);
-						TreeView1.Nodes[5].Nodes[4].Text = "ETAOUT:" + Strings.Mid(frame_1_name, 39, 2);
-						// The first five labels of this node are cut from frame_1_name. From here
-						// on the fields come from frame_2_name.
+						TreeView1.Nodes[5].Nodes[0].Text = "ETAIN1:" + Strings.Mid(frame_2_name, 27, 2);
+						TreeView1.Nodes[5].Nodes[1].Text = "ETAIN2:" + Strings.Mid(frame_2_name, 30, 2);
+						TreeView1.Nodes[5].Nodes[2].Text = "ETALOG1:" + Strings.Mid(frame_2_name, 33, 2);
+						TreeView1.Nodes[5].Nodes[3].Text = "ETALOG2:" + Strings.Mid(frame_2_name, 36, 2);
+						TreeView1.Nodes[5].Nodes[4].Text = "ETAOUT:" + Strings.Mid(frame_2_name, 39, 2);
+						// All the labels of this node are cut from frame_2_name.
 						TreeView1.Nodes[5].Nodes[5].Text = "RPM:" + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2_name, 42, 2) + Strings.Mid(frame_2_name, 45, 2)), "#0000");
 						TreeView1.Nodes[5].Nodes[6].Text = "VBAT:" + Strings.Format(Convert.ToDouble(Conversions.ToDecimal("&h" + Strings.Mid(frame_2_name, 48, 2))) * 0.0312 + 8, "#00.0");
 						TreeView1.Nodes[5].Nodes[7].Text = "POS:" + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2_name, 51, 2)), "#000");
