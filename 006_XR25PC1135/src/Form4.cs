@@ -351,7 +351,7 @@ public partial class Form4 : Form
 					// 3152 is long enough. bin_17_1 and bin_17_2 are cut from frame_1_name here
 					// even if that frame failed its own guard. An empty frame_1_name gives "" to
 					// HexToBin.
-					if (Strings.Len(frame_2_name) > 20) {
+					if (Strings.Len(frame_2_name) > 60) {
 						TreeView1.Nodes[5].Text = "Trame 3152:  " + frame_2_name;
 						TreeView1.Nodes[5].Nodes[0].Text = "CODE:   " + Strings.Mid(frame_2_name, 18, 2);
 						TreeView1.Nodes[5].Nodes[1].Text = "REPONSE TRAME 50H:   " + Strings.Mid(frame_2_name, 21, 2);
@@ -867,7 +867,7 @@ public partial class Form4 : Form
 
 						}
 
-					if (Strings.Len(frame_2_name) > 20) {
+					if (Strings.Len(frame_2_name) > 102) {
 						TreeView1.Nodes[5].Text = "Trame 3152:  " + frame_2_name;
 						TreeView1.Nodes[5].Nodes[0].Text = "ETAIN1:" + Strings.Mid(frame_2_name, 27, 2);
 						TreeView1.Nodes[5].Nodes[1].Text = "ETAIN2:" + Strings.Mid(frame_2_name, 30, 2);
