@@ -172,9 +172,9 @@ Partial Public Class Form4
             trame_293250 = read_trame_293250()
             trame_293152 = read_trame_293152()
 
-            ' This check covers only the identification reply. The 3250 and 3152 decodes that
-            ' follow run inside the same If, so they depend on that one length.
-            If Len(trame_id) > 20 Then
+            ' The 3250 and 3152 decodes run inside the same If, so it also checks that each of
+            ' those replies reaches its last field, at 75 and 60.
+            If Len(trame_id) > 20 And Len(trame_293250) > 75 And Len(trame_293152) > 60 Then
                 TreeView1.Nodes(3).Text = "Trame 3251: (identification) " & trame_id
 
 
@@ -531,7 +531,7 @@ Partial Public Class Form4
 
 
             ' Frame 3250 is decoded only for X56, the one variant that read it this tick.
-            If Len(trame_293250) > 20 And ComboBox1.Text = "CLIM X56" Then
+            If Len(trame_293250) > 75 And ComboBox1.Text = "CLIM X56" Then
                 TreeView1.Nodes(4).Text = "Trame 3250:  " & trame_293250
                 TreeView1.Nodes(4).Nodes(0).Text = "CODE:   " & Mid(trame_293250, 18, 2)
                 TreeView1.Nodes(4).Nodes(1).Text = "REPONSE TRAME 50H:   " & Mid(trame_293250, 21, 2)
@@ -568,9 +568,9 @@ Partial Public Class Form4
                 TreeView1.Nodes(4).Nodes(16).Text = "TEMPERATURE: (°C)   " & Format(((Convert.ToDouble(CDec("&h" + (Mid(trame_293250, 75, 2)))) * 0.549) - 20), "#00")
             End If
 
-            ' Frame 3152 is decoded for every variant, as long as that reply alone is longer than
-            ' 20 characters.
-            If Len(trame_293152) > 20 Then
+            ' Frame 3152 is decoded for every variant, as long as that reply alone reaches its
+            ' last field, at 60.
+            If Len(trame_293152) > 60 Then
 
                 TreeView1.Nodes(5).Text = "Trame 3152:  " & trame_293152
                 TreeView1.Nodes(5).Nodes(0).Text = "CODE:   " & Mid(trame_293152, 18, 2)
@@ -751,7 +751,7 @@ Partial Public Class Form4
 
             End If
 
-            If Len(trame_7A_32) > 20 Then
+            If Len(trame_7A_32) > 102 Then
 
                 ' The key_ variables are not declared in this method, so they keep values from an
                 ' earlier tick or another unit until assigned here. MAP is raw × 3.7 + 103: 0x40 =
@@ -975,7 +975,7 @@ Partial Public Class Form4
             ' unit and variant stay selected.
             TextBox8.Text = TextBox8.Text + trame_7A_32 + vbNewLine
 
-            If Len(trame_7A_32) > 20 Then
+            If Len(trame_7A_32) > 123 Then
 
                 ' The scales match the unit 23 block, but every slot sits three characters later:
                 ' MAP at 54 here versus 51 there.
@@ -1230,7 +1230,7 @@ Partial Public Class Form4
 
             End If
 
-            If Len(trame_7A_32) > 20 Then
+            If Len(trame_7A_32) > 102 Then
 
                 TreeView1.Nodes(5).Text = "Trame 3152:  " & trame_7A_32
                 TreeView1.Nodes(5).Nodes(0).Text = "ETAIN1:  " & Mid((trame_7A_32), 27, 2)
@@ -1723,7 +1723,7 @@ Partial Public Class Form4
 
             trame_7A_32 = read_trame_3152()
 
-            If Len(trame_7A_32) > 10 Then
+            If Len(trame_7A_32) > 27 Then
 
                 TreeView1.Nodes(5).Text = "Trame 3152:  " & trame_7A_32
                 ' Speed is the 16-bit value × 0.01: 0x2710 = 10000 gives 100, shown "0100".
