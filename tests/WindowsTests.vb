@@ -79,6 +79,38 @@ Public Class WindowsTests
         End Try
     End Sub
 
+    ''' <summary>A 3250 or 3152 reply too short for its last field leaves its node as it was instead of throwing.</summary>
+    <Theory>
+    <InlineData("7", "", "Tree_Aircon_X48", 4)>
+    <InlineData("17", "CLIM X56", "Tree_Aircon_X54_X56", 5)>
+    <InlineData("23", "", "Tree_MM", 5)>
+    <InlineData("27-1", "Fenix 5", "Tree_Fenix5", 2)>
+    <InlineData("47-1", "Motronic 4.4.2", "tree_BOSCH4", 5)>
+    Public Sub Timer4LeavesTheNodeOfAShortDataFrame(ByVal unit As String, ByVal model As String, ByVal tree As String, ByVal node As Integer)
+        Stream(String.Join(" ", Enumerable.Repeat("31", 15)))
+        Dim main = Forms.Form2
+        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
+        Dim chosen = main.ComboBox1.Text
+        main.ComboBox1.Text = unit
+        Dim diag As New XR25_PC1_205.Form4
+        Try
+            diag.ComboBox1.Text = model
+            CallByName(diag, tree, CallType.Method)
+            diag.comopen()
+            Dim before = diag.TreeView1.Nodes(node).Text
+            GetType(XR25_PC1_205.Form4).GetMethod("Timer4_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(diag, {Nothing, EventArgs.Empty})
+            Assert.Equal(before, diag.TreeView1.Nodes(node).Text)
+        Finally
+            diag.Dispose()
+            main.ComboBox1.Text = chosen
+            main.Timer1.Enabled = timers(0)
+            main.Timer2.Enabled = timers(1)
+            main.Timer4A.Enabled = timers(2)
+            main.Timer5A.Enabled = timers(3)
+            FT_Close(FT_Handle)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DialsPlotTheValuesTheSheetsSet()
         Dim main = Forms.Form2
