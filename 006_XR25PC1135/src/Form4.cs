@@ -176,16 +176,16 @@ public partial class Form4 : Form
 						TreeView1.Nodes[5].Nodes[7].Text = "FLGP6:   " + Strings.Mid(frame_2, 39, 2);
 						// Multiplying the decimal by 1 leaves the raw byte value unscaled. 0x2A is
 						// shown as "042".
-						TreeView1.Nodes[5].Nodes[8].Text = "TEMPERATURE EXTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 42, 2)) * Convert.ToDecimal(1), "#000");
-						TreeView1.Nodes[5].Nodes[9].Text = "TEMPERATURE EVAPORATEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 45, 2)) * Convert.ToDecimal(1), "#000");
+						TreeView1.Nodes[5].Nodes[8].Text = "TEMPERATURE EXTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 42, 2)) * 1, "#000");
+						TreeView1.Nodes[5].Nodes[9].Text = "TEMPERATURE EVAPORATEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 45, 2)) * 1, "#000");
 						// Unlike its neighbours this byte is scaled: 0x80 gives 128 * 0.549 - 20 =
 						// 50.27, shown as "050".
 						TreeView1.Nodes[5].Nodes[10].Text = "TEMPERATURE EAU:   " + Strings.Format(Convert.ToDouble(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 48, 2))) * 0.549 - 20, "#000");
-						TreeView1.Nodes[5].Nodes[11].Text = "TEMPERATURE INTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 51, 2)) * Convert.ToDecimal(1), "#000");
-						TreeView1.Nodes[5].Nodes[12].Text = "VITESSE GMV:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 54, 2)) * Convert.ToDecimal(1), "#000");
+						TreeView1.Nodes[5].Nodes[11].Text = "TEMPERATURE INTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 51, 2)) * 1, "#000");
+						TreeView1.Nodes[5].Nodes[12].Text = "VITESSE GMV:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 54, 2)) * 1, "#000");
 						// Example: 0x80 = 128 * 0.006944 = 0.89, shown as "001".
 						TreeView1.Nodes[5].Nodes[13].Text = "POS VOLET DE MIXAGE:   " + Strings.Format(Convert.ToDouble(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 57, 2))) * 0.006944, "#000");
-						TreeView1.Nodes[5].Nodes[14].Text = "COMPENSATEUR DE SURFACE:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 60, 2)) * Convert.ToDecimal(1), "#000");
+						TreeView1.Nodes[5].Nodes[14].Text = "COMPENSATEUR DE SURFACE:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 60, 2)) * 1, "#000");
 
 						// The six FLGP bytes of frame 3152 are turned into bit strings for the
 						// lamp table below. bin_01_2, from position 27, drives several lamps.
@@ -361,13 +361,13 @@ public partial class Form4 : Form
 						TreeView1.Nodes[5].Nodes[5].Text = "FLGP4:   " + Strings.Mid(frame_2, 33, 2);
 						TreeView1.Nodes[5].Nodes[6].Text = "FLGP5:   " + Strings.Mid(frame_2, 36, 2);
 						TreeView1.Nodes[5].Nodes[7].Text = "FLGP6:   " + Strings.Mid(frame_2, 39, 2);
-						TreeView1.Nodes[5].Nodes[8].Text = "TEMPERATURE EXTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 42, 2)) * Convert.ToDecimal(1), "#000");
-						TreeView1.Nodes[5].Nodes[9].Text = "TEMPERATURE EVAPORATEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 45, 2)) * Convert.ToDecimal(1), "#000");
+						TreeView1.Nodes[5].Nodes[8].Text = "TEMPERATURE EXTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 42, 2)) * 1, "#000");
+						TreeView1.Nodes[5].Nodes[9].Text = "TEMPERATURE EVAPORATEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 45, 2)) * 1, "#000");
 						TreeView1.Nodes[5].Nodes[10].Text = "TEMPERATURE EAU:   " + Strings.Format(Convert.ToDouble(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 48, 2))) * 0.549 - 20, "#000");
-						TreeView1.Nodes[5].Nodes[11].Text = "TEMPERATURE INTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 51, 2)) * Convert.ToDecimal(1), "#000");
-						TreeView1.Nodes[5].Nodes[12].Text = "VITESSE GMV:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 54, 2)) * Convert.ToDecimal(1), "#000");
+						TreeView1.Nodes[5].Nodes[11].Text = "TEMPERATURE INTERIEUR:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 51, 2)) * 1, "#000");
+						TreeView1.Nodes[5].Nodes[12].Text = "VITESSE GMV:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 54, 2)) * 1, "#000");
 						TreeView1.Nodes[5].Nodes[13].Text = "POS VOLET DE MIXAGE:   " + Strings.Format(Convert.ToDouble(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 57, 2))) * 0.006944, "#000");
-						TreeView1.Nodes[5].Nodes[14].Text = "COMPENSATEUR DE SURFACE:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 60, 2)) * Convert.ToDecimal(1), "#000");
+						TreeView1.Nodes[5].Nodes[14].Text = "COMPENSATEUR DE SURFACE:   " + Strings.Format(Conversions.ToDecimal("&h" + Strings.Mid(frame_2, 60, 2)) * 1, "#000");
 
 						bin_01_1 = HexToBin(Strings.Mid(frame_2, 24, 2));
 						bin_01_2 = HexToBin(Strings.Mid(frame_2, 27, 2));
