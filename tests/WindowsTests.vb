@@ -57,7 +57,7 @@ Public Class WindowsTests
         End Using
     End Sub
 
-    ''' <summary>Units whose Timer4 fields were moved to the nodes that 007's trees give them.</summary>
+    ''' <summary>Units whose Timer4 fields go into the nodes that 007's trees give them.</summary>
     <Theory>
     <InlineData("39", "tree_TIR_IR", 4, "No Hardware:   ")>
     <InlineData("41", "tree_charger", 6, "Calibration:")>
