@@ -55,7 +55,7 @@ Namespace Global.AxMSChart20Lib
             If values.Count < 2 Then Return
             Dim rows = values.Keys.OrderBy(Function(r) r).ToList()
             Dim largest = Math.Max(1.0, values.Values.Max())
-            Dim points = rows.Select(Function(r, k) New PointF(k * (Width - 1) / (rows.Count - 1), CSng((Height - 1) * (1 - values(r) / largest)))).ToArray()
+            Dim points = rows.Select(Function(r, k) New PointF(k * (Width - 1) / (rows.Count - 1), (Height - 1) * (1 - values(r) / largest))).ToArray()
             e.Graphics.DrawLines(Pens.Blue, points)
         End Sub
     End Class
