@@ -47,6 +47,8 @@ Public Class Form2Tests
 
     <Fact>
     Public Sub ObdConnectorStopsTheTwelvePinPolling()
+        ' A K-line sheet picked before leaves the connector on OBD: start from none, so picking OBD is a change.
+        main.ComboBox2.SelectedIndex = -1
         XR25_PC1_205.My.MyProject.Forms.Form1.Timer1.Enabled = True
         main.ComboBox2.SelectedItem = "OBD"
         Assert.False(XR25_PC1_205.My.MyProject.Forms.Form1.Timer1.Enabled)

@@ -64,8 +64,10 @@ Public Class WindowsTests
     <InlineData("48", "tree_AIRBAG", 4, "No Renault:   ")>
     Public Sub Timer4WritesIntoTheNodesOfThisCopysTrees(ByVal unit As String, ByVal tree As String, ByVal child As Integer, ByVal label As String)
         Stream(String.Join(" ", Enumerable.Range(0, 40).Select(Function(k) "3" & (k Mod 10))))
-        Dim chosen = Forms.Form2.ComboBox1.Text
-        Forms.Form2.ComboBox1.Text = unit
+        Dim main = Forms.Form2
+        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
+        Dim chosen = main.ComboBox1.Text
+        main.ComboBox1.Text = unit
         Dim diag As New XR25_PC1_205.Form4
         Try
             CallByName(diag, tree, CallType.Method)
@@ -74,7 +76,12 @@ Public Class WindowsTests
             Assert.StartsWith(label, diag.TreeView1.Nodes(3).Nodes(child).Text)
         Finally
             diag.Dispose()
-            Forms.Form2.ComboBox1.Text = chosen
+            ' Picking the sheet woke its unit and started Form2's polling: stop it as it was.
+            main.ComboBox1.Text = chosen
+            main.Timer1.Enabled = timers(0)
+            main.Timer2.Enabled = timers(1)
+            main.Timer4A.Enabled = timers(2)
+            main.Timer5A.Enabled = timers(3)
             FT_Close(FT_Handle)
         End Try
     End Sub
