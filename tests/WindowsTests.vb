@@ -30,13 +30,27 @@ Public Class WindowsTests
         Environment.SetEnvironmentVariable("FTDI_LOG", path & ".log")
     End Sub
 
+    ''' <summary>Picks the sheet on Form2, which wakes its unit and starts Form2's polling; the
+    ''' returned action picks the earlier sheet back and sets the polling timers as they were.</summary>
+    Private Shared Function PickSheet(ByVal sheet As String) As Action
+        Dim main = Forms.Form2
+        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
+        Dim chosen = main.ComboBox1.Text
+        main.ComboBox1.Text = sheet
+        Return Sub()
+                   main.ComboBox1.Text = chosen
+                   main.Timer1.Enabled = timers(0)
+                   main.Timer2.Enabled = timers(1)
+                   main.Timer4A.Enabled = timers(2)
+                   main.Timer5A.Enabled = timers(3)
+               End Sub
+    End Function
+
     <Fact>
     Public Sub OBDConnectionShowsTheUnitTreeFilledByTimer4()
         Dim main = Forms.Form2
-        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled}
-        Dim unit = main.ComboBox1.Text
         Stream(String.Join(" ", Enumerable.Repeat("4B", 32)))
-        main.ComboBox1.Text = "5"
+        Dim restore = PickSheet("5")
         Using closer = MessageBoxCloser()
             main.OBDConnectionToolStripMenuItem2.PerformClick()
             Dim diag = Forms.Form4
@@ -49,9 +63,7 @@ Public Class WindowsTests
                 Assert.Equal("Identification Calculateur:  4B", diag.TreeView1.Nodes(3).Nodes(0).Text)
             Finally
                 diag.Close()
-                main.ComboBox1.Text = unit
-                main.Timer1.Enabled = timers(0)
-                main.Timer2.Enabled = timers(1)
+                restore()
                 FT_Close(FT_Handle)
             End Try
         End Using
@@ -64,10 +76,7 @@ Public Class WindowsTests
     <InlineData("48", "tree_AIRBAG", 4, "No Renault:   ")>
     Public Sub Timer4WritesIntoTheNodesOfThisCopysTrees(ByVal unit As String, ByVal tree As String, ByVal child As Integer, ByVal label As String)
         Stream(String.Join(" ", Enumerable.Range(0, 40).Select(Function(k) "3" & (k Mod 10))))
-        Dim main = Forms.Form2
-        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
-        Dim chosen = main.ComboBox1.Text
-        main.ComboBox1.Text = unit
+        Dim restore = PickSheet(unit)
         Dim diag As New XR25_PC1_205.Form4
         Try
             CallByName(diag, tree, CallType.Method)
@@ -76,12 +85,7 @@ Public Class WindowsTests
             Assert.StartsWith(label, diag.TreeView1.Nodes(3).Nodes(child).Text)
         Finally
             diag.Dispose()
-            ' Picking the sheet woke its unit and started Form2's polling: stop it as it was.
-            main.ComboBox1.Text = chosen
-            main.Timer1.Enabled = timers(0)
-            main.Timer2.Enabled = timers(1)
-            main.Timer4A.Enabled = timers(2)
-            main.Timer5A.Enabled = timers(3)
+            restore()
             FT_Close(FT_Handle)
         End Try
     End Sub
@@ -95,10 +99,7 @@ Public Class WindowsTests
     <InlineData("47-1", "Motronic 4.4.2", "tree_BOSCH4", 5)>
     Public Sub Timer4LeavesTheNodeOfAShortDataFrame(ByVal unit As String, ByVal model As String, ByVal tree As String, ByVal node As Integer)
         Stream(String.Join(" ", Enumerable.Repeat("31", 15)))
-        Dim main = Forms.Form2
-        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
-        Dim chosen = main.ComboBox1.Text
-        main.ComboBox1.Text = unit
+        Dim restore = PickSheet(unit)
         Dim diag As New XR25_PC1_205.Form4
         Try
             diag.ComboBox1.Text = model
@@ -109,11 +110,7 @@ Public Class WindowsTests
             Assert.Equal(before, diag.TreeView1.Nodes(node).Text)
         Finally
             diag.Dispose()
-            main.ComboBox1.Text = chosen
-            main.Timer1.Enabled = timers(0)
-            main.Timer2.Enabled = timers(1)
-            main.Timer4A.Enabled = timers(2)
-            main.Timer5A.Enabled = timers(3)
+            restore()
             FT_Close(FT_Handle)
         End Try
     End Sub
@@ -204,13 +201,10 @@ Public Class WindowsTests
     Public Sub Sheet32Button3WritesTheEnglishLanguageFrame()
         ' Code 3 typed into the language row of sheet 32's configuration grid: Button3 sends frame 51 "GB".
         Dim main = Forms.Form2
-        Dim timers = {main.Timer1.Enabled, main.Timer2.Enabled, main.Timer4A.Enabled, main.Timer5A.Enabled}
-        Dim chosen = main.ComboBox1.Text
         Dim bare = main.CheckBox3.Checked
         Stream("00")
         Dim log = Environment.GetEnvironmentVariable("FTDI_LOG")
-        ' Picking the sheet on Form2 wakes its unit and starts Form2's polling (logged writes).
-        main.ComboBox1.Text = "32"
+        Dim restore = PickSheet("32")
         ' With CheckBox3 ticked Form4 opens bare (no message box, tree or init): build them here.
         main.CheckBox3.Checked = True
         Dim diag As New XR25_PC1_205.Form4
@@ -227,11 +221,7 @@ Public Class WindowsTests
         Finally
             diag.Close()
             main.CheckBox3.Checked = bare
-            main.ComboBox1.Text = chosen
-            main.Timer1.Enabled = timers(0)
-            main.Timer2.Enabled = timers(1)
-            main.Timer4A.Enabled = timers(2)
-            main.Timer5A.Enabled = timers(3)
+            restore()
             FT_Close(FT_Handle)
             Environment.SetEnvironmentVariable("FTDI_STREAM", Nothing)
             Environment.SetEnvironmentVariable("FTDI_LOG", Nothing)
