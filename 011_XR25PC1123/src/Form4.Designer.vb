@@ -1,4 +1,4 @@
-Partial Public Class Form4
+Partial Class Form4
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -13,7 +13,7 @@ Partial Public Class Form4
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.Timer4 = New System.Windows.Forms.Timer(Me.components)
+        Me.timer4 = New System.Windows.Forms.Timer(Me.components)
         Me.TextBox6 = New System.Windows.Forms.TextBox()
         Me.Timer5 = New System.Windows.Forms.Timer(Me.components)
         Me.TextBox7 = New System.Windows.Forms.TextBox()
@@ -139,9 +139,9 @@ Partial Public Class Form4
         Me.Label2.TabIndex = 5
         Me.Label2.Text = "Data"
         '
-        'Timer4
+        'timer4
         '
-        Me.Timer4.Interval = 600
+        Me.timer4.Interval = 600
         '
         'TextBox6
         '
