@@ -18,7 +18,7 @@ Module ECU_Detect
         M1 = ""
         SW1 = False
 
-        ' Normal mode maps i1 = 1 to 33 onto a fixed list of known addresses, for example i1 = 10
+        ' Normal mode maps i1 = 1 to 34 onto a fixed list of known addresses, for example i1 = 10
         ' gives "13". Any other value of i1 leaves M1 empty.
         If (Form2.CheckBox_detectall.CheckState = CheckState.Unchecked) Then
 
@@ -55,6 +55,7 @@ Module ECU_Detect
             If (i1 = 31) Then M1 = "AE"
             If (i1 = 32) Then M1 = "B0"
             If (i1 = 33) Then M1 = "F1"
+            If (i1 = 34) Then M1 = "04"
 
             ' Every vehicle except Megane 1 also gets a 9600 baud attempt for these addresses. An
             ' address can answer at more than one rate, and each answer adds its own grid row and
@@ -77,9 +78,9 @@ Module ECU_Detect
             End If
 
             i1 = i1 + 1
-            ' i1 is compared after the increment, so "F1" (i1 = 33) is the last address probed
+            ' i1 is compared after the increment, so "04" (i1 = 34) is the last address probed
             ' before the timers switch back.
-            If (i1 > 33) Then
+            If (i1 > 34) Then
                 Form2.Timer11.Enabled = False
                 Form2.Timer1.Enabled = True
                 Form2.Timer2.Enabled = True
