@@ -1496,11 +1496,11 @@ Module Entry
 
             End If
             ' The last character is the letter I, kept apart from B481 with the digit one.
-            ' This branch sets only the engine box, to the literal ---. The fuel box is left
-            ' as the previous lookup set it.
+            ' This branch sets the engine box to the literal --- and clears the fuel box.
             If Form2.TextBox_Chassis.Text = "B48I" Then
 
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
                 'F6R - SGH 2,0 8v
                 'Fenix5
 
@@ -1525,11 +1525,12 @@ Module Entry
             End If
             ' The last character is the letter O, not the digit zero. B480 near the top of
             ' this block is a different code with a different result, so the two must not be
-            ' retyped or merged. This branch writes only the literal --- to the engine box.
-            ' The fuel box keeps whatever an earlier lookup left in it.
+            ' retyped or merged. This branch writes the literal --- to the engine box.
+            ' The fuel box is cleared.
             If Form2.TextBox_Chassis.Text = "B48O" Then
 
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
                 'D7F - SCAG
                 'Fenix5 - CARB
 
@@ -1558,13 +1559,13 @@ Module Entry
                 'Fenix5 - CARB
 
             End If
-            ' Writes the literal --- to the engine box and nothing to the fuel box, so the
-            ' earlier fuel text remains.
+            ' Writes the literal --- to the engine box and clears the fuel box.
             If Form2.TextBox_Chassis.Text = "B48W" Then
 
                 'D7X-SCAG Fenix1 na 170707
 
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
                 'D7X - SCAG - ES9J4 FENIX 2
                 'Fenix5
 
@@ -1695,6 +1696,7 @@ Module Entry
 
                 'f6r - 1,9 dTi(61)
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
 
             End If
             ' The fuel value here is 3B, while B48J writes CARB for the same F2R engine.
@@ -1714,11 +1716,11 @@ Module Entry
                 Form2.TextBox_FENIXXR25.Text = "3B"
             End If
             ' The last character is the letter O. L480 is a separate code that writes J8S and
-            ' DIESEL. Only the engine box is written here, so the fuel box keeps its previous
-            ' contents.
+            ' DIESEL. The engine box gets --- here and the fuel box is cleared.
             If Form2.TextBox_Chassis.Text = "L48O" Then
 
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
                 'D7F - SCAG
                 'Fenix3
 
@@ -1747,11 +1749,11 @@ Module Entry
                 'Fenix5 - CARB
 
             End If
-            ' Only the engine box is written, with the literal ---. The fuel box keeps
-            ' whatever was there before this code was looked up.
+            ' The engine box is written with the literal --- and the fuel box is cleared.
             If Form2.TextBox_Chassis.Text = "L48W" Then
 
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
 
             End If
             If Form2.TextBox_Chassis.Text = "L48Y" Then
@@ -2104,11 +2106,11 @@ Module Entry
                 Form2.TextBox_FENIXXR25.Text = "OBD"
 
             End If
-            ' Only the engine box is set here. The fuel box is not written, so it still shows
-            ' the result of the previous lookup.
+            ' F9Q is a diesel engine, as for B56J.
             If Form2.TextBox_Chassis.Text = "B56W" Then
 
                 Form2.TextBox_ENGINEXR25.Text = "F9Q"
+                Form2.TextBox_FENIXXR25.Text = "DIESEL"
 
             End If
 
