@@ -60,18 +60,18 @@ Module Fiche_18
         Form2.TREE_OBD.Nodes.Add("Trame 3151: (Information générales)")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Etat calculateur:")
 
-        Form2.TREE_OBD.Nodes(3).Nodes.Add("NRenault:") '0
-        Form2.TREE_OBD.Nodes(3).Nodes.Add("Jour derniere intervention:") '1
-        Form2.TREE_OBD.Nodes(3).Nodes.Add("Mois derniere intervention:") '2
-        Form2.TREE_OBD.Nodes(3).Nodes.Add("Annee derniere intervention:") '3
-        Form2.TREE_OBD.Nodes(3).Nodes.Add("Nombre d'effacements EEPROM:") '4
-        Form2.TREE_OBD.Nodes(3).Nodes.Add("Capteur de reset a chaud:") '5
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("NRenault:") '0
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("Jour derniere intervention:") '1
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("Mois derniere intervention:") '2
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("Annee derniere intervention:") '3
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("Nombre d'effacements EEPROM:") '4
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("Capteur de reset a chaud:") '5
 
         Form2.TREE_OBD.Nodes.Add("Trame 3152: (Etats des entrées)")
-        Form2.TREE_OBD.Nodes(4).Nodes.Add("Etat des entrées:")
-        Form2.TREE_OBD.Nodes(4).Nodes.Add("Etat des commandes 1:")
-        Form2.TREE_OBD.Nodes(4).Nodes.Add("Etat des commandes 2:")
-        Form2.TREE_OBD.Nodes(4).Nodes.Add("Etat des commandes 3:")
+        Form2.TREE_OBD.Nodes(5).Nodes.Add("Etat des entrées:")
+        Form2.TREE_OBD.Nodes(5).Nodes.Add("Etat des commandes 1:")
+        Form2.TREE_OBD.Nodes(5).Nodes.Add("Etat des commandes 2:")
+        Form2.TREE_OBD.Nodes(5).Nodes.Add("Etat des commandes 3:")
 
         Form2.TREE_OBD.Nodes.Add("Trame 3153: (Défauts Présents)")
         '-- GRID FICHA --------------------------------------------------------------------------------------------------------------
@@ -97,10 +97,10 @@ Module Fiche_18
             Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Nclient:" & Mid$(TRAME_ID, 27, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Signature programme:" & Mid$(TRAME_ID, 30, 2)
 
-            Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: (Etats des entrées)" & TRAME_3151
+            Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: (Information générales)" & TRAME_3151
 
 
-            Form2.TREE_OBD.Nodes(5).Text = "Trame 3152: (Défauts Présents)" & TRAME_3152
+            Form2.TREE_OBD.Nodes(5).Text = "Trame 3152: (Etats des entrées)" & TRAME_3152
 
 
         End If
