@@ -42,7 +42,7 @@ Module Fiche_24
         ' this order must stay as it is.
         Form2.TREE_OBD.Nodes.Add("Addres: 6E") ' Calulateur XR25_PC1_205
         Form2.TREE_OBD.Nodes.Add("Keyword1: 57") ' Calulateur XR25_PC1_205
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 85") ' Calulateur XR25_PC1_205
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 85") ' Calulateur XR25_PC1_205
 
         Form2.TREE_OBD.Nodes.Add("Trame 3150: (identification)")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Reference Renault:")
