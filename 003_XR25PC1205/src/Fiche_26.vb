@@ -90,6 +90,7 @@ Module Fiche_26
         End If
         ' Synthase de la trame2
         etain1 = HexToBin(Mid(TRAME_3151, 24, 2))
+        etain2 = etain1
         flgp1 = HexToBin(Mid(TRAME_3151, 27, 2))
         flgp2 = HexToBin(Mid(TRAME_3151, 30, 2))
         Form2.L1G = "0"
