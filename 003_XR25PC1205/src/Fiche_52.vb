@@ -41,6 +41,7 @@ Module Fiche_52
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Selection du mode diagnostique:")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Selection de salve no 2:")
 
+        Form2.TREE_OBD.Nodes.Add("Etats:")
         Form2.TREE_OBD.Nodes(5).Nodes.Add("Etat des entrées:")
         Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes.Add("-:")
         Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes.Add("-:")
