@@ -48,9 +48,9 @@ Public Class Form1
         FT_Status = FT_OpenByDescription(FT_Description, FT_OPEN_BY_DESCRIPTION, FT_Handle)
         If FT_Status <> FT_OK Then MsgBox("Failed to open device.") : Exit Sub
         FT_Status = FT_ResetDevice(FT_Handle)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
         FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
         ' Line speed and the settings text are set in order, and a later match overrides an
         ' earlier one, so ComboBox1 "22" ends at 10400.
         FT_Status = FT_SetBaudRate(FT_Handle, 62500)
@@ -65,7 +65,7 @@ Public Class Form1
             Form2.TextBox1.Text = "9600,N,8,1"
             Me.Text = "Renault 12 pin con. 9600 baud   ABS Bendix"
         End If
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
 
         If Form2.ComboBox1.Text = "2" Then
             FT_Status = FT_SetBaudRate(FT_Handle, 9600)
@@ -78,13 +78,13 @@ Public Class Form1
             Form2.TextBox1.Text = "10K4,N,8,1"
         End If
         FT_Status = FT_SetDataCharacteristics(FT_Handle, FT_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
         FT_Status = FT_SetFlowControl(FT_Handle, 0, 0, 0)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
         FT_Status = FT_SetTimeouts(FT_Handle, 500, 500)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
         FT_Status = FT_SetLatencyTimer(FT_Handle, 2)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
 
         For i = 1 To 2
             TextBox4.Text = i
@@ -151,7 +151,7 @@ Public Class Form1
         ' it, so the position TFR4 reads always exists.
         Texts = Space(FT_RxQ_Bytes + 1)
         FT_Status = FT_Read_String(FT_Handle, Texts, FT_RxQ_Bytes, x)
-        If FT_Status <> FT_OK Then Exit Sub
+        If FT_Status <> FT_OK Then FT_Close(FT_Handle) : Exit Sub
         ' x can be below the requested count when the 500 ms read timeout expires.
         TextBox6.Text = x
         For i = 1 To Texts.Length
