@@ -924,11 +924,15 @@ Partial Public Class Form2
     ''' <summary>
     ''' Process.Start with a document path opens it in the program Windows associates with its
     ''' extension. The path is absolute, so the file must exist at that spot on the running machine.
-    ''' A missing file or missing association raises Win32Exception, which no help handler here
-    ''' catches.
+    ''' A missing file or missing association raises Win32Exception, which this handler catches and
+    ''' reports in a message box.
     ''' </summary>
     Private Sub ManualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("c:\website\CLIP\Resources\XR25-manual.pdf")
+        Try
+            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\XR25-manual.pdf")
+        Catch ex As System.ComponentModel.Win32Exception
+            MsgBox(ex.Message)
+        End Try
 
     End Sub
 
@@ -940,11 +944,19 @@ Partial Public Class Form2
     ''' A .txt path opens in the default text editor. This program never reads the file itself.
     ''' </summary>
     Private Sub VersionsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionsToolStripMenuItem1.Click
-        System.Diagnostics.Process.Start("c:\website\CLIP\Resources\versions.txt")
+        Try
+            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\versions.txt")
+        Catch ex As System.ComponentModel.Win32Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub RegisteringKeyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisteringKeyToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("c:\website\CLIP\Resources\key.txt")
+        Try
+            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\key.txt")
+        Catch ex As System.ComponentModel.Win32Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub ReadmeToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -952,7 +964,11 @@ Partial Public Class Form2
     End Sub
 
     Private Sub AboutXR25PCToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutXR25PCToolStripMenuItem1.Click
-        System.Diagnostics.Process.Start("c:\website\CLIP\Resources\about.txt")
+        Try
+            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\about.txt")
+        Catch ex As System.ComponentModel.Win32Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub ECUlistRenaultToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
