@@ -28,6 +28,7 @@ Partial Public Class Form2
         ' check does not touch Timer1. "A1" also keeps "Empty", because its branch sets no
         ' connector.
         ComboBox2.Text = "Empty"
+        Dim previousImage As Image = PictureBox1.Image
 
         'combobox 1 selection **************************************************
         If ComboBox1.Text = "A1" Then
@@ -794,7 +795,7 @@ Partial Public Class Form2
 
         ElseIf ComboBox1.Text = "66" Then
             CheckBox17.CheckState = CheckState.Checked
-            PictureBox1.Image = Image.FromFile("C:\website\CLIP\Resources\xr2553.gif")
+            PictureBox1.Image = Image.FromFile("C:\website\CLIP\Resources\xr2566.gif")
             fiche = "66"
             ComboBox2.Text = "OBD"
             Fiche_66.Init_Fiche_66()
@@ -821,6 +822,9 @@ Partial Public Class Form2
 
         End If
 
+        If previousImage IsNot Nothing AndAlso previousImage IsNot PictureBox1.Image Then
+            previousImage.Dispose()
+        End If
 
         'Clipprotocole
 
