@@ -9,6 +9,7 @@ Partial Public Class Form2
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' idset is cleared on every change, including names that match no branch.
         idset = 0
+        Dim previousImage As Image = PictureBox1.Image
         ' Sheets A1, 1, 13, 14, 22, 23 and 26 set no connector type, so ComboBox2 keeps whatever
         ' the sheet chosen before them set.
         If ComboBox1.Text = "A1" Then
@@ -276,6 +277,9 @@ Partial Public Class Form2
             PictureBox1.Image = Image.FromFile("C:\website\CLIP\Resources\xr2563.gif")
             fiche = "63"
             ComboBox2.Text = "OBD"
+        End If
+        If previousImage IsNot Nothing AndAlso previousImage IsNot PictureBox1.Image Then
+            previousImage.Dispose()
         End If
     End Sub
 
