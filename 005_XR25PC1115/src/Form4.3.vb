@@ -39,7 +39,7 @@ Partial Public Class Form4
         ' Asks only for the snapshot count, so the read is met by bytes already queued.
         FT_Status = FT_Read_String(FT_Handle, long_trame, FT_RxQ_Bytes, LongChaine)
 
-        For i = 1 To long_trame.Length
+        For i = 1 To LongChaine
             ' Each character stands for one received byte. Hex drops the leading zero, so 0x0A
             ' gives "A" and is padded to "0A" to keep every pair two characters wide.
             oct = Hex(Asc(Mid$(long_trame, i, 1)))
@@ -128,7 +128,7 @@ Partial Public Class Form4
     End Function
 
     ''' <summary>
-    ''' Sends 81 2C F1 81 19, with 0x2C in the second position where read_kw has 0x7A.
+    ''' Sends 81 2C F1 81 1F, with 0x2C in the second position where read_kw has 0x7A.
     ''' </summary>
     Public Function read_kw01a() As String
         Dim LongChaine As Integer
@@ -148,7 +148,7 @@ Partial Public Class Form4
 
         numOctet = &H81
         FT_Write_Bytes(FT_Handle, numOctet, 1, 1)
-        numOctet = &H19
+        numOctet = &H1F
         FT_Write_Bytes(FT_Handle, numOctet, 1, 1)
 
         System.Threading.Thread.CurrentThread.Sleep(50)
