@@ -241,7 +241,7 @@ Partial Public Class Form4
         charac = &H80
         charac_lu = 1
         Call FT_Write_Bytes(FT_Handle, charac, 1, charac_lu)
-        charac = &H84
+        charac = &HA4
         charac_lu = 1
         Call FT_Write_Bytes(FT_Handle, charac, 1, charac_lu)
 
