@@ -79,15 +79,15 @@ Partial Public Class Form4
 
                 End If
                 ' The 3151 and 3152 reads sit inside the identification length check, so they run
-                ' only when identification returned more than five characters. These two frames
-                ' get no length check of their own, and a short reply makes the hex conversions
-                ' throw.
+                ' only when identification returned more than five characters. The 3151 and 3152
+                ' fields are decoded only when each reply reaches its own last field.
                 datatrame2 = read_trame_293250()
                 ' Only "Trame" (5 characters) is compared here, so any heading starting with that
                 ' word gets replaced.
                 If Mid(TreeView1.Nodes(4).Text, 1, 5) = "Trame" Then
                     TreeView1.Nodes(4).Text = "Trame 3151:  " & datatrame2
                 End If
+                If Len(datatrame2) > 75 Then
                 If Mid(TreeView1.Nodes(4).Nodes(0).Text, 1, 4) = "CODE" Then
                     TreeView1.Nodes(4).Nodes(0).Text = "CODE:   " & Mid(datatrame2, 18, 2)
                 End If
@@ -160,12 +160,14 @@ Partial Public Class Form4
                     TreeView1.Nodes(4).Nodes(16).Text = "TEMPERATURE: " & "(°C)   " & Format(CDbl(CDec("&h" & Mid(datatrame2, 75, 2)) * 0.549 - 20.0), ("#00"))
                 End If
 
+                End If
                 datatrame3 = read_trame_293152()
                 If Mid(TreeView1.Nodes(5).Text, 1, 5) = "Trame" Then
                     ' The 3152 frame uses the same layout start as 3151: code at 18, reply at 21.
                     TreeView1.Nodes(5).Text = "Trame 3152:  " & datatrame3
 
                 End If
+                If Len(datatrame3) > 60 Then
                 If Mid(TreeView1.Nodes(5).Nodes(0).Text, 1, 4) = "CODE" Then
                     TreeView1.Nodes(5).Nodes(0).Text = "CODE:   " & Mid(datatrame3, 18, 2)
 
@@ -223,6 +225,7 @@ Partial Public Class Form4
                 End If
                 If Mid(TreeView1.Nodes(5).Nodes(14).Text, 1, 12) = "COMPENSATEUR" Then
                     TreeView1.Nodes(5).Nodes(14).Text = "COMPENSATEUR DE SURFACE:   " & Format(CDec("&h" & Mid(datatrame3, 60, 2)) * 1, ("#000"))
+                End If
                 End If
             End If
         End If
@@ -302,9 +305,9 @@ Partial Public Class Form4
 
                 End If
             End If
-            ' Passing this check does not ensure every field is present. The last field read
+            ' Passing this check ensures every field is present. The last field read
             ' starts at position 34, and a missing field makes CDec of "&h" throw.
-            If Len(datatrame5) > 20 Then
+            If Len(datatrame5) > 34 Then
                 If Mid(TreeView1.Nodes(11).Text, 1, 11) = "Trame 21AA:" Then
                     TreeView1.Nodes(11).Text = "Trame 21AA:" & datatrame5
 
@@ -498,11 +501,11 @@ Partial Public Class Form4
 
             End If
             If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 18) = "Version logiciele:" Then
-                TreeView1.Nodes(3).Nodes(4).Text = "Version electronique:   " & Mid(datatrame1, 27, 2)
+                TreeView1.Nodes(3).Nodes(4).Text = "Version logiciele:   " & Mid(datatrame1, 27, 2)
 
             End If
             If Mid(TreeView1.Nodes(3).Nodes(5).Text, 1, 18) = "Version logiciele:" Then
-                TreeView1.Nodes(3).Nodes(5).Text = "Version electronique:   " & Mid(datatrame1, 28, 1)
+                TreeView1.Nodes(3).Nodes(5).Text = "Version logiciele:   " & Mid(datatrame1, 28, 1)
 
             End If
             If Mid(TreeView1.Nodes(3).Nodes(6).Text, 1, 11) = "No Renault:" Then
@@ -599,7 +602,7 @@ Partial Public Class Form4
 
             End If
             If Mid(TreeView1.Nodes(4).Nodes(15).Text, 1, 4) = "Etat" Then
-                TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " & Mid(datatrame6, 61, 2)
+                TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " & Mid(datatrame6, 61, 2)
 
             End If
 
@@ -633,11 +636,11 @@ Partial Public Class Form4
 
             End If
             If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 18) = "Version logiciele:" Then
-                TreeView1.Nodes(3).Nodes(4).Text = "Version electronique:   " & Mid(datatrame1, 27, 2)
+                TreeView1.Nodes(3).Nodes(4).Text = "Version logiciele:   " & Mid(datatrame1, 27, 2)
 
             End If
             If Mid(TreeView1.Nodes(3).Nodes(5).Text, 1, 18) = "Version logiciele:" Then
-                TreeView1.Nodes(3).Nodes(5).Text = "Version electronique:   " & Mid(datatrame1, 28, 1)
+                TreeView1.Nodes(3).Nodes(5).Text = "Version logiciele:   " & Mid(datatrame1, 28, 1)
 
             End If
             If Mid(TreeView1.Nodes(3).Nodes(6).Text, 1, 11) = "No Renault:" Then
@@ -733,7 +736,7 @@ Partial Public Class Form4
 
             End If
             If Mid(TreeView1.Nodes(4).Nodes(15).Text, 1, 4) = "Etat" Then
-                TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " & Mid(datatrame6, 63, 2)
+                TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " & Mid(datatrame6, 63, 2)
 
             End If
 
