@@ -77,11 +77,13 @@ Public Class Form1
         ' Reset the device before use.
         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_ResetDevice(D2XX_Unit_NET.FT_Handle)
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_Purge(D2XX_Unit_NET.FT_Handle, D2XX_Unit_NET.FT_PURGE_RX Or D2XX_Unit_NET.FT_PURGE_TX)
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -90,37 +92,45 @@ Public Class Form1
         Form2.TextBox1.Text = "62K5,N,8,1"
 
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         ' 62500 is always set first; unit "22" then switches to 10400 and retitles this form.
+        Static baseTitle As String = Me.Text
         If Form2.ComboBox1.Text = "22" Then
             D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_SetBaudRate(D2XX_Unit_NET.FT_Handle, 10400)
             Me.Text = "Renault 12 pin connector  10400 baud"
             Form2.TextBox1.Text = "10K4,N,8,1"
+        Else
+            Me.Text = baseTitle
         End If
 
         ' The 8N1 framing applies at either baud rate.
         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_SetDataCharacteristics(D2XX_Unit_NET.FT_Handle, D2XX_Unit_NET.FT_BITS_8, D2XX_Unit_NET.FT_STOP_BITS_1, D2XX_Unit_NET.FT_PARITY_NONE)
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         ' Turn off hardware (RTS/CTS) flow control.
         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_SetFlowControl(D2XX_Unit_NET.FT_Handle, D2XX_Unit_NET.FT_FLOW_NONE, Nothing, Nothing)
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         ' Set read and write timeouts of 500 mS.
         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_SetTimeouts(D2XX_Unit_NET.FT_Handle, 500, 500)
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         ' Set the latency timer (Default is 16mS).
         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_SetLatencyTimer(D2XX_Unit_NET.FT_Handle, 2)
         If (D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -198,7 +208,7 @@ Public Class Form1
 
 
         ' The buffer is one character longer than the requested count, and the loop below converts
-        ' every character of it.
+        ' only the bytes actually read.
         Asc_String = Space(FT_RxQ_Bytes + 1)
 
 
@@ -206,12 +216,13 @@ Public Class Form1
 
 
         If (FT_Status <> FT_OK) Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         TextBox6.Text = FT_Total_Bytes_Read
 
-        For I = 1 To Asc_String.Length
+        For I = 1 To FT_Total_Bytes_Read
 
             Rettext = Hex(Asc(Mid(Asc_String, I, 1)))
 
