@@ -43,7 +43,7 @@ Partial Public Class Form4
 
         DataGridView3.Rows.Add("10", "Your sav", "-", "-")
         DataGridView3.Rows.Add("11", "Mois sav", "-", "-")
-        DataGridView3.Rows.Add("12", "Your sav", "-", "-")
+        DataGridView3.Rows.Add("12", "Annee sav", "-", "-")
         DataGridView3.Rows.Add("13", "Nclient", "-", "-")
         DataGridView3.Rows.Add("14", "Signature programme", "-", "-")
         'Defaut M
@@ -157,7 +157,7 @@ Partial Public Class Form4
 
         DataGridView3.Rows.Add("10", "Your sav", "-", "-")
         DataGridView3.Rows.Add("11", "Mois sav", "-", "-")
-        DataGridView3.Rows.Add("12", "Your sav", "-", "-")
+        DataGridView3.Rows.Add("12", "Anneé sav", "-", "-")
         DataGridView3.Rows.Add("13", "Nclient", "-", "-")
         DataGridView3.Rows.Add("14", "Signature programme", "-", "-")
         'Defaut M
@@ -239,32 +239,21 @@ Partial Public Class Form4
 
         TreeView1.Nodes.Add("Trame 51: (Information générales)")
         TreeView1.Nodes(4).Nodes.Add("Etat calculateur:")
-        TreeView1.Nodes(3).Nodes.Add("NRenault:")
-        TreeView1.Nodes(3).Nodes.Add("Jour derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Mois derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Annee derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Nombre d'effacements EEPROM:")
-        TreeView1.Nodes(3).Nodes.Add("Capteur de reset a chaud:")
+        TreeView1.Nodes(4).Nodes.Add("NRenault:")
+        TreeView1.Nodes(4).Nodes.Add("Jour derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Mois derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Annee derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Nombre d'effacements EEPROM:")
+        TreeView1.Nodes(4).Nodes.Add("Capteur de reset a chaud:")
 
 
         TreeView1.Nodes.Add("Trame 52: (Etats des entrées)")
-        TreeView1.Nodes(4).Nodes.Add("Etat des entrées:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 1:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 2:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 3:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des entrées:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 1:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 2:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 3:")
 
         TreeView1.Nodes.Add("Trame 53: (Défauts Présents)")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 1:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 2:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 3:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 4:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 5:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 6:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 7:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 8:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 9:")
-
-        TreeView1.Nodes.Add("Trame 54: (Défauts Mémorisées)")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 1:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 2:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 3:")
@@ -274,6 +263,17 @@ Partial Public Class Form4
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 7:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 8:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 9:")
+
+        TreeView1.Nodes.Add("Trame 54: (Défauts Mémorisées)")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 1:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 2:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 3:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 4:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 5:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 6:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 7:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 8:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 9:")
         ' Frame 32 gets a heading but no children.
         TreeView1.Nodes.Add("Trame 32:")
     End Sub
