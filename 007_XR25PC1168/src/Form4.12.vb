@@ -10,7 +10,7 @@ Partial Public Class Form4
         ' The three header lines fill root indexes 0 to 2, so the first frame lands at index 3.
         TreeView1.Nodes.Add("Addres: 29")
         TreeView1.Nodes.Add("Keyword1: 23")
-        TreeView1.Nodes.Add("Keyword1: 07")
+        TreeView1.Nodes.Add("Keyword2: 07")
 
         TreeView1.Nodes.Add("Trame 3150:")
         ' Nodes(3) is the "Trame 3150:" node added just above. Moving or removing any root line
@@ -184,18 +184,18 @@ Partial Public Class Form4
         TreeView1.Nodes.Add("Trame 3151: (Information générales)")
         TreeView1.Nodes(4).Nodes.Add("Etat calculateur:")
 
-        TreeView1.Nodes(3).Nodes.Add("NRenault:")
-        TreeView1.Nodes(3).Nodes.Add("Jour derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Mois derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Annee derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Nombre d'effacements EEPROM:")
-        TreeView1.Nodes(3).Nodes.Add("Capteur de reset a chaud:")
+        TreeView1.Nodes(4).Nodes.Add("NRenault:")
+        TreeView1.Nodes(4).Nodes.Add("Jour derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Mois derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Annee derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Nombre d'effacements EEPROM:")
+        TreeView1.Nodes(4).Nodes.Add("Capteur de reset a chaud:")
 
         TreeView1.Nodes.Add("Trame 3152: (Etats des entrées)")
-        TreeView1.Nodes(4).Nodes.Add("Etat des entrées:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 1:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 2:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 3:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des entrées:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 1:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 2:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 3:")
 
         TreeView1.Nodes.Add("Trame 3153: (Défauts Présents)")
 
@@ -218,18 +218,18 @@ Partial Public Class Form4
         TreeView1.Nodes.Add("Trame 3151: (Information générales)")
         TreeView1.Nodes(4).Nodes.Add("Etat calculateur:")
 
-        TreeView1.Nodes(3).Nodes.Add("NRenault:")
-        TreeView1.Nodes(3).Nodes.Add("Jour derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Mois derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Annee derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Nombre d'effacements EEPROM:")
-        TreeView1.Nodes(3).Nodes.Add("Capteur de reset a chaud:")
+        TreeView1.Nodes(4).Nodes.Add("NRenault:")
+        TreeView1.Nodes(4).Nodes.Add("Jour derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Mois derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Annee derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Nombre d'effacements EEPROM:")
+        TreeView1.Nodes(4).Nodes.Add("Capteur de reset a chaud:")
 
         TreeView1.Nodes.Add("Trame 3152: (Etats des entrées)")
-        TreeView1.Nodes(4).Nodes.Add("Etat des entrées:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 1:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 2:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 3:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des entrées:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 1:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 2:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 3:")
 
         TreeView1.Nodes.Add("Trame 3153: (Défauts Présents)")
     End Sub
