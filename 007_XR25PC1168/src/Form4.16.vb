@@ -20,22 +20,22 @@ Partial Public Class Form4
         TreeView1.Nodes(0).Nodes.Add("No Renault:")
         TreeView1.Nodes(0).Nodes.Add("Configuration:")
 
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Number Cylindres:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Sonde O2:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Motor:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Type gearbox:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Type injection:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Semi-full group:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("BV:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Number Cylindres:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Sonde O2:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Motor:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Type gearbox:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Type injection:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Semi-full group:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("BV:")
         TreeView1.Nodes(0).Nodes.Add("FLGPP9:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum program:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum eeprom:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("EEPROM verlog:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Capteur inversee:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Absense PMH:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum eeprom:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum eeprom:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("---:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum program:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum eeprom:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("EEPROM verlog:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Capteur inversee:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Absense PMH:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum eeprom:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum eeprom:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("---:")
 
         ' The first column text "0" to "5" matches the index of the same-named child of the Trame
         ' 3150 node. That node's seventh child, FLGPP9, gets no row in DataGridView3.
@@ -145,7 +145,7 @@ Partial Public Class Form4
         TreeView1.Nodes(1).Nodes(4).Nodes.Add("---:")
         TreeView1.Nodes(1).Nodes(4).Nodes.Add("---:")
 
-        DataGridView2.Rows.Add("FLGPP3", "Crankshaft Sensor", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPP3", "Camshaft Sensor", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
@@ -164,7 +164,7 @@ Partial Public Class Form4
         TreeView1.Nodes(1).Nodes(5).Nodes.Add("---:")
         TreeView1.Nodes(1).Nodes(5).Nodes.Add("---:")
 
-        DataGridView2.Rows.Add("FLGPM3", "Crankshaft Sensor", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPM3", "Camshaft Sensor", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
@@ -299,7 +299,7 @@ Partial Public Class Form4
         TreeView1.Nodes(1).Nodes(14).Nodes.Add("POMPE A AIR CC+:")
         TreeView1.Nodes(1).Nodes(14).Nodes.Add("POMPE A AIR CO CC-:")
         TreeView1.Nodes(1).Nodes(14).Nodes.Add("---:")
-        TreeView1.Nodes(1).Nodes(14).Nodes.Add("---")
+        TreeView1.Nodes(1).Nodes(14).Nodes.Add("---:")
 
         ' With DataGridView2 empty on entry, this group starts at row 80, directly after FLGPM5's
         ' rows 72 to 79. It does not start at 14 × 8 = 112, which the tree index of FLGPP8 would
