@@ -56,7 +56,7 @@ Partial Public Class Form4
 
         Dim COMMAND As Byte
 
-        If BYTES = 1 Then
+        If BYTES >= 1 Then
 
             ' A pair that is not valid hex makes CByte throw, and both timers then stay stopped.
             COMMAND = CByte("&h" & Mid$(COMMAND_S, 1, 2))
