@@ -14,7 +14,7 @@ Partial Public Class Form4
         ' The address and keyword values are part of the label text, so they show even before
         ' anything is read.
         TreeView1.Nodes.Add("Keyword1: B6")
-        TreeView1.Nodes.Add("Keyword1: 02")
+        TreeView1.Nodes.Add("Keyword2: 02")
         ' Added fourth, so it sits at index 3. The identification fields below depend on that.
         TreeView1.Nodes.Add("Trame 3150:")
         ' Eight identification fields, indices 0 to 7. They are kept in the order Day, Year,
