@@ -110,7 +110,7 @@ Partial Public Class Form4
     Public Sub Tree_Cabrio_Controller()
 
         TreeView1.Nodes.Add("Addres: 1C")
-        TreeView1.Nodes.Add("Keyword1: DO")
+        TreeView1.Nodes.Add("Keyword1: D0")
         TreeView1.Nodes.Add("Keyword1: 8F")
         TreeView1.Nodes.Add("Trame 2180:")
         TreeView1.Nodes.Item(3).Nodes.Add("ECU:")
@@ -137,7 +137,7 @@ Partial Public Class Form4
     Public Sub Tree_Diesel_Inj()
 
         TreeView1.Nodes.Add("Addres: 7A")
-        TreeView1.Nodes.Add("Keyword1: DO")
+        TreeView1.Nodes.Add("Keyword1: D0")
         TreeView1.Nodes.Add("Keyword1: 8F")
         TreeView1.Nodes.Add("Trame 2180:")
         TreeView1.Nodes.Item(3).Nodes.Add("ECU:")
@@ -192,14 +192,14 @@ Partial Public Class Form4
         TreeView1.Nodes.Add("Keyword1: D0")
         TreeView1.Nodes.Add("Keyword1: 8F")
         TreeView1.Nodes.Add("Trame 2180:")
-        TreeView1.Nodes.Item(0).Nodes.Add("ECU:")
-        TreeView1.Nodes.Item(0).Nodes.Add("Supplier:")
-        TreeView1.Nodes.Item(0).Nodes.Add("Hardware:")
-        TreeView1.Nodes.Item(0).Nodes.Add("Program:")
-        TreeView1.Nodes.Item(0).Nodes.Add("Calibration sys:")
-        TreeView1.Nodes.Item(0).Nodes.Add("Calibration:")
-        TreeView1.Nodes.Item(0).Nodes.Add("Calibration nr:")
-        TreeView1.Nodes.Item(0).Nodes.Add("BVA group:")
+        TreeView1.Nodes.Item(3).Nodes.Add("ECU:")
+        TreeView1.Nodes.Item(3).Nodes.Add("Supplier:")
+        TreeView1.Nodes.Item(3).Nodes.Add("Hardware:")
+        TreeView1.Nodes.Item(3).Nodes.Add("Program:")
+        TreeView1.Nodes.Item(3).Nodes.Add("Calibration sys:")
+        TreeView1.Nodes.Item(3).Nodes.Add("Calibration:")
+        TreeView1.Nodes.Item(3).Nodes.Add("Calibration nr:")
+        TreeView1.Nodes.Item(3).Nodes.Add("BVA group:")
         ' Row numbers 0 to 7 follow the order of the eight identification fields added just above.
         DataGridView3.Rows.Add("0", "ECU", "-", "-")
         DataGridView3.Rows.Add("1", "Supplier", "-", "-")
@@ -211,9 +211,9 @@ Partial Public Class Form4
         DataGridView3.Rows.Add("7", "BVA group", "-", "-")
 
         TreeView1.Nodes.Add("Trame 2190:")
-        TreeView1.Nodes.Item(0).Nodes.Add("YEAR:")
-        TreeView1.Nodes.Item(0).Nodes.Add("MONTH:")
-        TreeView1.Nodes.Item(0).Nodes.Add("DAY:")
+        TreeView1.Nodes.Item(4).Nodes.Add("YEAR:")
+        TreeView1.Nodes.Item(4).Nodes.Add("MONTH:")
+        TreeView1.Nodes.Item(4).Nodes.Add("DAY:")
         ' The frames 21A1 to 21AF each get a root node but no children and no grid rows, so
         ' nothing is listed beneath them.
         TreeView1.Nodes.Add("Trame 21A1:")
