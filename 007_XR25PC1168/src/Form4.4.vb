@@ -358,9 +358,9 @@ Partial Public Class Form4
 
             Form2.Timer1.Enabled = False
             Form2.Timer2.Enabled = False
-            ' trame_id starts empty, so the loop below runs at least once. There is no attempt
-            ' limit: the loop ends only when one of the three signatures is seen and the matching
-            ' reader returns 30 characters or more. Form2's timers stay off until then.
+            ' trame_id starts empty, so the loop below runs at least once. The loop ends when one
+            ' of the three signatures is seen and the matching reader returns 30 characters or
+            ' more, or after twenty attempts. Form2's timers stay off until then.
             trame_id = ""
 
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -369,8 +369,7 @@ Partial Public Class Form4
                 trame_start = init_a("29")
                 dialog(9600, "29", trame_start)
                 ' The wait before wait_00 shrinks by 10 ms on each failed attempt, from 1000 ms
-                ' down to 810 ms for byte0 = 0 to 19. byte0 then wraps to 0 and the sweep starts
-                ' again at 1000 ms.
+                ' down to 810 ms for byte0 = 0 to 19. The loop stops when byte0 reaches 20.
                 Sleep(1000 - 10 * byte0)
                 wait_00()
                 Sleep(50)
@@ -385,7 +384,7 @@ Partial Public Class Form4
                 If Mid$(tmp, 12, 5) = "41 31" Or Mid$(tmp, 15, 5) = "41 31" Then trame_id = read_trame_id_293150()
 
                 byte0 = byte0 + 1
-                If byte0 = 20 Then byte0 = 0
+                If byte0 = 20 Then Exit While
 
             End While
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -776,7 +775,7 @@ Partial Public Class Form4
                 If Mid$(tmp, 9, 5) = "D1 8E" Or Mid$(tmp, 12, 5) = "D1 8E" Then
                     Sleep(50)
 
-                    tmp0 = 113 'demande init sous tension Sirius
+                    tmp0 = 112 'demande init sous tension Sirius
 
                     FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
                     Sleep(100)
@@ -1062,7 +1061,8 @@ Partial Public Class Form4
 
         If Form2.ComboBox1.Text = "49" Then 'KWP2000 init standard
             trame_id = "00"
-            ' Same loop as the "48" branch; only the labels and the names set afterwards differ.
+            ' Same loop as the "48" branch, except that after each shorter answer the user is asked
+            ' whether to try again or to stop; the labels and the names set afterwards also differ.
             While Len(trame_id) < 30
                 trame_start = init_a("2C")
                 dialog(10400, "2C", trame_start)
@@ -1078,6 +1078,9 @@ Partial Public Class Form4
                 read_trame_id_2C3150()
                 ' Only this second call's result is tested by the loop.
                 trame_id = read_trame_id_2C3150()
+                If Len(trame_id) < 30 AndAlso MsgBox("No identification frame received. Retry?", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then
+                    Exit While
+                End If
             End While
 
             Timer4.Enabled = True
@@ -1286,7 +1289,7 @@ Partial Public Class Form4
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
-            TextBox5.Text = "6E" 'Changé
+            TextBox5.Text = "1C" 'Changé
             TextBox9.Text = tmp
         End If
 
@@ -1369,7 +1372,7 @@ Partial Public Class Form4
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
-            TextBox5.Text = "6E" 'Changé
+            TextBox5.Text = "29" 'Changé
             TextBox9.Text = tmp
         End If
 
