@@ -124,7 +124,7 @@ Partial Public Class Form4
         FT_Write_Bytes(FT_Handle, 44, 1, 1)
         FT_Write_Bytes(FT_Handle, 241, 1, 1)
         FT_Write_Bytes(FT_Handle, 129, 1, 1)
-        FT_Write_Bytes(FT_Handle, 25, 1, 1)
+        FT_Write_Bytes(FT_Handle, 31, 1, 1)
         Threading.Thread.Sleep(50)
         my_result = read_line_obd2("> ")
         read_kw01a = my_result
