@@ -265,7 +265,7 @@ Partial Public Class Form4
         FT_Write_Bytes(FT_Handle, &H3, 1, 1)
         FT_Write_Bytes(FT_Handle, &H33, 1, 1)
         FT_Write_Bytes(FT_Handle, &H53, 1, 1)
-        FT_Write_Bytes(FT_Handle, &H88, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H89, 1, 1)
         Threading.Thread.Sleep(100)
         'lecture ligne 1
         i = read_line_obd2("> ")
