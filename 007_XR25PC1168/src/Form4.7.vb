@@ -203,7 +203,7 @@ Partial Public Class Form4
 
         FT_Write_Bytes(FT_Handle, &HC0, 1, 1)
 
-        FT_Write_Bytes(FT_Handle, &HC2, 1, 1) 'checksum
+        FT_Write_Bytes(FT_Handle, &H83, 1, 1) 'checksum
 
         Thread.Sleep(50)
         rep = read_line_obd2("> ")
@@ -220,7 +220,7 @@ Partial Public Class Form4
 
         FT_Write_Bytes(FT_Handle, &HC1, 1, 1)
 
-        FT_Write_Bytes(FT_Handle, &HC3, 1, 1) 'checksum
+        FT_Write_Bytes(FT_Handle, &H84, 1, 1) 'checksum
 
         Thread.Sleep(50)
         rep = read_line_obd2("> ")
@@ -237,7 +237,7 @@ Partial Public Class Form4
 
         FT_Write_Bytes(FT_Handle, &HC2, 1, 1)
 
-        FT_Write_Bytes(FT_Handle, &HC4, 1, 1) 'checksum
+        FT_Write_Bytes(FT_Handle, &H85, 1, 1) 'checksum
 
         Thread.Sleep(50)
         rep = read_line_obd2("> ")
