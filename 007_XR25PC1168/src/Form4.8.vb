@@ -146,14 +146,14 @@ Partial Public Class Form4
                 TreeView1.Nodes(1).Nodes(2).Nodes(7).Text = "ABS:  " + binval(Mid(TRAME_A0, 7, 2), 8)
 
                 TreeView1.Nodes(1).Nodes(3).Text = "Pannes fugitive 2:" + Mid(TRAME_A0, 10, 2) + "- " + HexToBin(Mid(TRAME_A0, 10, 2))
-                TreeView1.Nodes(1).Nodes(2).Nodes(0).Text = "VS:  " + binval(Mid(TRAME_A0, 10, 2), 1)
-                TreeView1.Nodes(1).Nodes(2).Nodes(1).Text = "PMH:  " + binval(Mid(TRAME_A0, 10, 2), 2)
-                TreeView1.Nodes(1).Nodes(2).Nodes(2).Text = "PMH:  " + binval(Mid(TRAME_A0, 10, 2), 3)
-                TreeView1.Nodes(1).Nodes(2).Nodes(3).Text = "ABS ROUE:  " + binval(Mid(TRAME_A0, 10, 2), 4)
-                TreeView1.Nodes(1).Nodes(2).Nodes(4).Text = "CODE:  " + binval(Mid(TRAME_A0, 10, 2), 5)
-                TreeView1.Nodes(1).Nodes(2).Nodes(5).Text = "CLIM:  " + binval(Mid(TRAME_A0, 10, 2), 6)
-                TreeView1.Nodes(1).Nodes(2).Nodes(6).Text = "BVA:  " + binval(Mid(TRAME_A0, 10, 2), 7)
-                TreeView1.Nodes(1).Nodes(2).Nodes(7).Text = "ABS:  " + binval(Mid(TRAME_A0, 10, 2), 8)
+                TreeView1.Nodes(1).Nodes(3).Nodes(0).Text = "VS:  " + binval(Mid(TRAME_A0, 10, 2), 1)
+                TreeView1.Nodes(1).Nodes(3).Nodes(1).Text = "PMH:  " + binval(Mid(TRAME_A0, 10, 2), 2)
+                TreeView1.Nodes(1).Nodes(3).Nodes(2).Text = "PMH:  " + binval(Mid(TRAME_A0, 10, 2), 3)
+                TreeView1.Nodes(1).Nodes(3).Nodes(3).Text = "ABS ROUE:  " + binval(Mid(TRAME_A0, 10, 2), 4)
+                TreeView1.Nodes(1).Nodes(3).Nodes(4).Text = "CODE:  " + binval(Mid(TRAME_A0, 10, 2), 5)
+                TreeView1.Nodes(1).Nodes(3).Nodes(5).Text = "CLIM:  " + binval(Mid(TRAME_A0, 10, 2), 6)
+                TreeView1.Nodes(1).Nodes(3).Nodes(6).Text = "BVA:  " + binval(Mid(TRAME_A0, 10, 2), 7)
+                TreeView1.Nodes(1).Nodes(3).Nodes(7).Text = "ABS:  " + binval(Mid(TRAME_A0, 10, 2), 8)
 
                 TreeView1.Nodes(1).Nodes(4).Text = "Pannes permanente 3:" + Mid(TRAME_A0, 13, 2) + "- " + HexToBin(Mid(TRAME_A0, 13, 2))
                 TreeView1.Nodes(1).Nodes(4).Nodes(0).Text = "LAMBDA 1:" + binval(Mid(TRAME_A0, 13, 2), 1)
@@ -165,15 +165,15 @@ Partial Public Class Form4
                 TreeView1.Nodes(1).Nodes(4).Nodes(6).Text = "GPL:" + binval(Mid(TRAME_A0, 13, 2), 7)
                 TreeView1.Nodes(1).Nodes(4).Nodes(7).Text = "-" + binval(Mid(TRAME_A0, 13, 2), 8)
 
-                TreeView1.Nodes(1).Nodes(5).Text = "Pannes permanente 3:" + Mid(TRAME_A0, 16, 2) + "- " + HexToBin(Mid(TRAME_A0, 16, 2))
-                TreeView1.Nodes(1).Nodes(4).Nodes(0).Text = "LAMBDA 1:" + binval(Mid(TRAME_A0, 16, 2), 1)
-                TreeView1.Nodes(1).Nodes(4).Nodes(1).Text = "LAMBDA 2:" + binval(Mid(TRAME_A0, 16, 2), 2)
-                TreeView1.Nodes(1).Nodes(4).Nodes(2).Text = "EGR:" + binval(Mid(TRAME_A0, 16, 2), 3)
-                TreeView1.Nodes(1).Nodes(4).Nodes(3).Text = "CLIM PRES:" + binval(Mid(TRAME_A0, 16, 2), 4)
-                TreeView1.Nodes(1).Nodes(4).Nodes(4).Text = "MASS:" + binval(Mid(TRAME_A0, 16, 2), 5)
-                TreeView1.Nodes(1).Nodes(4).Nodes(5).Text = "MAP:" + binval(Mid(TRAME_A0, 16, 2), 6)
-                TreeView1.Nodes(1).Nodes(4).Nodes(6).Text = "GPL:" + binval(Mid(TRAME_A0, 16, 2), 7)
-                TreeView1.Nodes(1).Nodes(4).Nodes(7).Text = "-" + binval(Mid(TRAME_A0, 16, 2), 8)
+                TreeView1.Nodes(1).Nodes(5).Text = "Pannes fugitive 3:" + Mid(TRAME_A0, 16, 2) + "- " + HexToBin(Mid(TRAME_A0, 16, 2))
+                TreeView1.Nodes(1).Nodes(5).Nodes(0).Text = "LAMBDA 1:" + binval(Mid(TRAME_A0, 16, 2), 1)
+                TreeView1.Nodes(1).Nodes(5).Nodes(1).Text = "LAMBDA 2:" + binval(Mid(TRAME_A0, 16, 2), 2)
+                TreeView1.Nodes(1).Nodes(5).Nodes(2).Text = "EGR:" + binval(Mid(TRAME_A0, 16, 2), 3)
+                TreeView1.Nodes(1).Nodes(5).Nodes(3).Text = "CLIM PRES:" + binval(Mid(TRAME_A0, 16, 2), 4)
+                TreeView1.Nodes(1).Nodes(5).Nodes(4).Text = "MASS:" + binval(Mid(TRAME_A0, 16, 2), 5)
+                TreeView1.Nodes(1).Nodes(5).Nodes(5).Text = "MAP:" + binval(Mid(TRAME_A0, 16, 2), 6)
+                TreeView1.Nodes(1).Nodes(5).Nodes(6).Text = "GPL:" + binval(Mid(TRAME_A0, 16, 2), 7)
+                TreeView1.Nodes(1).Nodes(5).Nodes(7).Text = "-" + binval(Mid(TRAME_A0, 16, 2), 8)
 
                 ' Only the DTCP strings feed the LED characters picked below.
                 DTCP_1 = HexToBin(Mid(TRAME_A0, 1, 2))
@@ -277,11 +277,13 @@ Partial Public Class Form4
                 TreeView1.Nodes(0).Nodes(3).Text = "Calibration:" + Mid(TRAME_ID_VP_2, 33, 2)
                 ' CDec needs a hex pair at each of these five positions, so the frame must reach
                 ' position 49. Each byte becomes its decimal value with no leading zeros.
-                Numero_Renault_INJ_1_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 36, 2))
-                Numero_Renault_INJ_2_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 39, 2))
-                Numero_Renault_INJ_3_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 42, 2))
-                Numero_Renault_INJ_4_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 45, 2))
-                Numero_Renault_INJ_5_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 48, 2))
+                If Len(TRAME_ID_VP_2) >= 49 Then
+                    Numero_Renault_INJ_1_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 36, 2))
+                    Numero_Renault_INJ_2_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 39, 2))
+                    Numero_Renault_INJ_3_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 42, 2))
+                    Numero_Renault_INJ_4_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 45, 2))
+                    Numero_Renault_INJ_5_ddl_2 = CDec("&h" + Mid(TRAME_ID_VP_2, 48, 2))
+                End If
                 ' The five values are joined as text. For example, bytes 12 0A 03 4F 00 give 18,
                 ' 10, 3, 79 and 0, which produce "18103790". A byte of 05 therefore contributes
                 ' "5", not "05".
