@@ -149,7 +149,7 @@ Partial Public Class Form4
         DataGridView2.Rows.Add("FLGPP3", "PBE Open Circuit", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP3", "PBE Short Circuit", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP3", "LARC Open Circuit", "Not Defect", "-")
-        DataGridView2.Rows.Add("FLGPP3", "LARC Open Circuit", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPP3", "LARC Short Circuit", "Not Defect", "-")
 
         ' The FLGPM groups repeat the FLGPP layout entry for entry. They fill rows 24 to 47, after
         ' the 24 FLGPP rows.
@@ -208,7 +208,7 @@ Partial Public Class Form4
         DataGridView2.Rows.Add("FLGPM3", "PBE Open Circuit", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM3", "PBE Short Circuit", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM3", "LARC Open Circuit", "Not Defect", "-")
-        DataGridView2.Rows.Add("FLGPM3", "LARC Open Circuit", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPM3", "LARC Short Circuit", "Not Defect", "-")
 
         ' These trailing fields are children 8 to 14 of Trame 3152. They come after the flag
         ' groups so they do not shift the Nodes(2) to Nodes(7) lookups, and they get no table
