@@ -21,7 +21,7 @@ Partial Public Class Form4
         ' lands at Nodes(3).
         Me.TreeView1.Nodes.Add("Addres: 29") 'ADRESSE MODULE N 54 DANS LE DOCUMENT TSD
         Me.TreeView1.Nodes.Add("Keyword1: 23") ' Keyword 1 AIRCONDITIONNEUR
-        Me.TreeView1.Nodes.Add("Keyword1: 07") ' Keyword 2 BSI COMMODO
+        Me.TreeView1.Nodes.Add("Keyword2: 07") ' Keyword 2 BSI COMMODO
 
         'Les 7 Trames du Referentiel avec descriptif (Deterioration)
         '/////////////////////////////////////////////////////////////////////////////
