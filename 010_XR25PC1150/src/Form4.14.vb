@@ -148,7 +148,7 @@ Partial Public Class Form4
         TreeView1.Nodes(4).Nodes(4).Nodes.Add("---:")
         TreeView1.Nodes(4).Nodes(4).Nodes.Add("---:")
         TreeView1.Nodes(4).Nodes(4).Nodes.Add("---:")
-        DataGridView2.Rows.Add(New Object() {"FLGPP3", "Crankshaft Sensor", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPP3", "Camshaft Sensor", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPP3", "-", "-", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPP3", "-", "-", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPP3", "-", "-", "-"})
@@ -166,7 +166,7 @@ Partial Public Class Form4
         TreeView1.Nodes(4).Nodes(5).Nodes.Add("---:")
         TreeView1.Nodes(4).Nodes(5).Nodes.Add("---:")
         TreeView1.Nodes(4).Nodes(5).Nodes.Add("---:")
-        DataGridView2.Rows.Add(New Object() {"FLGPM3", "Crankshaft Sensor", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPM3", "Camshaft Sensor", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM3", "-", "-", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM3", "-", "-", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM3", "-", "-", "-"})
@@ -266,8 +266,8 @@ Partial Public Class Form4
         TreeView1.Nodes(4).Nodes(10).Nodes.Add("CANISTER CO CC-:")
         DataGridView2.Rows.Add(New Object() {"FLGPP6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPP6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-"})
-        DataGridView2.Rows.Add(New Object() {"FLGPP6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-"})
-        DataGridView2.Rows.Add(New Object() {"FLGPP6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPP6", "RR Short Circuit to 12V", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPP6", "RR Short Circuit to 0V or Open Circuit", "Not Defect", "-"})
         ' From this group on, unused slots carry "Not Defect" in the status column, while the
         ' earlier groups use "-".
         DataGridView2.Rows.Add(New Object() {"FLGPP6", "-", "Not Defect", "-"})
@@ -286,8 +286,8 @@ Partial Public Class Form4
         TreeView1.Nodes(4).Nodes(11).Nodes.Add("CANISTER CO CC-:")
         DataGridView2.Rows.Add(New Object() {"FLGPM6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-"})
-        DataGridView2.Rows.Add(New Object() {"FLGPM6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-"})
-        DataGridView2.Rows.Add(New Object() {"FLGPM6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPM6", "RR Short Circuit to 12V", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPM6", "RR Short Circuit to 0V or Open Circuit", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM6", "-", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM6", "-", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM6", "-", "Not Defect", "-"})
@@ -328,7 +328,7 @@ Partial Public Class Form4
         DataGridView2.Rows.Add(New Object() {"FLGPM7", "Bimode Short Circuit to 0V or Open Circuit", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM7", "Power latch Short Circuit to 12V", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM7", "-", "Not Defect", "-"})
-        DataGridView2.Rows.Add(New Object() {"FLGPP7", "GMV Short Circuit to 12V", "Not Defect", "-"})
+        DataGridView2.Rows.Add(New Object() {"FLGPM7", "GMV Short Circuit to 12V", "Not Defect", "-"})
         DataGridView2.Rows.Add(New Object() {"FLGPM7", "GMV Short Circuit to 0V or Open Circuit", "Not Defect", "-"})
 
         ' CLIMATISATION has only a CC+ entry, at position 2. Position 3 is unused, which keeps
