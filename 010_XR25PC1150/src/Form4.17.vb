@@ -23,26 +23,26 @@ Partial Class Form4
         TreeView1.Nodes(0).Nodes.Add("Calibration:")
         TreeView1.Nodes(0).Nodes.Add("No Renault:")
         TreeView1.Nodes(0).Nodes.Add("Configuration:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Number Cylindres:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Sonde O2:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Motor:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Type gearbox:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Type injection:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("Semi-full group:")
-        TreeView1.Nodes(0).Nodes(0).Nodes.Add("BV:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Number Cylindres:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Sonde O2:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Motor:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Type gearbox:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Type injection:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("Semi-full group:")
+        TreeView1.Nodes(0).Nodes(5).Nodes.Add("BV:")
         ' This group is child 6 of frame 3150. It is a separate node from the FLGPP9 group under
         ' frame 3151.
         TreeView1.Nodes(0).Nodes.Add("FLGPP9:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum program:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum eeprom:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("EEPROM verlog:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Capteur inversee:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Absense PMH:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum program:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum eeprom:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("EEPROM verlog:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Capteur inversee:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Absense PMH:")
         ' Labels repeat within a group, so a search by text returns only the first match. Address
         ' these nodes by index.
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum eeprom:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("Checksum eeprom:")
-        TreeView1.Nodes(0).Nodes(1).Nodes.Add("---:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum eeprom:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("Checksum eeprom:")
+        TreeView1.Nodes(0).Nodes(6).Nodes.Add("---:")
 
         ' Column one holds the row index as text, "0" to "5", matching the identification children
         ' above. The value columns start as "-". These are rows 0 to 5 only if DataGridView3
@@ -156,7 +156,7 @@ Partial Class Form4
 
         ' FLGPP3 fills rows 32 to 39. Only the first row is populated; the other seven are fillers
         ' that keep the block at eight.
-        DataGridView2.Rows.Add("FLGPP3", "Crankshaft Sensor", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPP3", "Camshaft Sensor", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
@@ -175,7 +175,7 @@ Partial Class Form4
         TreeView1.Nodes(1).Nodes(5).Nodes.Add("---:")
         TreeView1.Nodes(1).Nodes(5).Nodes.Add("---:")
 
-        DataGridView2.Rows.Add("FLGPM3", "Crankshaft Sensor", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPM3", "Camshaft Sensor", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
