@@ -50,7 +50,7 @@ Partial Public Class Form4
         ' starts their intervals again from zero.
         Timer4.Enabled = False
         Timer5.Enabled = False
-        If BYTES = 1 Then
+        If BYTES >= 1 Then
             FT_Write_Bytes(FT_Handle, CByte("&h" & Mid(COMMAND_S, 1, 2)), 1, 1)
         End If
         If BYTES > 1 Then
