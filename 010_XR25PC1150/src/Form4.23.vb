@@ -283,17 +283,17 @@ Partial Public Class Form4
         '  Trame 2180
         ' --------------------------------------------------------------------
         TreeView1.Nodes.Add("Trame 2180:")                                  'TreeView1.Nodes(3)
-        ' These fields are added under Nodes(0), as the trailing index comments state.
-        ' DataGridView3 row n corresponds to Nodes(0).Nodes(n) for n from 0 to 7. For example,
-        ' "BVA group:" is Nodes(0).Nodes(7) and row "7".
-        TreeView1.Nodes(0).Nodes.Add("ECU:")                                'TreeView1.Nodes(0).Nodes(0)
-        TreeView1.Nodes(0).Nodes.Add("Supplier:")                           'TreeView1.Nodes(0).Nodes(1)
-        TreeView1.Nodes(0).Nodes.Add("Hardware:")                           'TreeView1.Nodes(0).Nodes(2)
-        TreeView1.Nodes(0).Nodes.Add("Program:")                            'TreeView1.Nodes(0).Nodes(3)
-        TreeView1.Nodes(0).Nodes.Add("Calibration sys:")                    'TreeView1.Nodes(0).Nodes(4)
-        TreeView1.Nodes(0).Nodes.Add("Calibration:")                          'TreeView1.Nodes(0).Nodes(5)
-        TreeView1.Nodes(0).Nodes.Add("Calibration nr:")                          'TreeView1.Nodes(0).Nodes(6)
-        TreeView1.Nodes(0).Nodes.Add("BVA group:")                          'TreeView1.Nodes(0).Nodes(7)
+        ' These fields are added under Nodes(3), as the trailing index comments state.
+        ' DataGridView3 row n corresponds to Nodes(3).Nodes(n) for n from 0 to 7. For example,
+        ' "BVA group:" is Nodes(3).Nodes(7) and row "7".
+        TreeView1.Nodes(3).Nodes.Add("ECU:")                                'TreeView1.Nodes(3).Nodes(0)
+        TreeView1.Nodes(3).Nodes.Add("Supplier:")                           'TreeView1.Nodes(3).Nodes(1)
+        TreeView1.Nodes(3).Nodes.Add("Hardware:")                           'TreeView1.Nodes(3).Nodes(2)
+        TreeView1.Nodes(3).Nodes.Add("Program:")                            'TreeView1.Nodes(3).Nodes(3)
+        TreeView1.Nodes(3).Nodes.Add("Calibration sys:")                    'TreeView1.Nodes(3).Nodes(4)
+        TreeView1.Nodes(3).Nodes.Add("Calibration:")                          'TreeView1.Nodes(3).Nodes(5)
+        TreeView1.Nodes(3).Nodes.Add("Calibration nr:")                          'TreeView1.Nodes(3).Nodes(6)
+        TreeView1.Nodes(3).Nodes.Add("BVA group:")                          'TreeView1.Nodes(3).Nodes(7)
 
 
 
@@ -314,11 +314,11 @@ Partial Public Class Form4
         '  Trame 2190
         ' --------------------------------------------------------------------
         TreeView1.Nodes.Add("Trame 2190:")                                  'TreeView1.Nodes(4) 
-        ' YEAR, MONTH and DAY continue the count under Nodes(0) at 8 to 10, after the eight fields
-        ' added above. They get no DataGridView3 row, so the grid stays at eight rows.
-        TreeView1.Nodes(0).Nodes.Add("YEAR:")                               'TreeView1.Nodes(0).Nodes(8) 
-        TreeView1.Nodes(0).Nodes.Add("MONTH:")                              'TreeView1.Nodes(0).Nodes(9) 
-        TreeView1.Nodes(0).Nodes.Add("DAY:")                                'TreeView1.Nodes(0).Nodes(10) 
+        ' YEAR, MONTH and DAY go under the 2190 node, Nodes(4), at 0 to 2.
+        ' They get no DataGridView3 row, so the grid stays at eight rows.
+        TreeView1.Nodes(4).Nodes.Add("YEAR:")                               'TreeView1.Nodes(4).Nodes(0) 
+        TreeView1.Nodes(4).Nodes.Add("MONTH:")                              'TreeView1.Nodes(4).Nodes(1) 
+        TreeView1.Nodes(4).Nodes.Add("DAY:")                                'TreeView1.Nodes(4).Nodes(2) 
 
         ' --------------------------------------------------------------------
         '  Trame 21A1
