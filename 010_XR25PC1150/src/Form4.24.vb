@@ -39,6 +39,7 @@ Partial Public Class Form4
         Form1.Hide()
         MsgBox("Connect the AGV4500 OBD-DIAG device with D2XX drivers." & vbCrLf)
         Form2.ComboBox2.Text = "ECU SCAN"
+        I = 1
         Timer11.Enabled = True
     End Sub
 
