@@ -511,16 +511,16 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = False '  disable alive ID_ESP command after ID_AC
 
             id_ = ""
-            ' This loop ends only when one of the three signature checks below fills id_ with 30
-            ' or more characters. id_ starts empty, so the first pass always runs. A reply
-            ' matching none of the signatures leaves id_ empty, and the whole init is sent again
-            ' with no limit on passes.
+            ' This loop ends when one of the three signature checks below fills id_ with 30
+            ' or more characters, or after twenty passes. id_ starts empty, so the first pass
+            ' always runs. A reply matching none of the signatures leaves id_ empty, and the whole
+            ' init is sent again until the twentieth pass.
             While Len(id_) < 30 'supposed climatiseur X54,SYP X56
                 accessory = init_a("29")
                 dialog(9600, "29", accessory)
-                ' The wait before wait_00 shrinks by 10 ms on each pass and wraps after twenty
-                ' passes. Pass 1 waits 1000 ms, pass 20 waits 810 ms and pass 21 is back at 1000
-                ' ms, so repeated attempts read the reply at different delays.
+                ' The wait before wait_00 shrinks by 10 ms on each pass. Pass 1 waits 1000 ms
+                ' and pass 20 waits 810 ms, so repeated attempts read the reply at different
+                ' delays.
                 System.Threading.Thread.Sleep(1000 - (10 * x))
                 wait_00()
                 System.Threading.Thread.Sleep(50)
@@ -540,11 +540,11 @@ Partial Public Class Form4
                     id_ = read_trame_id_293150()
                 End If
                 x = x + 1
-                ' Resetting at 20 keeps 1000 - 10 * x between 810 and 1000 ms. Without it the wait
-                ' would reach 0 ms on pass 101, and on pass 102 Thread.Sleep would throw on the
-                ' negative value -10.
+                ' The loop stops after the twentieth pass, so 1000 - 10 * x stays between 810 and
+                ' 1000 ms.
                 If x = 20 Then
                     x = 0
+                    Exit While
                 End If
             End While
 
@@ -1673,7 +1673,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
 
-            TextBox5.Text = "6E"
+            TextBox5.Text = "1C"
             TextBox9.Text = NV_Tx_start
         End If
         '*******************************************************************************************************************
@@ -1772,7 +1772,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
 
-            TextBox5.Text = "6E"
+            TextBox5.Text = "29"
             TextBox9.Text = NV_Tx_start
         End If
         '*******************************************************************************************************************
