@@ -150,7 +150,7 @@ Partial Public Class Form4
         FT_Write_Bytes(FT_Handle, &H2C, 1, 1)
         FT_Write_Bytes(FT_Handle, &HF1, 1, 1)
         FT_Write_Bytes(FT_Handle, &H81, 1, 1)
-        FT_Write_Bytes(FT_Handle, &H19, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H1F, 1, 1)
         Thread.Sleep(50)
 
         response = read_line_obd2("> ")
