@@ -374,7 +374,7 @@ Partial Public Class Form4
         Call D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, &H3, 1, 1)
         Call D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, &H33, 1, 1)
         Call D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, &H53, 1, 1)
-        Call D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, &H88, 1, 1)
+        Call D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, &H89, 1, 1)
 
         Thread.Sleep(100)
         str_lect = read_line_obd2("> ")
