@@ -54,7 +54,7 @@ Partial Public Class Form4
         D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 241, 1, 1)
         D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 33, 1, 1)
         D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 128, 1, 1)
-        D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 122, 1, 1)
+        D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 58, 1, 1)
         ' The wait here is 50 ms, against 200 ms for the three-byte frames.
         System.Threading.Thread.Sleep(50)
         reponse = read_line_obd2("> ")
@@ -68,7 +68,7 @@ Partial Public Class Form4
         D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 241, 1, 1)
         D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 33, 1, 1)
         D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 128, 1, 1)
-        D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 125, 1, 1)
+        D2XX_Unit_NET.FT_Write_Bytes(D2XX_Unit_NET.FT_Handle, 61, 1, 1)
         System.Threading.Thread.Sleep(50)
         reponse = read_line_obd2("> ")
         read_trame_id_292180 = reponse
