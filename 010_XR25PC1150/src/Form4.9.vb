@@ -127,12 +127,14 @@ Partial Public Class Form4
                 TreeView1.Nodes(0).Nodes(3).Text = "Calibration:" & Mid(Trame3150, 33, 8)
                 ' CDec("&h" & "0C") parses the two hex digits as 12. The five values are joined as
                 ' decimal text without padding, so bytes 0C 05 01 02 03 give "125123".
-                VNFP1 = (CDec("&h" & Mid(Trame3150, 36, 2)))
-                VNFP2 = (CDec("&h" & Mid(Trame3150, 39, 2)))
-                VNFP3 = (CDec("&h" & Mid(Trame3150, 42, 2)))
-                VNFP4 = (CDec("&h" & Mid(Trame3150, 45, 2)))
-                VNFP5 = (CDec("&h" & Mid(Trame3150, 48, 2)))
-                Renault_No = VNFP1 & VNFP2 & VNFP3 & VNFP4 & VNFP5
+                If Len(Trame3150) >= 49 Then
+                    VNFP1 = (CDec("&h" & Mid(Trame3150, 36, 2)))
+                    VNFP2 = (CDec("&h" & Mid(Trame3150, 39, 2)))
+                    VNFP3 = (CDec("&h" & Mid(Trame3150, 42, 2)))
+                    VNFP4 = (CDec("&h" & Mid(Trame3150, 45, 2)))
+                    VNFP5 = (CDec("&h" & Mid(Trame3150, 48, 2)))
+                    Renault_No = VNFP1 & VNFP2 & VNFP3 & VNFP4 & VNFP5
+                End If
                 TreeView1.Nodes(0).Nodes(4).Text = "No Renault:" & Renault_No
                 TreeView1.Nodes(0).Nodes(5).Text = "Configuration:" & Mid(Trame3150, 51, 5)
                 TreeView1.Nodes(0).Nodes(6).Text = "FLGPP9:" & Mid(Trame3150, 54, 5)
