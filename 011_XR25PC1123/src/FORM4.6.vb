@@ -201,12 +201,14 @@ Partial Public Class Form4
                 ' Each byte pair is read as hex and written back in decimal with no padding, so
                 ' the pieces vary in width. For example, bytes "07 0A 1F 00 64" give "7" & "10" &
                 ' "31" & "0" & "100" = "71031" "0100". A pair that is empty or not hex makes CDec
-                ' throw, so the frame must reach at least character 49.
-                octet1 = CStr(CDec("&h" & Mid(trame3150, 36, 2)))
-                octet2 = CStr(CDec("&h" & Mid(trame3150, 39, 2)))
-                octet3 = CStr(CDec("&h" & Mid(trame3150, 42, 2)))
-                octet4 = CStr(CDec("&h" & Mid(trame3150, 45, 2)))
-                octet5 = CStr(CDec("&h" & Mid(trame3150, 48, 2)))
+                ' throw, so the bytes are converted only when the frame reaches character 49.
+                If Len(trame3150) >= 49 Then
+                    octet1 = CStr(CDec("&h" & Mid(trame3150, 36, 2)))
+                    octet2 = CStr(CDec("&h" & Mid(trame3150, 39, 2)))
+                    octet3 = CStr(CDec("&h" & Mid(trame3150, 42, 2)))
+                    octet4 = CStr(CDec("&h" & Mid(trame3150, 45, 2)))
+                    octet5 = CStr(CDec("&h" & Mid(trame3150, 48, 2)))
+                End If
                 ' The result is a plain concatenation of decimal text, not a number. Different
                 ' byte sets can give the same string, for example "1" & "10" and "11" & "0".
                 noRenault = octet1 & octet2 & octet3 & octet4 & octet5
@@ -227,58 +229,58 @@ Partial Public Class Form4
                 If Mid(TreeView1.Nodes(1).Text, 1, 10) = "Trame 3151" Then
                     TreeView1.Nodes(1).Text = "Trame 3151:" & trame3151
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(0).Text, 1, 7) = "FLGPP1" Then
+                If Mid(TreeView1.Nodes(1).Nodes(0).Text, 1, 6) = "FLGPP1" Then
                     TreeView1.Nodes(1).Nodes(0).Text = "FLGPP1:" & Mid(trame3151, 24, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(1).Text, 1, 7) = "FLGPM1" Then
+                If Mid(TreeView1.Nodes(1).Nodes(1).Text, 1, 6) = "FLGPM1" Then
                     TreeView1.Nodes(1).Nodes(1).Text = "FLGPM1:" & Mid(trame3151, 27, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(2).Text, 1, 7) = "FLGPP2" Then
+                If Mid(TreeView1.Nodes(1).Nodes(2).Text, 1, 6) = "FLGPP2" Then
                     TreeView1.Nodes(1).Nodes(2).Text = "FLGPP2:" & Mid(trame3151, 30, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(3).Text, 1, 7) = "FLGPM2" Then
+                If Mid(TreeView1.Nodes(1).Nodes(3).Text, 1, 6) = "FLGPM2" Then
                     TreeView1.Nodes(1).Nodes(3).Text = "FLGPM2:" & Mid(trame3151, 33, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(4).Text, 1, 7) = "FLGPP3" Then
+                If Mid(TreeView1.Nodes(1).Nodes(4).Text, 1, 6) = "FLGPP3" Then
                     TreeView1.Nodes(1).Nodes(4).Text = "FLGPP3:" & Mid(trame3151, 36, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(5).Text, 1, 7) = "FLGPM3" Then
+                If Mid(TreeView1.Nodes(1).Nodes(5).Text, 1, 6) = "FLGPM3" Then
                     TreeView1.Nodes(1).Nodes(5).Text = "FLGPM3:" & Mid(trame3151, 39, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(6).Text, 1, 7) = "FLGPP4" Then
+                If Mid(TreeView1.Nodes(1).Nodes(6).Text, 1, 6) = "FLGPP4" Then
                     TreeView1.Nodes(1).Nodes(6).Text = "FLGPP4:" & Mid(trame3151, 42, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(7).Text, 1, 7) = "FLGPM4" Then
+                If Mid(TreeView1.Nodes(1).Nodes(7).Text, 1, 6) = "FLGPM4" Then
                     TreeView1.Nodes(1).Nodes(7).Text = "FLGPM4:" & Mid(trame3151, 45, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(8).Text, 1, 7) = "FLGPP5" Then
+                If Mid(TreeView1.Nodes(1).Nodes(8).Text, 1, 6) = "FLGPP5" Then
                     TreeView1.Nodes(1).Nodes(8).Text = "FLGPP5:" & Mid(trame3151, 48, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(9).Text, 1, 7) = "FLGPM5" Then
+                If Mid(TreeView1.Nodes(1).Nodes(9).Text, 1, 6) = "FLGPM5" Then
                     TreeView1.Nodes(1).Nodes(9).Text = "FLGPM5:" & Mid(trame3151, 51, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(10).Text, 1, 7) = "FLGPP6" Then
+                If Mid(TreeView1.Nodes(1).Nodes(10).Text, 1, 6) = "FLGPP6" Then
                     TreeView1.Nodes(1).Nodes(10).Text = "FLGPP6:" & Mid(trame3151, 54, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(11).Text, 1, 7) = "FLGPM6" Then
+                If Mid(TreeView1.Nodes(1).Nodes(11).Text, 1, 6) = "FLGPM6" Then
                     TreeView1.Nodes(1).Nodes(11).Text = "FLGPM6:" & Mid(trame3151, 57, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(12).Text, 1, 7) = "FLGPP7" Then
+                If Mid(TreeView1.Nodes(1).Nodes(12).Text, 1, 6) = "FLGPP7" Then
                     TreeView1.Nodes(1).Nodes(12).Text = "FLGPP7:" & Mid(trame3151, 60, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(13).Text, 1, 7) = "FLGPM7" Then
+                If Mid(TreeView1.Nodes(1).Nodes(13).Text, 1, 6) = "FLGPM7" Then
                     TreeView1.Nodes(1).Nodes(13).Text = "FLGPM7:" & Mid(trame3151, 63, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(14).Text, 1, 7) = "FLGPP8" Then
+                If Mid(TreeView1.Nodes(1).Nodes(14).Text, 1, 6) = "FLGPP8" Then
                     TreeView1.Nodes(1).Nodes(14).Text = "FLGPP8:" & Mid(trame3151, 66, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(15).Text, 1, 7) = "FLGPM8" Then
+                If Mid(TreeView1.Nodes(1).Nodes(15).Text, 1, 6) = "FLGPM8" Then
                     TreeView1.Nodes(1).Nodes(15).Text = "FLGPM8:" & Mid(trame3151, 69, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(16).Text, 1, 7) = "FLGPP9" Then
+                If Mid(TreeView1.Nodes(1).Nodes(16).Text, 1, 6) = "FLGPP9" Then
                     TreeView1.Nodes(1).Nodes(16).Text = "FLGPP9:" & Mid(trame3151, 72, 2)
                 End If
-                If Mid(TreeView1.Nodes(1).Nodes(17).Text, 1, 7) = "FLGPM9" Then
+                If Mid(TreeView1.Nodes(1).Nodes(17).Text, 1, 6) = "FLGPM9" Then
                     TreeView1.Nodes(1).Nodes(17).Text = "FLGPM9:" & Mid(trame3151, 75, 2)
                 End If
             End If
