@@ -1665,9 +1665,8 @@ Partial Public Class Form4
             Lreponse_byte = "00"
 
             ' Repeats the whole init, from setting the baud rate to reading the identification
-            ' frame, until read_trame_id_2C3150 returns 30 or more characters. There is no limit
-            ' on attempts, so while the unit gives shorter answers this loop, and the calling
-            ' thread, keeps running.
+            ' frame, until read_trame_id_2C3150 returns 30 or more characters. After each shorter
+            ' answer the user is asked whether to try again or to stop.
             While Len(Lreponse_byte) < 30
                 TextBox7.Text = TextBox7.Text & vbNewLine & "FTDI USB device set for 10400 baud"
                 FT_Status = FT_SetBaudRate(FT_Handle, 10400)
@@ -1730,6 +1729,9 @@ Partial Public Class Form4
                 read_trame_id_2C3150()
                 ' Only this result decides whether the loop runs again.
                 Lreponse_byte = read_trame_id_2C3150()
+                If Len(Lreponse_byte) < 30 AndAlso MsgBox("No identification frame received. Retry?", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then
+                    Exit While
+                End If
 
             End While
             timer4.Enabled = True : Timer5.Enabled = True : Form2.Timer1.Enabled = True : Form2.Timer2.Enabled = True
