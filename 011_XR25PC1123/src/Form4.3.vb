@@ -27,7 +27,7 @@ Partial Public Class Form4
         Rx_string = ""
         ' Asking for exactly the queued count lets the read return without waiting for more bytes.
         FT_Status = FT_Read_String(FT_Handle, Rx_char, FT_RxQ_Bytes, a)
-        For pos As Integer = 1 To Rx_char.Length
+        For pos As Integer = 1 To a
             ' Hex drops leading zeros, so 0x0A comes back as "A"; the padding below keeps every
             ' byte two characters wide.
             Rx_string = Hex(Asc(Mid(Rx_char, pos, 1)))
@@ -59,7 +59,7 @@ Partial Public Class Form4
         a = 0
         Rx_string = ""
         FT_Status = FT_Read_String(FT_Handle, Rx_char, FT_RxQ_Bytes, a)
-        For pos As Integer = 1 To Rx_char.Length
+        For pos As Integer = 1 To a
             Rx_string = Hex(Asc(Mid(Rx_char, pos, 1)))
             If Rx_string.Length = 1 Then
                 Rx_string = "0" + Rx_string
@@ -122,7 +122,7 @@ Partial Public Class Form4
         Byte_Value_To_Write = &H2C : FT_Write_Bytes(FT_Handle, Byte_Value_To_Write, 1, 1)
         Byte_Value_To_Write = &HF1 : FT_Write_Bytes(FT_Handle, Byte_Value_To_Write, 1, 1)
         Byte_Value_To_Write = &H81 : FT_Write_Bytes(FT_Handle, Byte_Value_To_Write, 1, 1)
-        Byte_Value_To_Write = &H19 : FT_Write_Bytes(FT_Handle, Byte_Value_To_Write, 1, 1)
+        Byte_Value_To_Write = &H1F : FT_Write_Bytes(FT_Handle, Byte_Value_To_Write, 1, 1)
         Thread.Sleep(50)
         last_mem = read_line_obd2(("> "))
         read_kw01a = last_mem
