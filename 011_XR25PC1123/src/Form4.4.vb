@@ -361,7 +361,7 @@ Partial Public Class Form4
         FT_Write_Bytes(FT_Handle, Bytes_To_Send(0), 1, 1)
         Bytes_To_Send(0) = &H53
         FT_Write_Bytes(FT_Handle, Bytes_To_Send(0), 1, 1)
-        Bytes_To_Send(0) = &H88
+        Bytes_To_Send(0) = &H89
         FT_Write_Bytes(FT_Handle, Bytes_To_Send(0), 1, 1)
         System.Threading.Thread.Sleep(100)
         trame = read_line_obd2("> ")
