@@ -60,7 +60,7 @@ Partial Public Class Form4
             trame_3250 = read_trame_id_293251()
 
 
-            ' Only the identification reply is length-checked. Frames 3150 and 3151 below are
+            ' The identification reply is length-checked first. Frames 3150 and 3151 below are
             ' requested only when it passes, so a short identification reply leaves all three
             ' nodes unchanged for this tick.
             If Len(trame_3250) > 20 Then               'SI ON A RECU LA TRAME ALORS ON AFFICHE LES DONNEES SINON ON AFFICHE
@@ -92,10 +92,10 @@ Partial Public Class Form4
                     TreeView1.Nodes(3).Nodes(4).Text = "HARD:   " & Mid(trame_3250, 36, 2)
                 End If
 
-                ' This reply has no length check of its own. Mid returns an empty string past the
-                ' end, and CDec("&h") cannot parse that, so the reply must reach character 76 for
-                ' every decode below to succeed.
+                ' Mid returns an empty string past the end, and CDec("&h") cannot parse that, so
+                ' the fields below are shown only when the reply reaches character 76.
                 trame_3150 = read_trame_293250()
+                If Len(trame_3150) >= 76 Then
 
                 If Mid(TreeView1.Nodes(4).Text, 1, 5) = "Trame" Then      ' SI 'Trame 3150:' EST DEJA AFFICHE 
                     ' Only the first five characters are compared, so any label starting with
@@ -169,6 +169,7 @@ Partial Public Class Form4
                 If Mid(TreeView1.Nodes(4).Nodes(16).Text, 1, 11) = "TEMPERATURE" Then
                     ' Example: byte "5A" = 90, and 90 * 0.549 - 20 = 29.41, shown as "29".
                     TreeView1.Nodes(4).Nodes(16).Text = "TEMPERATURE: (°C)   " & Format(CDec("&h" & Mid(trame_3150, 75, 2)) * 0.549 - 20, "#00")
+                End If
                 End If
 
                 ' Read only after the identification reply passed its length test. Fields 24 to 39
@@ -244,16 +245,16 @@ Partial Public Class Form4
                     TreeView1.Nodes(3).Text = "Trame 3251: (identification) " & trame_3250  ' ALORS C'EST IL FAUT UNIQUEMENT AFFICHER LES DONNEES DE LA TRAME (sinon 'Trame 3251:' est ajoute dans la trame) 
                 End If
 
-                If Mid(TreeView1.Nodes(3).Nodes(0).Text, 1, 4) = "Software" Then
+                If Mid(TreeView1.Nodes(3).Nodes(0).Text, 1, 8) = "Software" Then
                     TreeView1.Nodes(3).Nodes(0).Text = "Software:   " & Mid(trame_3250, 24, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(1).Text, 1, 7) = "Day" Then
+                If Mid(TreeView1.Nodes(3).Nodes(1).Text, 1, 3) = "Day" Then
                     TreeView1.Nodes(3).Nodes(1).Text = "Day:   " & Mid(trame_3250, 27, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(2).Text, 1, 9) = "Year" Then
+                If Mid(TreeView1.Nodes(3).Nodes(2).Text, 1, 4) = "Year" Then
                     TreeView1.Nodes(3).Nodes(2).Text = "Year:   " & Mid(trame_3250, 30, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(3).Text, 1, 4) = "Month" Then
+                If Mid(TreeView1.Nodes(3).Nodes(3).Text, 1, 5) = "Month" Then
                     TreeView1.Nodes(3).Nodes(3).Text = "Month:   " & Mid(trame_3250, 33, 2)
                 End If
 
@@ -269,16 +270,16 @@ Partial Public Class Form4
                 ' lost. For example, 7 and 12 read as "712".
                 no_renault_ligne_2 = no_renault_ligne_3 & no_renault_ligne_4 & no_renault_ligne_5 & no_renault_ligne_6 & no_renault_ligne_7
 
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 4) = "Renault No" Then
+                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 10) = "Renault No" Then
                     TreeView1.Nodes(3).Nodes(4).Text = "Renault No:   " & no_renault_ligne_2
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 4) = "Program" Then
+                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 7) = "Program" Then
                     TreeView1.Nodes(3).Nodes(4).Text = "Program:   " & Mid(trame_3250, 51, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 4) = "Version" Then
+                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 7) = "Version" Then
                     TreeView1.Nodes(3).Nodes(4).Text = "Version:   " & Mid(trame_3250, 54, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 4) = "Calibration" Then
+                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 11) = "Calibration" Then
                     TreeView1.Nodes(3).Nodes(4).Text = "Calibration:   " & Mid(trame_3250, 57, 2)
                 End If
 
@@ -364,7 +365,7 @@ Partial Public Class Form4
 
                 ' Checked separately from the 21A9 frame, so each node can update without the
                 ' other.
-                If Len(trame_3351) > 20 Then               'SI ON A RECU LA TRAME ALORS ON AFFICHE LES DONNEES SINON ON AFFICHE
+                If Len(trame_3351) > 34 Then               'SI ON A RECU LA TRAME ALORS ON AFFICHE LES DONNEES SINON ON AFFICHE
 
                     If Mid(TreeView1.Nodes(11).Text, 1, 11) = "Trame 21AA:" Then           ' SI 'Trame 3251:' EST DEJA AFFICHE 
                         TreeView1.Nodes(11).Text = "Trame 21AA:" & trame_3351  ' ALORS C'EST IL FAUT UNIQUEMENT AFFICHER LES DONNEES DE LA TRAME (sinon 'Trame 3251:' est ajoute dans la trame) 
@@ -405,7 +406,7 @@ Partial Public Class Form4
                     End If
                 End If
         End If
-        ' This group has no length test. Offsets run to character 124, so the reply must reach
+        ' This group checks the reply length first. Offsets run to character 124, so the reply must reach
         ' that length for every CDec below to parse. The node index here is 2, not 3 to 5 as in
         ' the other groups.
         If (Form2.ComboBox1.Text = "27-1" Or Form2.ComboBox1.Text = "27-2") And ComboBox1.Text = "Fenix 5" Then            '  16, 28C1          FORD CD4
@@ -413,6 +414,7 @@ Partial Public Class Form4
                 '-------------------------------------------------------------------------------------------------------------------
 
                 trame_3151 = read_trame_7A_3152()
+                If Len(trame_3151) >= 124 Then
                If Mid(TreeView1.Nodes(2).Nodes(0).Text, 1, 3) = "DEF" Then
                    TreeView1.Nodes(2).Nodes(0).Text = "DEF:   " & Mid(trame_3151, 24, 2)
                End If
@@ -510,6 +512,7 @@ Partial Public Class Form4
 
                 If Mid(TreeView1.Nodes(2).Nodes(29).Text, 1, 2) = "RR" Then
                     TreeView1.Nodes(2).Nodes(29).Text = "RR GAIN:   " & Format(CDec("&h" & Mid(trame_3151, 123, 2)), "#000")
+                End If
                 End If
         End If
           '-------------------------------------------------------------------------------------------------------------------
@@ -692,10 +695,10 @@ Partial Public Class Form4
                     TreeView1.Nodes(3).Nodes(3).Text = "Version electronique:   " & Mid(trame_3250, 27, 1)
                 End If
                 If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 18) = "Version logiciele:" Then
-                    TreeView1.Nodes(3).Nodes(4).Text = "Version electronique:   " & Mid(trame_3250, 27, 2)
+                    TreeView1.Nodes(3).Nodes(4).Text = "Version logiciele:   " & Mid(trame_3250, 27, 2)
                 End If
                 If Mid(TreeView1.Nodes(3).Nodes(5).Text, 1, 18) = "Version logiciele:" Then
-                    TreeView1.Nodes(3).Nodes(5).Text = "Version electronique:   " & Mid(trame_3250, 28, 1)
+                    TreeView1.Nodes(3).Nodes(5).Text = "Version logiciele:   " & Mid(trame_3250, 28, 1)
                 End If
             If Mid(TreeView1.Nodes(3).Nodes(6).Text, 1, 11) = "No Renault:" Then
                 TreeView1.Nodes(3).Nodes(6).Text = "No Renault:   " & Mid(trame_3250, 30, 15)
@@ -727,47 +730,47 @@ Partial Public Class Form4
                 If Mid(TreeView1.Nodes(4).Nodes(1).Text, 1, 18) = "Selection Salve 1:" Then
                     TreeView1.Nodes(4).Nodes(1).Text = "Selection Salve 1:   " & Mid(trame_3150, 16, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(2).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(2).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(2).Text = "Etat defauts permanents des lignes airbags fronteux:    " & Mid(trame_3150, 22, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(3).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(3).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(3).Text = "Etat defauts permanents des lignes airbags lateral:    " & Mid(trame_3150, 25, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(4).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(4).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(4).Text = "Etat defauts permanents des lignes prentensioneurs:    " & Mid(trame_3150, 28, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(5).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(5).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(5).Text = "Etat defauts permanents internes:    " & Mid(trame_3150, 31, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(6).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(6).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(6).Text = "Etat defauts permanents systeme DPP:    " & Mid(trame_3150, 34, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(7).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(7).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(7).Text = "Etat defauts permanents configuration:    " & Mid(trame_3150, 37, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(8).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(8).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(8).Text = "Etat defauts permanents satellites avant:    " & Mid(trame_3150, 40, 2)
             End If
-            If Mid(TreeView1.Nodes(4).Nodes(9).Text, 1, 5) = "Etat" Then
+            If Mid(TreeView1.Nodes(4).Nodes(9).Text, 1, 4) = "Etat" Then
                 TreeView1.Nodes(4).Nodes(9).Text = "Etat defauts fugitives des lignes airbags fronteux:    " & Mid(trame_3150, 43, 2)
             End If
-                If Mid(TreeView1.Nodes(4).Nodes(10).Text, 1, 5) = "Etat" Then
+                If Mid(TreeView1.Nodes(4).Nodes(10).Text, 1, 4) = "Etat" Then
                     TreeView1.Nodes(4).Nodes(10).Text = "Etat defauts fugitives des lignes airbags lateral:    " & Mid(trame_3150, 46, 2)
                 End If
-                If Mid(TreeView1.Nodes(4).Nodes(11).Text, 1, 5) = "Etat" Then
+                If Mid(TreeView1.Nodes(4).Nodes(11).Text, 1, 4) = "Etat" Then
                     TreeView1.Nodes(4).Nodes(11).Text = "Etat defauts fugitives des lignes prentensioneurs:    " & Mid(trame_3150, 49, 2)
                 End If
-                If Mid(TreeView1.Nodes(4).Nodes(12).Text, 1, 5) = "Etat" Then
+                If Mid(TreeView1.Nodes(4).Nodes(12).Text, 1, 4) = "Etat" Then
                     TreeView1.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " & Mid(trame_3150, 52, 2)
                 End If
-                If Mid(TreeView1.Nodes(4).Nodes(13).Text, 1, 5) = "Etat" Then
+                If Mid(TreeView1.Nodes(4).Nodes(13).Text, 1, 4) = "Etat" Then
                     TreeView1.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " & Mid(trame_3150, 55, 2)
                 End If
-                If Mid(TreeView1.Nodes(4).Nodes(14).Text, 1, 5) = "Etat" Then
+                If Mid(TreeView1.Nodes(4).Nodes(14).Text, 1, 4) = "Etat" Then
                     TreeView1.Nodes(4).Nodes(14).Text = "Etat defauts fugitives configuration:    " & Mid(trame_3150, 58, 2)
                 End If
-                If Mid(TreeView1.Nodes(4).Nodes(15).Text, 1, 5) = "Etat" Then
-                    TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " & Mid(trame_3150, 61, 2)
+                If Mid(TreeView1.Nodes(4).Nodes(15).Text, 1, 4) = "Etat" Then
+                    TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " & Mid(trame_3150, 61, 2)
                 End If
 '-------------------
                 trame_3151 = read_trame_2C_3152()
@@ -795,10 +798,10 @@ Partial Public Class Form4
                     TreeView1.Nodes(3).Nodes(3).Text = "Version electronique:   " & Mid(trame_3250, 27, 1)
                 End If
                 If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 18) = "Version logiciele:" Then
-                    TreeView1.Nodes(3).Nodes(4).Text = "Version electronique:   " & Mid(trame_3250, 27, 2)
+                    TreeView1.Nodes(3).Nodes(4).Text = "Version logiciele:   " & Mid(trame_3250, 27, 2)
                 End If
                 If Mid(TreeView1.Nodes(3).Nodes(5).Text, 1, 18) = "Version logiciele:" Then
-                    TreeView1.Nodes(3).Nodes(5).Text = "Version electronique:   " & Mid(trame_3250, 28, 1)
+                    TreeView1.Nodes(3).Nodes(5).Text = "Version logiciele:   " & Mid(trame_3250, 28, 1)
                 End If
             If Mid(TreeView1.Nodes(3).Nodes(6).Text, 1, 11) = "No Renault:" Then
                 TreeView1.Nodes(3).Nodes(6).Text = "No Renault:   " & Mid(trame_3250, 30, 15)
@@ -870,7 +873,7 @@ Partial Public Class Form4
                 TreeView1.Nodes(4).Nodes(14).Text = "Etat defauts fugitives configuration:    " & Mid(trame_3150, 60, 2)
             End If
             If Mid(TreeView1.Nodes(4).Nodes(15).Text, 1, 4) = "Etat" Then
-                TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " & Mid(trame_3150, 63, 2)
+                TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " & Mid(trame_3150, 63, 2)
             End If
             '-------------------
             trame_3151 = read_trame_2C_3152()
@@ -899,7 +902,7 @@ Partial Public Class Form4
                 ' 15 characters hold five bytes with their separators.
                 TreeView1.Nodes(3).Nodes(3).Text = "Identification MPR:  " & Mid(trame_3250, 27, 15)
             End If
-            If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 12) = "Indice MPR:" Then
+            If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 11) = "Indice MPR:" Then
                 TreeView1.Nodes(3).Nodes(4).Text = "Indice MPR:  " & Mid(trame_3250, 42, 2)
             End If
             If Mid(TreeView1.Nodes(3).Nodes(5).Text, 1, 14) = "Identification" Then
@@ -927,7 +930,7 @@ Partial Public Class Form4
             If Mid(TreeView1.Nodes(3).Nodes(12).Text, 1, 10) = "Anneé sav:" Then
                 TreeView1.Nodes(3).Nodes(12).Text = "Anneé sav:  " & Mid(trame_3250, 84, 2)
             End If
-            If Mid(TreeView1.Nodes(3).Nodes(13).Text, 1, 10) = "Nclient:" Then
+            If Mid(TreeView1.Nodes(3).Nodes(13).Text, 1, 8) = "Nclient:" Then
                 TreeView1.Nodes(3).Nodes(13).Text = "Nclient:  " & Mid(trame_3250, 87, 2)
             End If
             If Mid(TreeView1.Nodes(3).Nodes(14).Text, 1, 20) = "Signature programme:" Then
