@@ -4,6 +4,7 @@
 ''' L indicators.
 ''' </summary>
 Module Fiche_16
+Private link_bd As String = "9600,N,8,1"
 ''' <summary>
 ''' Opens the session. The periodic timers are stopped first so none of their ticks can use the link
 ''' during the wake-up exchange. They are started again only after the keyword reply has been read.
@@ -17,6 +18,7 @@ Sub Init_Fiche_16()
     ' word1 is built once and reused for both attempts, so the retry at the second speed sends the
     ' same initialisation as the first.
     word1 = init_a("2A")
+    link_bd = "9600,N,8,1"
     dialog(9600, "2A", word1)
     ' Each attempt waits 400 ms after the wake-up before reading the keyword reply. Sleep blocks
     ' the calling thread for that whole time.
@@ -29,6 +31,7 @@ Sub Init_Fiche_16()
     ' kept.
     If (Len(keywords) < 10) Then
         dialog(10400, "2A", word1)
+        link_bd = "10400,N,8,1"
         wait_00()
         Threading.Thread.Sleep(400)
         keywords = read_line_obd2("> ")
@@ -43,8 +46,8 @@ Sub Init_Fiche_16()
     Form2.TextBox_Ad.Text = "2A"
     Form2.TextBox_Kw.Text = keywords
     idcom = read_trame_id_2A3150()
-    ' This text is fixed and does not follow which of the two speeds answered.
-    Form2.TextBox_Bd.Text = "9600,N,8,1"
+    ' This text follows which of the two speeds was used last.
+    Form2.TextBox_Bd.Text = link_bd
     
 End Sub
 
@@ -451,7 +454,7 @@ End Sub
 ''' </summary>
 Sub Fill_Fiche_16_F()
 
-    Form2.TextBox_Bd.Text = "9600,N,8,1"
+    Form2.TextBox_Bd.Text = link_bd
     TRAME_ID = read_trame_id_ae3150()
     TRAME_51 = read_trame_ae3151()
     TRAME_52 = read_trame_ae3152()
@@ -525,7 +528,7 @@ Sub Fill_Fiche_16_F()
         Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(0).Text = "-:" & binval(Mid(TRAME_52, 33, 2), 1)
         Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(1).Text = "-" & binval(Mid(TRAME_52, 33, 2), 2)
         Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(2).Text = "-" & binval(Mid(TRAME_52, 33, 2), 3)
-        Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(3).Text = "Selecteur retroviseur en position neutre:" & binval(Mid(TRAME_52, 33), 4)
+        Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(3).Text = "Selecteur retroviseur en position neutre:" & binval(Mid(TRAME_52, 33, 2), 4)
         Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(4).Text = "Touche 3 du clavier memorisation:" & binval(Mid(TRAME_52, 33, 2), 5)
         Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(5).Text = "Touche 2 du clavier memorisation:" & binval(Mid(TRAME_52, 33, 2), 6)
         Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(6).Text = "Touche 1 du clavier memorisation:" & binval(Mid(TRAME_52, 33, 2), 7)
@@ -557,24 +560,24 @@ Sub Fill_Fiche_16_F()
         Form2.TREE_OBD.Nodes(6).Nodes(0).Nodes(7).Text = "Panne capteur de rehause arriere:" & binval(Mid(TRAME_53, 18, 2), 8)
 
         Form2.TREE_OBD.Nodes(6).Nodes(1).Text = "FLGPP2:  " & Mid(TRAME_53, 21, 2)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(0).Text = "Touche de descente de la rehausse arriere:" & binval(Mid(TRAME_53, 21, 2), 1)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(1).Text = "Touche de montee de la rehausse arriere:" & binval(Mid(TRAME_53, 21, 2), 2)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(2).Text = "Touche de descente de la rehausse avant:" & binval(Mid(TRAME_53, 21), 3)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(3).Text = "Touche de montee de la rehausse avant:" & binval(Mid(TRAME_53, 21), 4)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(4).Text = "Touche de inclinaison du dossier vers arriere:" & binval(Mid(TRAME_53, 21, 2), 5)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(5).Text = "Touche de inclinaison du dossier vers avant:" & binval(Mid(TRAME_53, 21, 2), 6)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(6).Text = "Touche de longitudinal du siege vers arriere:" & binval(Mid(TRAME_53, 21, 2), 7)
-        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(7).Text = "Touche de longitudinal du siege vers avant:" & binval(Mid(TRAME_53, 21, 2), 8)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(0).Text = "-:" & binval(Mid(TRAME_53, 21, 2), 1)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(1).Text = "-:" & binval(Mid(TRAME_53, 21, 2), 2)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(2).Text = "-:" & binval(Mid(TRAME_53, 21, 2), 3)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(3).Text = "-:" & binval(Mid(TRAME_53, 21, 2), 4)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(4).Text = "Panne capteur gauche droit retro passager:" & binval(Mid(TRAME_53, 21, 2), 5)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(5).Text = "Panne capteur haute bas retro passager:" & binval(Mid(TRAME_53, 21, 2), 6)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(6).Text = "Panne capteur gauche droit retro conducteur:" & binval(Mid(TRAME_53, 21, 2), 7)
+        Form2.TREE_OBD.Nodes(6).Nodes(1).Nodes(7).Text = "Panne capteur haute bas retro conducteur:" & binval(Mid(TRAME_53, 21, 2), 8)
 
         Form2.TREE_OBD.Nodes(6).Nodes(2).Text = "FLGPP3:  " & Mid(TRAME_53, 24, 2)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(0).Text = "Touche de descente de la rehausse arriere:" & binval(Mid(TRAME_53, 24, 2), 1)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(1).Text = "Touche de montee de la rehausse arriere:" & binval(Mid(TRAME_53, 24, 2), 2)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(2).Text = "Touche de descente de la rehausse avant:" & binval(Mid(TRAME_53, 24), 3)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(3).Text = "Touche de montee de la rehausse avant:" & binval(Mid(TRAME_53, 24), 4)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(4).Text = "Touche de inclinaison du dossier vers arriere:" & binval(Mid(TRAME_53, 24, 2), 5)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(5).Text = "Touche de inclinaison du dossier vers avant:" & binval(Mid(TRAME_53, 24, 2), 6)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(6).Text = "Touche de longitudinal du siege vers arriere:" & binval(Mid(TRAME_53, 24, 2), 7)
-        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(7).Text = "Touche de longitudinal du siege vers avant:" & binval(Mid(TRAME_53, 24, 2), 8)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(0).Text = "CO moteur mouvement vertical retro passager:" & binval(Mid(TRAME_53, 24, 2), 1)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(1).Text = "CO moteur mouvement horizontal retro passager:" & binval(Mid(TRAME_53, 24, 2), 2)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(2).Text = "CO moteur mouvement vertical retro conducteur:" & binval(Mid(TRAME_53, 24, 2), 3)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(3).Text = "CO moteur mouvement horizontal retro conducteur:" & binval(Mid(TRAME_53, 24, 2), 4)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(4).Text = "-:" & binval(Mid(TRAME_53, 24, 2), 5)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(5).Text = "CC commun moteur retros:" & binval(Mid(TRAME_53, 24, 2), 6)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(6).Text = "CC moteur retro passager:" & binval(Mid(TRAME_53, 24, 2), 7)
+        Form2.TREE_OBD.Nodes(6).Nodes(2).Nodes(7).Text = "CC moteur retro conducteur:" & binval(Mid(TRAME_53, 24, 2), 8)
 
 
         Form2.TREE_OBD.Nodes(6).Nodes(3).Text = "FLGPP4:  " & Mid(TRAME_53, 27, 2)
@@ -592,20 +595,20 @@ Sub Fill_Fiche_16_F()
         Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(1).Text = "-:" & binval(Mid(TRAME_53, 30, 2), 2)
         Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(2).Text = "-:" & binval(Mid(TRAME_53, 30, 2), 3)
         Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(3).Text = "-:" & binval(Mid(TRAME_53, 30, 2), 4)
-        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(4).Text = "Panne touche de reglage longitudinal vers arriere:" & binval(Mid(TRAME_53, 30, 2), 5)
-        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(5).Text = "Panne touche de reglage du dossier vers arriere:" & binval(Mid(TRAME_53, 30, 2), 6)
-        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(6).Text = "Panne touche de descente de rehause avant:" & binval(Mid(TRAME_53, 30, 2), 7)
-        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(7).Text = "Panne touche de descente de rehause arriere:" & binval(Mid(TRAME_53, 30, 2), 8)
+        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(4).Text = "Panne touche de reglage longitudinal vers avant:" & binval(Mid(TRAME_53, 30, 2), 5)
+        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(5).Text = "Panne touche de reglage du dossier vers avant:" & binval(Mid(TRAME_53, 30, 2), 6)
+        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(6).Text = "Panne touche de montee de rehause avant:" & binval(Mid(TRAME_53, 30, 2), 7)
+        Form2.TREE_OBD.Nodes(6).Nodes(4).Nodes(7).Text = "Panne touche de montee de rehause arriere:" & binval(Mid(TRAME_53, 30, 2), 8)
 
         Form2.TREE_OBD.Nodes(6).Nodes(5).Text = "FLGPP6:  " & Mid(TRAME_53, 33, 2)
         Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(0).Text = "-:" & binval(Mid(TRAME_53, 33, 2), 1)
         Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(1).Text = "-:" & binval(Mid(TRAME_53, 33, 2), 2)
         Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(2).Text = "-:" & binval(Mid(TRAME_53, 33, 2), 3)
         Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(3).Text = "-:" & binval(Mid(TRAME_53, 33, 2), 4)
-        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(4).Text = "Panne touche de reglage longitudinal vers avant:" & binval(Mid(TRAME_53, 33, 2), 5)
-        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(5).Text = "Panne touche de reglage du dossier vers avant:" & binval(Mid(TRAME_53, 33, 2), 6)
-        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(6).Text = "Panne touche de montee de rehause avant:" & binval(Mid(TRAME_53, 33, 2), 7)
-        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(7).Text = "Panne touche de montee de rehause arriere:" & binval(Mid(TRAME_53, 33, 2), 8)
+        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(4).Text = "Panne touche de reglage longitudinal vers arriere:" & binval(Mid(TRAME_53, 33, 2), 5)
+        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(5).Text = "Panne touche de reglage du dossier vers arriere:" & binval(Mid(TRAME_53, 33, 2), 6)
+        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(6).Text = "Panne touche de descente de rehause avant:" & binval(Mid(TRAME_53, 33, 2), 7)
+        Form2.TREE_OBD.Nodes(6).Nodes(5).Nodes(7).Text = "Panne touche de descente de rehause arriere:" & binval(Mid(TRAME_53, 33, 2), 8)
 
         Form2.TREE_OBD.Nodes(6).Nodes(6).Text = "FLGPP7:  " & Mid(TRAME_53, 36, 2)
         Form2.TREE_OBD.Nodes(6).Nodes(6).Nodes(0).Text = "-:" & binval(Mid(TRAME_53, 36, 2), 1)
@@ -641,7 +644,7 @@ Sub Fill_Fiche_16_F()
 
     'trame 3154
     If (Len(TRAME_54) > 10) Then
-        Form2.TREE_OBD.Nodes(7).Text = "Trame 3154: (Défauts Présents)" & TRAME_54
+        Form2.TREE_OBD.Nodes(7).Text = "Trame 3154: (Défauts Mémorisées)" & TRAME_54
         ' Only the nine byte values of frame 3154 are written here, at positions 24 to 48. The
         ' child nodes of node 7 keep the text set when the tree was built.
         Form2.TREE_OBD.Nodes(7).Nodes(0).Text = "FLGPM1:  " & Mid(TRAME_54, 24, 2)
