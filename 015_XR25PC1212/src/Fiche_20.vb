@@ -323,7 +323,9 @@ Module Fiche_20
             ' The language code is taken as typed into the third cell of the row. The 04 length
             ' byte assumes it is exactly two hex digits, giving 04 40 01 XX.
             trame1 = CStr(Form2.Grid_OBD_Op.Rows(2).Cells(2).Value)
-            write_trame("044001" & trame1 & cs("044001" & trame1))
+            If trame1 Like "[0-9A-Fa-f][0-9A-Fa-f]" Then
+                write_trame("044001" & trame1 & cs("044001" & trame1))
+            End If
         End If
 
     End Sub
