@@ -43,6 +43,7 @@ Module Fiche_27_Fenix5
         Form2.Grid_OBD_ID.Rows.Add("3", "Calibration", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("4", "No Renault", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("5", "Configuration", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("6", "FLGPP9", "-", "-")
 
         '////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
         '  FICHE 27 Fenix 5
@@ -470,7 +471,7 @@ Module Fiche_27_Fenix5
         '////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
         '  FICHE 7A spéciale (Fenix 5)
         '////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
-        If (Form2.ComboBox_Soft.Text = "27-1" Or Form2.ComboBox_Soft.Text = "27-2") And Form2.ComboBox_Soft.Text = "Fenix 5" Then
+        If (Form2.ComboBox1.Text = "27-1" Or Form2.ComboBox1.Text = "27-2") And Form2.ComboBox_Soft.Text = "Fenix 5" Then
 
             ' Shows the line settings in the usual notation: 10400 baud, no parity, 8 data bits, 1
             ' stop bit.
