@@ -568,13 +568,13 @@ Module Fiche_47
             flgp6 = HexToBin(Mid(TRAME_3151, 57, 2))
 
         End If
-        If Len(TRAME_3152) > 20 Then
+        If Len(TRAME_3152) >= 100 Then
 
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152:  " & TRAME_3152
 
             ' This frame uses the same 24 + 3n layout. The status bytes are bytes 0 to 7, and the
-            ' live values that follow reach byte 25 at character 99. The Len check only requires
-            ' more than 20 characters, so the decoding below expects the full frame to be present.
+            ' live values that follow reach byte 25 at character 99. The Len check requires the
+            ' full frame through character 100, so a shorter reply leaves these nodes as they were.
             Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "RDEF:" & Mid(TRAME_3152, 24, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "ETAIN1:  " & Mid(TRAME_3152, 27, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(2).Text = "ETAIN2:  " & Mid(TRAME_3152, 30, 2)
@@ -648,7 +648,7 @@ Module Fiche_47
             ' L4G is written only when this condition holds; otherwise it keeps its previous
             ' value.
             If Mid(flgp2, 5, 1) = "1" Or Mid(flgp2, 6, 1) = "1" Then
-                Form2.L4G = "0"
+                Form2.L4G = "1"
             End If
 
             ' Takes the first character of the bit string that HexToBin returns for FLGPP4.
@@ -739,7 +739,7 @@ Module Fiche_47
             End If
         End If
         '*********************************Trame 7.0
-        If (Form2.ComboBox_Soft.Text = "47-1" Or Form2.ComboBox_Soft.Text = "47-2") And Form2.ComboBox_Soft.Text = "Motronic 7.0" Then
+        If (Form2.ComboBox1.Text = "47-1" Or Form2.ComboBox1.Text = "47-2") And Form2.ComboBox_Soft.Text = "Motronic 7.0" Then
             Form2.TextBox_Bd.Text = "10400,N,8,1"
             TRAME_ID = read_trame_id()
             If Len(TRAME_ID) > 20 Then
