@@ -308,24 +308,24 @@ Module Fiche_48
         ' over ten characters can still give blank fields.
         If Len(TRAME_ID) > 10 Then
             Form2.TREE_OBD.Nodes(3).Text = "Trame 3150: (identification) " + TRAME_ID
-            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Selection Salve 1:   " + Mid(TRAME_ID, 18, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Selection Salve 1:   " + Mid(TRAME_ID, 18, 5)
             Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Numero fournisseur:   " + Mid(TRAME_ID, 24, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Version electronique:   " + Mid(TRAME_ID, 27, 1)
             Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Version electronique:   " + Mid(TRAME_ID, 27, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version electronique:   " + Mid(TRAME_ID, 28, 1)
             ' 15 characters cover five "XX " byte groups of the reply.
-            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "No Renault:   " + Mid(TRAME_ID, 30, 15)
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Indice No Renault:   " + Mid(TRAME_ID, 45, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Configuration du systeme:   " + Mid(TRAME_ID, 48, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "Type vehicule hote:   " + Mid(TRAME_ID, 51, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "Your EEPROM:   " + Mid(TRAME_ID, 54, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(11).Text = "Mois EEPROM:   " + Mid(TRAME_ID, 57, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(12).Text = "Annee EEPROM:   " + Mid(TRAME_ID, 60, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "No Renault:   " + Mid(TRAME_ID, 30, 15)
+            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Indice No Renault:   " + Mid(TRAME_ID, 45, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Configuration du systeme:   " + Mid(TRAME_ID, 48, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Type vehicule hote:   " + Mid(TRAME_ID, 51, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Your EEPROM:   " + Mid(TRAME_ID, 54, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "Mois EEPROM:   " + Mid(TRAME_ID, 57, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "Annee EEPROM:   " + Mid(TRAME_ID, 60, 2)
         End If
         TRAME_3151 = read_trame_2C_3151()
         If Len(TRAME_3151) > 10 Then
             Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: (Defaut M) " + TRAME_3151
-            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Selection Salve 1:   " + Mid(TRAME_3151, 16, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Selection Salve 2:   " + Mid(TRAME_3151, 16, 2)
             ' Fault bytes are read every three characters, from 22 up to 61. That is (61 - 22) / 3
             ' + 1 = 14 fields, one per line from here to index 15. Moving one offset without
             ' moving the rest shifts the byte shown.
@@ -341,8 +341,8 @@ Module Fiche_48
             Form2.TREE_OBD.Nodes(4).Nodes(11).Text = "Etat defauts fugitives des lignes prentensioneurs:    " + Mid(TRAME_3151, 49, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " + Mid(TRAME_3151, 52, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " + Mid(TRAME_3151, 55, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Etat defauts fugitives configuration:    " + Mid(TRAME_3151, 58, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " + Mid(TRAME_3151, 61, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Interprétation du systeme DPP:    " + Mid(TRAME_3151, 58, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " + Mid(TRAME_3151, 61, 2)
         End If
         TRAME_3152 = read_trame_2C_3152()
         If Len(TRAME_3152) > 10 Then
