@@ -67,7 +67,7 @@ Partial Module Adress_call
         FT_Write_Bytes(FT_Handle, &HF1, 1, 1)
         FT_Write_Bytes(FT_Handle, &H21, 1, 1)
         FT_Write_Bytes(FT_Handle, &HC0, 1, 1)
-        FT_Write_Bytes(FT_Handle, &HC2, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H83, 1, 1)
         Thread.Sleep(50)
         data_read = read_line_obd2("> ")
         Return data_read
@@ -81,7 +81,7 @@ Partial Module Adress_call
         FT_Write_Bytes(FT_Handle, &HF1, 1, 1)
         FT_Write_Bytes(FT_Handle, &H21, 1, 1)
         FT_Write_Bytes(FT_Handle, &HC1, 1, 1)
-        FT_Write_Bytes(FT_Handle, &HC3, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H84, 1, 1)
         Thread.Sleep(50)
         data_read = read_line_obd2("> ")
         Return data_read
@@ -95,7 +95,7 @@ Partial Module Adress_call
         FT_Write_Bytes(FT_Handle, &HF1, 1, 1)
         FT_Write_Bytes(FT_Handle, &H21, 1, 1)
         FT_Write_Bytes(FT_Handle, &HC2, 1, 1)
-        FT_Write_Bytes(FT_Handle, &HC4, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H85, 1, 1)
         Thread.Sleep(50)
         data_read = read_line_obd2("> ")
         Return data_read
