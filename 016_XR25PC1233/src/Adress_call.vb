@@ -465,7 +465,7 @@ Module Adress_call ' Module_Adress_call.vb
         FT_Write_Bytes(FT_Handle, &HF1, 1, 1)
 
         FT_Write_Bytes(FT_Handle, &H81, 1, 1)
-        FT_Write_Bytes(FT_Handle, &H19, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H1F, 1, 1)
         System.Threading.Thread.Sleep(50)
 
         read_kw01a = read_line_obd2("> ")
