@@ -18,16 +18,16 @@ Module Entry
         ' No model name appears in more than one check, so the order of these lines does not
         ' change the result. A matching line replaces the whole chassis text and discards anything
         ' typed there before.
-        If Form2.ComboBox_Entry.Text = "R5" Then Form2.TextBox_Chassis.Text = "-48-"
+        If Form2.ComboBox_Entry.Text = "R5" Then Form2.TextBox_Chassis.Text = "B40-"
         If Form2.ComboBox_Entry.Text = "Express" Then Form2.TextBox_Chassis.Text = "-48-"
-        If Form2.ComboBox_Entry.Text = "R9" Then Form2.TextBox_Chassis.Text = "-48-"
-        If Form2.ComboBox_Entry.Text = "R11" Then Form2.TextBox_Chassis.Text = "-48-"
-        If Form2.ComboBox_Entry.Text = "R18" Then Form2.TextBox_Chassis.Text = "134-"
+        If Form2.ComboBox_Entry.Text = "R9" Then Form2.TextBox_Chassis.Text = "L42-"
+        If Form2.ComboBox_Entry.Text = "R11" Then Form2.TextBox_Chassis.Text = "C37-"
+        If Form2.ComboBox_Entry.Text = "R18" Then Form2.TextBox_Chassis.Text = "R134-"
         If Form2.ComboBox_Entry.Text = "R19" Then Form2.TextBox_Chassis.Text = "-53-"
-        If Form2.ComboBox_Entry.Text = "R20" Then Form2.TextBox_Chassis.Text = "-48-"
+        If Form2.ComboBox_Entry.Text = "R20" Then Form2.TextBox_Chassis.Text = "R127-"
         If Form2.ComboBox_Entry.Text = "R21" Then Form2.TextBox_Chassis.Text = "-48-"
-        If Form2.ComboBox_Entry.Text = "R25" Then Form2.TextBox_Chassis.Text = "-48-"
-        If Form2.ComboBox_Entry.Text = "R30" Then Form2.TextBox_Chassis.Text = "-48-"
+        If Form2.ComboBox_Entry.Text = "R25" Then Form2.TextBox_Chassis.Text = "B29-"
+        If Form2.ComboBox_Entry.Text = "R30" Then Form2.TextBox_Chassis.Text = "R127-"
         If Form2.ComboBox_Entry.Text = "Twingo 1" Then Form2.TextBox_Chassis.Text = "-A--"
         If Form2.ComboBox_Entry.Text = "Clio 1" Then Form2.TextBox_Chassis.Text = "-A--"
         ' The ph2 names get the same prefix as their first-phase model here. chassis() tests only
@@ -707,11 +707,11 @@ Module Entry
                 Form2.TextBox_ENGINEXR25.Text = "F8Q"
                 Form2.TextBox_FENIXXR25.Text = "DIESEL"
             End If
-            ' 48I, 48O and 48W set only the engine field, in this list and in the L48 list. The
-            ' fuel field keeps whatever an earlier lookup or the user left there, so it can
-            ' disagree with the engine shown.
+            ' 48I, 48O and 48W write the literal --- to the engine field and clear the fuel
+            ' field, in this list and in the L48 list.
             If Form2.TextBox_Chassis.Text = "B48I" Then
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
             End If
             If Form2.TextBox_Chassis.Text = "B48J" Then
                 Form2.TextBox_ENGINEXR25.Text = "F2R"
@@ -723,6 +723,7 @@ Module Entry
             End If
             If Form2.TextBox_Chassis.Text = "B48O" Then
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
             End If
             If Form2.TextBox_Chassis.Text = "B48P" Then
                 Form2.TextBox_ENGINEXR25.Text = "J8S"
@@ -738,6 +739,7 @@ Module Entry
             End If
             If Form2.TextBox_Chassis.Text = "B48W" Then
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
             End If
             If Form2.TextBox_Chassis.Text = "B48Y" Then
                 Form2.TextBox_ENGINEXR25.Text = "J7R"
@@ -807,6 +809,7 @@ Module Entry
             End If
             If Form2.TextBox_Chassis.Text = "L48I" Then
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
             End If
             If Form2.TextBox_Chassis.Text = "L48J" Then
                 Form2.TextBox_ENGINEXR25.Text = "F2R"
@@ -818,6 +821,7 @@ Module Entry
             End If
             If Form2.TextBox_Chassis.Text = "L48O" Then
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
             End If
             If Form2.TextBox_Chassis.Text = "L48P" Then
                 Form2.TextBox_ENGINEXR25.Text = "J8S"
@@ -833,6 +837,7 @@ Module Entry
             End If
             If Form2.TextBox_Chassis.Text = "L48W" Then
                 Form2.TextBox_ENGINEXR25.Text = "---"
+                Form2.TextBox_FENIXXR25.Text = ""
             End If
             If Form2.TextBox_Chassis.Text = "L48Y" Then
                 Form2.TextBox_ENGINEXR25.Text = "J7R"
@@ -1014,9 +1019,10 @@ Module Entry
                 Form2.TextBox_ENGINEXR25.Text = "L7X"
                 Form2.TextBox_FENIXXR25.Text = "OBD"
             End If
-            ' Only the engine is set for B56W. The fuel field keeps its previous value.
+            ' B56W gives the same engine and system as B56J.
             If Form2.TextBox_Chassis.Text = "B56W" Then
                 Form2.TextBox_ENGINEXR25.Text = "F9Q"
+                Form2.TextBox_FENIXXR25.Text = "DIESEL"
             End If
             If Form2.TextBox_Chassis.Text = "B56Z" Then
                 Form2.TextBox_ENGINEXR25.Text = "F3P"
