@@ -399,17 +399,17 @@ Module Fiche_60
         TRAME_A9 = read_trame_A9()
         ' Unlike the identification fields, the values here go through CDec("&h" & ...). Every
         ' offset read must lie inside the reply for the conversion to get hex digits.
-        If Len(TRAME_A9) > 10 Then
-            ' Coolant temperature adds the two bytes together and scales the sum: (A + B) * 0.1 -
-            ' 273. With bytes 64 and 64 the sum is 200, giving 20 - 273 = -253, which shows as
-            ' "-253". Each Mid offset is 1-based and steps by 3, two hex digits plus one separator
-            ' per byte.
-            Form2.txt_key_02 = Format((CDec("&h" & Mid(TRAME_A9, 36, 2)) + CDec("&h" & Mid(TRAME_A9, 39, 2))) * (0.1) - 273, "#000")
-            Form2.txt_key_03 = Format((CDec("&h" & Mid(TRAME_A9, 42, 2)) + CDec("&h" & Mid(TRAME_A9, 45, 2))) * (0.1) - 273, "#000")
+        If Len(TRAME_A9) >= 88 Then
+            ' Coolant temperature joins the two bytes into one 16-bit big-endian value and scales
+            ' it: (A * 256 + B) * 0.1 - 273. With bytes 0B and 72 the value is 2930, giving
+            ' 293 - 273 = 20, which shows as "020". Each Mid offset is 1-based and steps by 3, two
+            ' hex digits plus one separator per byte.
+            Form2.txt_key_02 = Format(CDec("&h" & Mid(TRAME_A9, 36, 2) & Mid(TRAME_A9, 39, 2)) * (0.1) - 273, "#000")
+            Form2.txt_key_03 = Format(CDec("&h" & Mid(TRAME_A9, 42, 2) & Mid(TRAME_A9, 45, 2)) * (0.1) - 273, "#000")
 
-            ' Battery voltage is (A + B) * 0.0204. With bytes 64 and 64 this is 200 * 0.0204 =
-            ' 4.08, shown as "04.1" by "#00.0".
-            Form2.txt_key_04 = Format((CDec("&h" & Mid(TRAME_A9, 84, 2)) + CDec("&h" & Mid(TRAME_A9, 87, 2))) * (0.0204), "#00.0")
+            ' Battery voltage is (A * 256 + B) * 0.0204. With bytes 02 and 7D this is 637 * 0.0204 =
+            ' 12.99, shown as "13.0" by "#00.0".
+            Form2.txt_key_04 = Format(CDec("&h" & Mid(TRAME_A9, 84, 2) & Mid(TRAME_A9, 87, 2)) * (0.0204), "#00.0")
 
 
             ' Every refresh rewrites the whole label, so children with no decoded value fall back
@@ -432,9 +432,9 @@ Module Fiche_60
 
         'AA************************************************************************************
         TRAME_AA = read_trame_AA()
-        ' The Len check only allows decoding; the speed offsets 63 to 70 still need a reply at
-        ' least 70 characters long.
-        If Len(TRAME_AA) > 10 Then
+        ' The Len check allows decoding only when the speed offsets 63 to 70 lie inside a reply
+        ' at least 70 characters long.
+        If Len(TRAME_AA) >= 70 Then
             ' Engine speed joins the hex digits of two bytes into one 16-bit big-endian value.
             ' With "03" and "20" this is &h0320 = 800, shown as "0800" by "#0000".
             Form2.txt_key_06 = Format(CDec("&h" & Mid(TRAME_AA, 63, 2) & Mid(TRAME_AA, 66, 2)), "#0000")
