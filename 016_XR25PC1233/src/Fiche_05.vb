@@ -77,7 +77,7 @@ Module Fiche_05
         Form2.Grid_OBD_ID.Rows.Add(New String() {"9", "Anneé fabrication", "-", "-"})
         Form2.Grid_OBD_ID.Rows.Add(New String() {"10", "Your sav", "-", "-"})
         Form2.Grid_OBD_ID.Rows.Add(New String() {"11", "Mois sav", "-", "-"})
-        Form2.Grid_OBD_ID.Rows.Add(New String() {"12", "Your sav", "-", "-"})
+        Form2.Grid_OBD_ID.Rows.Add(New String() {"12", "Annee sav", "-", "-"})
         Form2.Grid_OBD_ID.Rows.Add(New String() {"13", "Nclient", "-", "-"})
         Form2.Grid_OBD_ID.Rows.Add(New String() {"14", "Signature programme", "-", "-"})
         Form2.TREE_OBD.Nodes.Add("Trame 58: (Defaut M)")
