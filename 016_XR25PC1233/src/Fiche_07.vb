@@ -192,7 +192,8 @@ Module Fiche_07
         TRAME_3151 = read_trame_293151()
         TRAME_3152 = read_trame_293152()
 
-        ' Only the identification frame's length decides whether decoding runs. On a short read
+        ' The identification block needs over 10 characters; the 3151/3152 block needs both
+        ' frames to reach the last byte it converts (75 and 60). On a short read
         ' the tree, grid, flgp1 to flgp6, stat1 and stat2 keep their previous values, and the
         ' lamps below are still set from them.
         If Len(TRAME_ID) > 10 Then
@@ -212,6 +213,8 @@ Module Fiche_07
             Form2.Grid_OBD_ID.Rows.Item(2).Cells(2).Value = Mid(TRAME_ID, 30, 2)
             Form2.Grid_OBD_ID.Rows.Item(3).Cells(2).Value = Mid(TRAME_ID, 33, 2)
             Form2.Grid_OBD_ID.Rows.Item(4).Cells(2).Value = Mid(TRAME_ID, 36, 2)
+        End If
+        If Len(TRAME_3151) > 75 AndAlso Len(TRAME_3152) > 60 Then
 
             Form2.TREE_OBD.Nodes(4).Text = "Trame 3151:  " & TRAME_3151
             Form2.TREE_OBD.Nodes(4).Nodes().Item(0).Text = "CODE:   " & Mid(TRAME_3151, 18, 2)
@@ -299,10 +302,10 @@ Module Fiche_07
             flgp5 = HexToBin(Mid(TRAME_3152, 36, 2))
             flgp6 = HexToBin(Mid(TRAME_3152, 39, 2))
 
-            ' stat1 is taken from the byte at 63, the one shown as POS VOLET DE MIXAGE. stat2 is
+            ' stat1 is taken from the first MODE byte at 66. stat2 is
             ' taken from the second MODE byte at 69. The lamps pick single characters from these
             ' bit strings by 1-based position.
-            stat1 = HexToBin(Mid(TRAME_3151, 63, 2))
+            stat1 = HexToBin(Mid(TRAME_3151, 66, 2))
             stat2 = HexToBin(Mid(TRAME_3151, 69, 2))
 
         End If
