@@ -143,7 +143,7 @@ Module Fiche_08
             Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "ACCELERATION METER 2 LENGTH:" & a2
             Form2.TREE_OBD.Nodes(4).Nodes(2).Text = "ACCELERATION METER 3 SIDE:" & a3
             Form2.TREE_OBD.Nodes(4).Nodes(3).Text = "VEHICLE SPEED:" & a4
-            Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "MODE:" & Mid(TRAME_3152, 36, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "MODE:" & Mid(TRAME_3151, 36, 2)
             ' Only the keys #01, #02, #03 and #05 mirror a value here. Any other key_c leaves
             ' MaskedTextBox1 unchanged.
             If Form2.key_c = "#01" Then
@@ -162,7 +162,7 @@ Module Fiche_08
 
         If Len(TRAME_3152) > 10 Then
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152: " & TRAME_3152
-            Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "FLGP1:   " & Mid(trame_293152, 24, 2)
+            Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "FLGP1:   " & Mid(TRAME_3152, 24, 2)
             ' binval's second argument (1 to 8) picks the flag within the byte. The child index is
             ' always that argument minus one, so labels and bit positions move together.
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(0).Text = "Defaut EEPROM:" & binval(Mid(TRAME_3152, 24, 2), 1)
@@ -174,7 +174,7 @@ Module Fiche_08
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(6).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 7)
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(7).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 8)
 
-            Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "FLGP2:   " & Mid(trame_293152, 27, 2)
+            Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "FLGP2:   " & Mid(TRAME_3152, 27, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(1).Nodes(0).Text = "CO Speed signal:" & binval(Mid(TRAME_3152, 27, 2), 1)
             Form2.TREE_OBD.Nodes(5).Nodes(1).Nodes(1).Text = "CC MIL light:" & binval(Mid(TRAME_3152, 27, 2), 2)
             Form2.TREE_OBD.Nodes(5).Nodes(1).Nodes(2).Text = "CO Accel 1:" & binval(Mid(TRAME_3152, 27, 2), 3)
@@ -184,7 +184,7 @@ Module Fiche_08
             Form2.TREE_OBD.Nodes(5).Nodes(1).Nodes(6).Text = "CO Accel 3:" & binval(Mid(TRAME_3152, 27, 2), 7)
             Form2.TREE_OBD.Nodes(5).Nodes(1).Nodes(7).Text = "CC Accel 3:" & binval(Mid(TRAME_3152, 27, 2), 8)
 
-            Form2.TREE_OBD.Nodes(5).Nodes(2).Text = "FLGP3:   " & Mid(trame_293152, 30, 2)
+            Form2.TREE_OBD.Nodes(5).Nodes(2).Text = "FLGP3:   " & Mid(TRAME_3152, 30, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(2).Nodes(0).Text = "M Accel 1:" & binval(Mid(TRAME_3152, 30, 2), 1)
             Form2.TREE_OBD.Nodes(5).Nodes(2).Nodes(1).Text = "M Accel 2:" & binval(Mid(TRAME_3152, 30, 2), 2)
             Form2.TREE_OBD.Nodes(5).Nodes(2).Nodes(2).Text = "M Accel 3:" & binval(Mid(TRAME_3152, 30, 2), 3)
@@ -194,7 +194,7 @@ Module Fiche_08
             Form2.TREE_OBD.Nodes(5).Nodes(2).Nodes(6).Text = "-" & binval(Mid(TRAME_3152, 30, 2), 7)
             Form2.TREE_OBD.Nodes(5).Nodes(2).Nodes(7).Text = "-" & binval(Mid(TRAME_3152, 30, 2), 8)
 
-            Form2.TREE_OBD.Nodes(5).Nodes(3).Text = "FLGP4:   " & Mid(trame_293152, 33, 2)
+            Form2.TREE_OBD.Nodes(5).Nodes(3).Text = "FLGP4:   " & Mid(TRAME_3152, 33, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(0).Text = "EK1 RV CO:" & binval(Mid(TRAME_3152, 33, 2), 1)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(1).Text = "EK1 RV CC:" & binval(Mid(TRAME_3152, 33, 2), 2)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(2).Text = "EK2 RV CO:" & binval(Mid(TRAME_3152, 33, 2), 3)
@@ -204,7 +204,7 @@ Module Fiche_08
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(6).Text = "EK4 RV CO:" & binval(Mid(TRAME_3152, 33, 2), 7)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(7).Text = "EK4 RV CC:" & binval(Mid(TRAME_3152, 33, 2), 8)
 
-            Form2.TREE_OBD.Nodes(5).Nodes(4).Text = "FLGP5:   " & Mid(trame_293152, 36, 2)
+            Form2.TREE_OBD.Nodes(5).Nodes(4).Text = "FLGP5:   " & Mid(TRAME_3152, 36, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(4).Nodes(0).Text = "EK5 RV CO:" & binval(Mid(TRAME_3152, 36, 2), 1)
             Form2.TREE_OBD.Nodes(5).Nodes(4).Nodes(1).Text = "EK5 RV CC:" & binval(Mid(TRAME_3152, 36, 2), 2)
             Form2.TREE_OBD.Nodes(5).Nodes(4).Nodes(2).Text = "EK6 RV CO:" & binval(Mid(TRAME_3152, 36, 2), 3)
