@@ -21,7 +21,7 @@ Module Fiche_09
         With Form2.TREE_OBD.Nodes
             .Add("Addres: 04")
             .Add("Keyword1: --")
-            .Add("Keyword1: --")
+            .Add("Keyword2: --")
             .Add("Trame 3150 (identification):")
             .Item(3).Nodes.Add("ECU:")
             .Item(3).Nodes.Add("Diag:")
@@ -87,8 +87,8 @@ Module Fiche_09
             Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "FLGP1:   " & Mid(TRAME_3152, 24, 2)
             ' Bit positions 1 to 8 of the same byte go to the eight child nodes in order.
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(0).Text = "Defaut EEPROM:" & binval(Mid(TRAME_3152, 24, 2), 1)
-            Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(1).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 2)
-            Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(2).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 3)
+            Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(1).Text = "ECU Defaut:" & binval(Mid(TRAME_3152, 24, 2), 2)
+            Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(2).Text = "wiring CO CC:" & binval(Mid(TRAME_3152, 24, 2), 3)
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(3).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 4)
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(4).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 5)
             Form2.TREE_OBD.Nodes(5).Nodes(0).Nodes(5).Text = "-" & binval(Mid(TRAME_3152, 24, 2), 6)
