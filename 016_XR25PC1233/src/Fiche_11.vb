@@ -75,7 +75,7 @@ Module Fiche_11
         Form2.Grid_OBD_ID.Rows.Add("9", "Anneé fabrication", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("10", "Your sav", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("11", "Mois sav", "-", "-")
-        Form2.Grid_OBD_ID.Rows.Add("12", "Your sav", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("12", "Annee sav", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("13", "Nclient", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("14", "Signature programme", "-", "-")
 
@@ -227,8 +227,9 @@ Module Fiche_11
         ' Cleared first so the box shows only the frames of this pass.
         Form2.TextBox_Frame.Text = ""
         Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_ID + vbCrLf
-        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_58 + vbCrLf
-        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_71 + vbCrLf
+        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_F6 + vbCrLf
+        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_06 + vbCrLf
+        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_FB + vbCrLf
 
 
         Form2.L1G = "0"
