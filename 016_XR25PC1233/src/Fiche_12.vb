@@ -44,7 +44,7 @@ Module Fiche_12
         ' Init_Fiche_12, so change them by hand if the address or keywords change.
         Form2.TREE_OBD.Nodes.Add("Addres: 01")
         Form2.TREE_OBD.Nodes.Add("Keyword1: 51")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 80")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 80")
 
         Form2.TREE_OBD.Nodes.Add("Trame FE00: (identification)") '3
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Identification Calculateur:")
@@ -77,7 +77,7 @@ Module Fiche_12
         Form2.Grid_OBD_ID.Rows.Add("9", "Anneé fabrication", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("10", "Your sav", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("11", "Mois sav", "-", "-")
-        Form2.Grid_OBD_ID.Rows.Add("12", "Your sav", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("12", "Anneé sav", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("13", "Nclient", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("14", "Signature programme", "-", "-")
 
@@ -202,8 +202,9 @@ Module Fiche_12
         ' The box is cleared first so each call shows only this call's frames, one per line.
         Form2.TextBox_Frame.Text = ""
         Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_ID + vbCrLf
-        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_58 + vbCrLf
-        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_71 + vbCrLf
+        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_F6 + vbCrLf
+        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_FC + vbCrLf
+        Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + TRAME_01_03 + vbCrLf
 
         Form2.L1G = "0"
         Form2.L1D = "1"
