@@ -282,7 +282,7 @@ Module Fiche_14
 
         ' interpret trame #2
 
-        If Len(TRAME_3151) > 10 Then
+        If Len(TRAME_3151) > 75 Then
             Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: " + TRAME_3151
             ' Bytes in the reply sit three characters apart (two hex digits and a separator), and
             ' Mid is 1-based, so data starts at character 24. Voltage is raw * 0.312 + 8: raw 0F
