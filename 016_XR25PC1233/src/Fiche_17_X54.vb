@@ -242,14 +242,14 @@ Module Fiche_17_X54
             'TWEA
             Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "-:" & Mid(TRAME_ID, 51, 2)
             'TEVA
-            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "TEMPERATURE EVAPORATEUR:" & Format(CDec("&h" & Mid(TRAME_ID, 54, 2)) * 0.7 - 2, "#000.0")
+            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "TEMPERATURE EVAPORATEUR:" & Format(Val("&h" & Mid(TRAME_ID, 54, 2)) * 0.7 - 2, "#000.0")
             ' The evaporator temperature above is the byte read as hex, times 0.7, minus 2,
             ' formatted as "#000.0". Hex 64 = 100 gives 68.0, shown as "068.0". Hex 00 gives
             ' "-002.0", and hex FF gives "176.5".
             Form2.TREE_OBD.Nodes(3).Nodes(11).Text = "-:" & Mid(TRAME_ID, 57, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(12).Text = "-:" & Mid(TRAME_ID, 60, 2)
             'TFAN
-            Form2.TREE_OBD.Nodes(3).Nodes(13).Text = "FAN CONTROL:" & Format(CDec("&h" & Mid(TRAME_ID, 63, 2)) * 0.8, "#000.0")
+            Form2.TREE_OBD.Nodes(3).Nodes(13).Text = "FAN CONTROL:" & Format(Val("&h" & Mid(TRAME_ID, 63, 2)) * 0.8, "#000.0")
             'stat1
             Form2.TREE_OBD.Nodes(3).Nodes(14).Text = "MODE1:" & Mid(TRAME_ID, 66, 2)
             ' The fan value above is the byte times 0.8 in the same format. Hex 64 = 100 gives
@@ -338,10 +338,10 @@ Module Fiche_17_X54
             Form2.L12G = "0"
         End If
 
-        If Mid(flgp5, 7, 1) = "1" Or Mid(flgp5, 8, 1) = "1" Then
-            Form2.L12G = "1"
+        If Mid(flgp4, 7, 1) = "1" Or Mid(flgp4, 8, 1) = "1" Then
+            Form2.L12D = "1"
         Else
-            Form2.L12G = "0"
+            Form2.L12D = "0"
         End If
 
         Form2.L13G = 0
