@@ -11,17 +11,16 @@ Module Fiche_17_X56
         Form2.Timer5A.Interval = 4000
         Form2.Timer1.Enabled = False
         Form2.Timer2.Enabled = False
-        ' idcom is cleared so the Laguna loop starts from zero length and only stops on a reply
-        ' read in this call.
+        ' idcom is cleared so the Laguna loop starts from zero length and is only satisfied by a
+        ' reply read in this call.
         idcom = ""
         If Form2.ComboBox_Entry.Text = "Laguna 1" Or Form2.ComboBox_Entry.Text = "Laguna 1 ph2" Then
-            ' Retries until the identification read returns at least 30 characters. The loop has
-            ' no other exit, so while no unit answers, this method does not return.
+            ' Retries until the identification read returns at least 30 characters, for at most
+            ' 20 attempts.
             Do While Len(idcom) < 30
                 word1 = init_a("29")
                 dialog(9600, "29", word1)
-                ' The pause shortens by 10 ms per attempt and wraps after 20 attempts: 1000, 990,
-                ' ..., 810 ms, then 1000 again.
+                ' The pause shortens by 10 ms per attempt: 1000, 990, ..., 810 ms.
                 Threading.Thread.Sleep(1000 - (10 * i))
                 wait_00()
                 Threading.Thread.Sleep(50)
@@ -33,7 +32,7 @@ Module Fiche_17_X56
                     idcom = read_trame_id_293251()
                 End If
                 i = i + 1
-                If i = 20 Then i = 0
+                If i = 20 Then Exit Do
             Loop
         End If
         If Form2.ComboBox_Entry.Text = "Safrane" Or Form2.ComboBox_Entry.Text = "Safrane ph2" Then
@@ -47,7 +46,7 @@ Module Fiche_17_X56
             If Mid(keywords, 12, 5) = "23 07" Or Mid(keywords, 15, 5) = "23 07" Then
                 idcom = read_trame_31()
             End If
-            If Mid(keywords, 12, 5) = "41 31" Or Mid(keywords, 15, 5) = "43 31" Then
+            If Mid(keywords, 12, 5) = "41 31" Or Mid(keywords, 15, 5) = "41 31" Then
                 idcom = read_trame_31()
             End If
             ' The X54 layout is built for either Safrane entry, whatever keywords came back.
@@ -245,7 +244,7 @@ Module Fiche_17_X56
         Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "PBE Open Circuit", "-", "&B")
         Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "PBE Short Circuit", "-", "&B")
         Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "LARC Open Circuit", "-", "&B")
-        Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "LARC Open Circuit", "-", "&B")
+        Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "LARC Short Circuit", "-", "&B")
 
         Form2.TREE_OBD.Nodes(5).Nodes.Add("FLGPM1:")
         Form2.TREE_OBD.Nodes(5).Nodes(5).Nodes.Add("PANNE SONDE SURFACE:")
@@ -302,7 +301,7 @@ Module Fiche_17_X56
         Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "PBE Open Circuit", "-", "&B")
         Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "PBE Short Circuit", "-", "&B")
         Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "LARC Open Circuit", "-", "&B")
-        Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "LARC Open Circuit", "-", "&B")
+        Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "LARC Short Circuit", "-", "&B")
 
         Form2.TREE_OBD.Nodes(5).Nodes.Add("TEMPERATURE EXTERIEUR:")
         Form2.TREE_OBD.Nodes(5).Nodes.Add("TEMPERATURE EVAPORATEUR:")
@@ -376,7 +375,7 @@ Module Fiche_17_X56
         trame_293250 = read_trame_293250()
         ' Decoding only runs for CLIM X56; for other variants the measurement rows keep their
         ' previous values. A pair that is not valid hex makes the CDec conversion throw.
-        If Len(trame_293250) > 69 And Form2.ComboBox_Soft.Text = "CLIM X56" Then
+        If Len(trame_293250) > 75 And Form2.ComboBox_Soft.Text = "CLIM X56" Then
             ' Example: 64 hex = 100 gives 100 × 0.1 + 10 = 20 °C.
             index_d = Format(CDbl(CDec("&h" + Mid(trame_293250, 24, 2))) * 0.1 + 10, "#00")
             ' Example: 80 hex = 128 gives 128 × 0.1254 − 6 = 10.05, shown as "10".
@@ -438,12 +437,12 @@ Module Fiche_17_X56
             Form2.Grid_OBD_PL.Rows(1).Cells(2).Value = index_q
             Form2.Grid_OBD_PL.Rows(2).Cells(2).Value = index_p
             Form2.Grid_OBD_PL.Rows(3).Cells(2).Value = index_i
-            Form2.Grid_OBD_PL.Rows(4).Cells(2).Value = index_n
+            Form2.Grid_OBD_PL.Rows(4).Cells(2).Value = index_o
             Form2.Grid_OBD_PL.Rows(5).Cells(2).Value = index_r
             Form2.Grid_OBD_PL.Rows(6).Cells(2).Value = index_t
             Form2.Grid_OBD_PL.Rows(7).Cells(2).Value = index_d
             Form2.Grid_OBD_PL.Rows(8).Cells(2).Value = index_u
-            Form2.Grid_OBD_PL.Rows(9).Cells(2).Value = index_o
+            Form2.Grid_OBD_PL.Rows(9).Cells(2).Value = index_n
             Form2.Grid_OBD_PL.Rows(10).Cells(2).Value = index_e
 
             index_x1 = "00"
@@ -496,9 +495,9 @@ Module Fiche_17_X56
         End If
 
         ' Fault frame. Everything below, including Form2's L fields, is only updated when it is
-        ' longer than 20 characters.
+        ' longer than 60 characters.
         trame_293152 = read_trame_293152()
-        If Len(trame_293152) > 20 Then
+        If Len(trame_293152) > 60 Then
 
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152:  " + trame_293152
             Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "CODE:   " + Mid(trame_293152, 18, 2)
@@ -621,7 +620,7 @@ Module Fiche_17_X56
             Form2.L9D = Mid(stat1, 5, 1)
             Form2.L10G = Mid(stat1, 7, 1)
             Form2.L10D = Mid(stat1, 8, 1)
-            ' L11G, L11D, L12G and L16D each combine two flags with a logical OR.
+            ' L11G, L11D, L12G, L12D and L16D each combine two flags with a logical OR.
             If Mid(flgp1, 7, 1) = "1" Or Mid(flgp1, 8, 1) = "1" Then
                 Form2.L11G = "1"
             Else
@@ -642,9 +641,9 @@ Module Fiche_17_X56
             End If
 
             If Mid(flgp5, 7, 1) = "1" Or Mid(flgp5, 8, 1) = "1" Then
-                Form2.L12G = "1"
+                Form2.L12D = "1"
             Else
-                Form2.L12G = "0"
+                Form2.L12D = "0"
             End If
 
 
