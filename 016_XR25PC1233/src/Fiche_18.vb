@@ -282,20 +282,20 @@ Module Fiche_18
         Form2.L11D = "0"
         Form2.L12G = "0"
         Form2.L12D = "0"
-        Form2.L13G = Mid(etain1, 1, 2)
+        Form2.L13G = Mid(etain1, 2, 1)
         Form2.L13D = "0"
-        Form2.L14G = Mid(etain1, 1, 3)
+        Form2.L14G = Mid(etain1, 3, 1)
         Form2.L14D = "0"
 
         Form2.L15G = Mid(etain2, 1, 1)
         Form2.L15D = "0"
         Form2.L16G = "0"
         Form2.L16D = "0"
-        Form2.L17G = Mid(etain2, 1, 2)
+        Form2.L17G = Mid(etain2, 2, 1)
         Form2.L17D = "0"
-        Form2.L18G = Mid(etain2, 1, 3)
+        Form2.L18G = Mid(etain2, 3, 1)
         Form2.L18D = "0"
-        Form2.L19G = Mid(etain2, 1, 4)
+        Form2.L19G = Mid(etain2, 4, 1)
         Form2.L19D = "0"
         Form2.L20G = "0"
         Form2.L20D = "0"
