@@ -222,10 +222,9 @@ Module Fiche_19
             Form2.TREE_OBD.Nodes(5).Nodes(3).Text = "FLGPP2:" + Mid(TRAME_3152, 45, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(0).Text = "-:" + binval(Mid(TRAME_3152, 45, 2), 1)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(1).Text = "-:" + binval(Mid(TRAME_3152, 45, 2), 2)
-            Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(2).Text = "-:" + binval(Mid(TRAME_3152, 45, 2), 3)
-            Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(3).Text = "Temporary voltage lost:" + binval(Mid(TRAME_3152, 45, 2), 4)
+            Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(2).Text = "Temporary voltage lost:" + binval(Mid(TRAME_3152, 45, 2), 3)
+            Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(3).Text = "Calculator defect:" + binval(Mid(TRAME_3152, 45, 2), 4)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(4).Text = "Calculator defect:" + binval(Mid(TRAME_3152, 45, 2), 5)
-            Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(5).Text = "Calculator defect:" + binval(Mid(TRAME_3152, 45, 2), 6)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(5).Text = "Calculator defect:" + binval(Mid(TRAME_3152, 45, 2), 6)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(6).Text = "Circuit light CP:" + binval(Mid(TRAME_3152, 45, 2), 7)
             Form2.TREE_OBD.Nodes(5).Nodes(3).Nodes(7).Text = "Circuit light CO:" + binval(Mid(TRAME_3152, 45, 2), 8)
@@ -298,7 +297,7 @@ Module Fiche_19
             write_trame("023F41")
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 2 Then
-            write_trame("0461210187")
+            write_trame("024446")
         End If
     End Sub
 
