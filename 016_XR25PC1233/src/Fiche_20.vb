@@ -59,7 +59,7 @@ Module Fiche_20
         Form2.Timer2.Enabled = True
         Form2.TextBox_Ad.Text = "52"
         Form2.TextBox_Kw.Text = keywords
-        idcom = read_trame_id_523150()
+        idcom = If(Form2.ComboBox_Entry.Text = "Safrane", read_trame_31(), read_trame_id_523150())
         Form2.TextBox_Dialog.Text = Form2.TextBox_Dialog.Text & vbCrLf
         Form2.TextBox_Dialog.Text = Form2.TextBox_Dialog.Text & keywords
         Form2.TextBox_Dialog.Text = Form2.TextBox_Dialog.Text & vbCrLf
@@ -314,7 +314,7 @@ Module Fiche_20
         Form2.L19G = Mid(etain5, 4, 1)   'Defaut mini carburant 
         Form2.L19D = "0"
         Form2.L20G = "0"
-        Form2.L20D = Mid(etain1, 6, 1)   'Defaut mini liquide de freins
+        Form2.L20D = Mid(etain1, 7, 1)   'Defaut mini liquide de freins
     End Sub
 
 
@@ -341,7 +341,9 @@ Module Fiche_20
             ' be two hex digits such as 01. The sum byte is then computed by cs over the whole
             ' frame.
             byt = Form2.Grid_OBD_Op.Rows(2).Cells(2).Value()
-            write_trame("044001" & byt & cs("044001" & byt))
+            If byt Like "[0-9A-Fa-f][0-9A-Fa-f]" Then
+                write_trame("044001" & byt & cs("044001" & byt))
+            End If
         End If
 
     End Sub
