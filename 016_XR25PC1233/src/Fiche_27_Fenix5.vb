@@ -22,27 +22,27 @@ Module Fiche_27_Fenix5
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("No Renault:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Configuration:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("Number Cylindres:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("Sonde O2:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("Motor:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("Type gearbox:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("Type injection:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("Semi-full group:")
-        Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("BV:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("Number Cylindres:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("Sonde O2:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("Motor:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("Type gearbox:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("Type injection:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("Semi-full group:")
+        Form2.TREE_OBD.Nodes(3).Nodes(5).Nodes.Add("BV:")
         ' This is child 6 of the 3150 root, after the six identification fields, and
         ' Fill_Fiche_27A_S writes to it by that index.
         Form2.TREE_OBD.Nodes(3).Nodes.Add("FLGPP9:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum program:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum eeprom:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("EEPROM verlog:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Capteur inversee:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Absense PMH:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum eeprom:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum eeprom:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("---:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("Checksum program:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("Checksum eeprom:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("EEPROM verlog:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("Capteur inversee:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("Absense PMH:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("Checksum eeprom:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("Checksum eeprom:")
+        Form2.TREE_OBD.Nodes(3).Nodes(6).Nodes.Add("---:")
 
 
-        ' Rows 0 to 5 of Grid_OBD_ID. Fill_Fiche_27A_S writes each value into column 2 by these
+        ' Rows 0 to 6 of Grid_OBD_ID. Fill_Fiche_27A_S writes each value into column 2 by these
         ' row numbers.
         Form2.Grid_OBD_ID.Rows.Add("0", "Supplier", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("1", "Program", "-", "-")
@@ -50,6 +50,7 @@ Module Fiche_27_Fenix5
         Form2.Grid_OBD_ID.Rows.Add("3", "Calibration", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("4", "No Renault", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("5", "Configuration", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("6", "FLGPP9", "-", "-")
 
         'TRAME 3151 trame Flags failed/present
 
@@ -145,7 +146,7 @@ Module Fiche_27_Fenix5
         Form2.TREE_OBD.Nodes(4).Nodes(4).Nodes.Add("---:")
         Form2.TREE_OBD.Nodes(4).Nodes(4).Nodes.Add("---:")
         Form2.TREE_OBD.Nodes(4).Nodes(4).Nodes.Add("---:")
-        Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "Crankshaft Sensor", "Not Defect", "-")
+        Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "Camshaft Sensor", "Not Defect", "-")
         Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "-", "-", "-")
         Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "-", "-", "-")
         Form2.Grid_OBD_FP.Rows.Add("FLGPP3", "-", "-", "-")
@@ -164,7 +165,7 @@ Module Fiche_27_Fenix5
         Form2.TREE_OBD.Nodes(4).Nodes(5).Nodes.Add("---:")
         Form2.TREE_OBD.Nodes(4).Nodes(5).Nodes.Add("---:")
         Form2.TREE_OBD.Nodes(4).Nodes(5).Nodes.Add("---:")
-        Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "Crankshaft Sensor", "Not Defect", "-")
+        Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "Camshaft Sensor", "Not Defect", "-")
         Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "-", "-", "-")
         Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "-", "-", "-")
         Form2.Grid_OBD_FP.Rows.Add("FLGPM3", "-", "-", "-")
@@ -483,9 +484,10 @@ Module Fiche_27_Fenix5
         ' box builds up a log of raw frames across calls.
         Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text & TRAME_3152 & vbNewLine
 
-        ' Frames of 20 characters or fewer are not decoded. The tree, Grid_OBD_PL and etain1 to
+        ' Frames of 123 characters or fewer, too short for the last field at 123, are not
+        ' decoded. The tree, Grid_OBD_PL and etain1 to
         ' etain5 then keep the values from the last frame that was decoded.
-        If Len(TRAME_3152) > 20 Then
+        If Len(TRAME_3152) > 123 Then
             ' Raw byte × 3.7 + 103. For example 0x64 = 100 gives 473, which "#0000" pads to
             ' "0473".
             key_01 = Format(Convert.ToDouble(CType("&h" & Mid(TRAME_3152, 54, 2), Decimal)) * 3.7 + 103, "#0000") 'Word/DWord [mB]
@@ -615,15 +617,17 @@ Module Fiche_27_Fenix5
             Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Calibration:" & Mid(TRAME_3150, 33, 2)
             ' Each byte is parsed as hex and stored in a String, so it becomes decimal text
             ' without leading zeros: "07" becomes "7" and "A0" becomes "160".
-            sup = CType("&h" & Mid(TRAME_3150, 36, 2), Decimal)
-            prog = CType("&h" & Mid(TRAME_3150, 39, 2), Decimal)
-            vers = CType("&h" & Mid(TRAME_3150, 42, 2), Decimal)
-            cal = CType("&h" & Mid(TRAME_3150, 45, 2), Decimal)
-            conf = CType("&h" & Mid(TRAME_3150, 48, 2), Decimal)
-            ' The five decimal texts are joined with no separator and no padding, so the field
-            ' widths cannot be recovered from the result. Bytes 01 23 45 67 89 give "1", "35",
-            ' "69", "103" and "137", which join to "13569103137".
-            no_Renault = sup & prog & vers & cal & conf
+            If Len(TRAME_3150) >= 49 Then
+                sup = CType("&h" & Mid(TRAME_3150, 36, 2), Decimal)
+                prog = CType("&h" & Mid(TRAME_3150, 39, 2), Decimal)
+                vers = CType("&h" & Mid(TRAME_3150, 42, 2), Decimal)
+                cal = CType("&h" & Mid(TRAME_3150, 45, 2), Decimal)
+                conf = CType("&h" & Mid(TRAME_3150, 48, 2), Decimal)
+                ' The five decimal texts are joined with no separator and no padding, so the field
+                ' widths cannot be recovered from the result. Bytes 01 23 45 67 89 give "1", "35",
+                ' "69", "103" and "137", which join to "13569103137".
+                no_Renault = sup & prog & vers & cal & conf
+            End If
             Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "No Renault:" & no_Renault
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Configuration:" & Mid(TRAME_3150, 51, 2)
             ' The ID frame's byte at 54 goes to child 6 of the 3150 root. The FLGPP9 node under
@@ -861,16 +865,16 @@ Module Fiche_27_Fenix5
             Form2.L1G = "0"
             Form2.L1D = "1"
             Form2.L2G = Mid(etain1, 3, 1)
-            Form2.L2D = Mid(flgpp2, 5, 1)
-            Form2.L3G = Mid(flgpp1, 6, 1)
-            Form2.L3D = Mid(flgpp3, 1, 1)
-            Form2.L4G = Mid(flgpp1, 5, 1)
-            Form2.L4D = Mid(flgpp2, 1, 1)
-            Form2.L5G = Mid(flgpp1, 3, 1)
+            Form2.L2D = Mid(flgp2, 5, 1)
+            Form2.L3G = Mid(flgp1, 6, 1)
+            Form2.L3D = Mid(flgp3, 1, 1)
+            Form2.L4G = Mid(flgp1, 5, 1)
+            Form2.L4D = Mid(flgp2, 1, 1)
+            Form2.L5G = Mid(flgp1, 3, 1)
             Form2.L5D = "0"
-            Form2.L6G = Mid(flgpp1, 6, 1)
-            Form2.L6D = Mid(flgpp1, 4, 1)
-            Form2.L7G = Mid(flgpp1, 8, 1)
+            Form2.L6G = Mid(flgp1, 6, 1)
+            Form2.L6D = Mid(flgp1, 4, 1)
+            Form2.L7G = Mid(flgp1, 8, 1)
             Form2.L7D = "0"
             Form2.L8G = "0"
             Form2.L8D = "0"
@@ -879,7 +883,7 @@ Module Fiche_27_Fenix5
             Form2.L10G = "0"
             Form2.L10D = "0"
             Form2.L11G = "0"
-            Form2.L11D = Mid(flgpp1, 7, 1)
+            Form2.L11D = Mid(flgp1, 7, 1)
             Form2.L12G = "0"
             Form2.L12D = "0"
             Form2.L13G = "0"
@@ -887,7 +891,7 @@ Module Fiche_27_Fenix5
             Form2.L14G = "0"
             Form2.L14D = "0"
             Form2.L15G = "0"
-            Form2.L15D = Mid(flgpp3, 3, 1)
+            Form2.L15D = Mid(flgp3, 3, 1)
             Form2.L16G = "0"
             Form2.L16D = "0"
             Form2.L17G = "0"
@@ -909,16 +913,16 @@ Module Fiche_27_Fenix5
             Form2.L1G = "0"
             Form2.L1D = "1"
             Form2.L2G = Mid(etain1, 3, 1)
-            Form2.L2D = Mid(flgpp2, 5, 1)
-            Form2.L3G = Mid(flgpp1, 6, 1)
-            Form2.L3D = Mid(flgpp3, 1, 1)
-            Form2.L4G = Mid(flgpp1, 5, 1)
-            Form2.L4D = Mid(flgpp2, 1, 1)
-            Form2.L5G = Mid(flgpp1, 3, 1)
+            Form2.L2D = Mid(flgp2, 5, 1)
+            Form2.L3G = Mid(flgp1, 6, 1)
+            Form2.L3D = Mid(flgp3, 1, 1)
+            Form2.L4G = Mid(flgp1, 5, 1)
+            Form2.L4D = Mid(flgp2, 1, 1)
+            Form2.L5G = Mid(flgp1, 3, 1)
             Form2.L5D = "0"
-            Form2.L6G = Mid(flgpp1, 6, 1)
-            Form2.L6D = Mid(flgpp1, 4, 1)
-            Form2.L7G = Mid(flgpp1, 8, 1)
+            Form2.L6G = Mid(flgp1, 6, 1)
+            Form2.L6D = Mid(flgp1, 4, 1)
+            Form2.L7G = Mid(flgp1, 8, 1)
             Form2.L7D = "0"
             Form2.L8G = "0"
             Form2.L8D = "0"
@@ -927,7 +931,7 @@ Module Fiche_27_Fenix5
             Form2.L10G = "0"
             Form2.L10D = "0"
             Form2.L11G = "0"
-            Form2.L11D = Mid(flgpp1, 7, 1)
+            Form2.L11D = Mid(flgp1, 7, 1)
             Form2.L12G = "0"
             Form2.L12D = "0"
             Form2.L13G = "0"
@@ -935,7 +939,7 @@ Module Fiche_27_Fenix5
             Form2.L14G = "0"
             Form2.L14D = "0"
             Form2.L15G = "0"
-            Form2.L15D = Mid(flgpp3, 3, 1)
+            Form2.L15D = Mid(flgp3, 3, 1)
             Form2.L16G = "0"
             Form2.L16D = "0"
             Form2.L17G = "0"
