@@ -156,7 +156,7 @@ Partial Public Class Form4
             End If
 
             If Len(trame_54) > 10 Then
-                TreeView1.Nodes(6).Text = "Trame 54: (Défauts Présents)" & trame_54
+                TreeView1.Nodes(7).Text = "Trame 54: (Défauts Mémorisées)" & trame_54
             End If
 
 
@@ -466,7 +466,7 @@ Partial Public Class Form4
             End If
 
             If Len(trame_54) > 10 Then
-                TreeView1.Nodes(6).Text = "Trame 54: (Défauts Présents)" & trame_54
+                TreeView1.Nodes(7).Text = "Trame 54: (Défauts Mémorisées)" & trame_54
             End If
 
         End If
@@ -940,7 +940,7 @@ Partial Public Class Form4
 
             End If
 
-            If Len(trame_AA) > 20 Then
+            If Len(trame_AA) > 34 Then
 
                 TextBox8.Text = TextBox8.Text + "TRAME_AA:  " + trame_AA + vbNewLine
 
@@ -1342,7 +1342,7 @@ Partial Public Class Form4
             TreeView1.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " & Mid((trame_7A_31), 52, 2)
             TreeView1.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " & Mid((trame_7A_31), 55, 2)
             TreeView1.Nodes(4).Nodes(14).Text = "Etat defauts fugitives configuration:    " & Mid((trame_7A_31), 58, 2)
-            TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " & Mid((trame_7A_31), 61, 2)
+            TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " & Mid((trame_7A_31), 61, 2)
 
             trame_7A_32 = read_trame_2C_3152()
             TreeView1.Nodes(5).Text = "Trame 3152: (Defaut P) " & trame_7A_32
@@ -1389,7 +1389,7 @@ Partial Public Class Form4
             TreeView1.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " & Mid((trame_7A_31), 54, 2)
             TreeView1.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " & Mid((trame_7A_31), 57, 2)
             TreeView1.Nodes(4).Nodes(14).Text = "Etat defauts fugitives configuration:    " & Mid((trame_7A_31), 60, 2)
-            TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " & Mid((trame_7A_31), 63, 2)
+            TreeView1.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " & Mid((trame_7A_31), 63, 2)
 
             trame_7A_32 = read_trame_2C_3152()
             TreeView1.Nodes(5).Text = "Trame 3152: (Defaut P) " & trame_7A_32
