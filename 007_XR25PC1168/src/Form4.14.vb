@@ -154,7 +154,7 @@ Partial Public Class Form4
         TreeView1.Nodes(4).Nodes(4).Nodes.Add("---:")
         TreeView1.Nodes(4).Nodes(4).Nodes.Add("---:")
 
-        DataGridView2.Rows.Add("FLGPP3", "Crankshaft Sensor", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPP3", "Camshaft Sensor", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPP3", "-", "-", "-")
@@ -174,7 +174,7 @@ Partial Public Class Form4
         TreeView1.Nodes(4).Nodes(5).Nodes.Add("---:")
         TreeView1.Nodes(4).Nodes(5).Nodes.Add("---:")
 
-        DataGridView2.Rows.Add("FLGPM3", "Crankshaft Sensor", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPM3", "Camshaft Sensor", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
         DataGridView2.Rows.Add("FLGPM3", "-", "-", "-")
@@ -279,8 +279,8 @@ Partial Public Class Form4
 
         DataGridView2.Rows.Add("FLGPP6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-")
-        DataGridView2.Rows.Add("FLGPP6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-")
-        DataGridView2.Rows.Add("FLGPP6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPP6", "RR Short Circuit to 12V", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPP6", "RR Short Circuit to 0V or Open Circuit", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP6", "-", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP6", "-", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPP6", "-", "Not Defect", "-")
@@ -298,8 +298,8 @@ Partial Public Class Form4
 
         DataGridView2.Rows.Add("FLGPM6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-")
-        DataGridView2.Rows.Add("FLGPM6", "Relais Gasoline Pump 1 Short Circuit to 12V", "Not Defect", "-")
-        DataGridView2.Rows.Add("FLGPM6", "Relais Gasoline Pump 1 Open Circuit", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPM6", "RR Short Circuit to 12V", "Not Defect", "-")
+        DataGridView2.Rows.Add("FLGPM6", "RR Short Circuit to 0V or Open Circuit", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM6", "-", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM6", "-", "Not Defect", "-")
         DataGridView2.Rows.Add("FLGPM6", "-", "Not Defect", "-")
