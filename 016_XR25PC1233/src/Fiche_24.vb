@@ -72,7 +72,7 @@ Module Fiche_24
         ' The keyword nodes are fixed text, not the keywords read in Init_Fiche_24.
         Form2.TREE_OBD.Nodes.Add("Addres: 6E")
         Form2.TREE_OBD.Nodes.Add("Keyword1: 57")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 85")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 85")
         Form2.TREE_OBD.Nodes.Add("Trame 3150: (identification)")
 
 
