@@ -237,6 +237,7 @@ Module Fiche_26
         ' These lines run whether or not either length check passed, so the lamps are set from
         ' whatever TRAME_ID holds at this point.
         etain1 = HexToBin(Mid(TRAME_ID, 42, 2))
+        etain2 = etain1
         flgpm1 = HexToBin(Mid(TRAME_ID, 45, 2))
         flgpm2 = HexToBin(Mid(TRAME_ID, 48, 2))
         flgpp2 = HexToBin(Mid(TRAME_ID, 51, 2))
