@@ -260,7 +260,7 @@ Module Fiche_29
             Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "Clutch calculated:" & Format(CDec("&h" & (Mid(TRAME_3152, 39, 2))), "#000")
             Form2.TREE_OBD.Nodes(5).Nodes(2).Text = "-:" & Format(CDec("&h" & (Mid(TRAME_3152, 42, 2))), "#000")
             Form2.TREE_OBD.Nodes(5).Nodes(3).Text = "Acceleration:" & Format(CDec("&h" & (Mid(TRAME_3152, 45, 2))), "#000")
-            Form2.TREE_OBD.Nodes(5).Nodes(4).Text = "Throttle:" & Mid(TRAME_3152, 48, 1)
+            Form2.TREE_OBD.Nodes(5).Nodes(4).Text = "Throttle:" & Format(CDec("&h" & (Mid(TRAME_3152, 48, 2))), "#000")
             Form2.TREE_OBD.Nodes(5).Nodes(5).Text = "Throttle calculated:" & Format(CDec("&h" & (Mid(TRAME_3152, 51, 2))), "#000")
             Form2.TREE_OBD.Nodes(5).Nodes(6).Text = "-:" & Format(CDec("&h" & (Mid(TRAME_3152, 54, 2))), "#000")
             Form2.TREE_OBD.Nodes(5).Nodes(7).Text = "-:" & Format(CDec("&h" & (Mid(TRAME_3152, 57, 2))), "#000")
