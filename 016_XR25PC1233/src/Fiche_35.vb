@@ -343,6 +343,7 @@ Module Fiche_35
             Form2.Grid_OBD_ID.Rows(4).Cells(2).Value = Mid(TRAME_ID, 60, 2)
             Form2.Grid_OBD_ID.Rows(5).Cells(2).Value = Mid(TRAME_ID, 63, 2)
             Form2.Grid_OBD_ID.Rows(6).Cells(2).Value = Mid(TRAME_ID, 66, 2)
+            Form2.Grid_OBD_ID.Rows(7).Cells(2).Value = Mid(TRAME_ID, 69, 2)
         End If
         TRAME_3151 = read_trame_ae3151()
         Dim Vent2 As String = ""
