@@ -49,7 +49,7 @@ Module Fiche_46
         ' is Trame 2180, index 8 is Trame 21FE and index 9 is Trame 21FF.
         Form2.TREE_OBD.Nodes.Add("Addres: 73")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
         Form2.TREE_OBD.Nodes.Add("Trame 2180: (identification)")
 
         Form2.TREE_OBD.Nodes(3).Nodes.Add("ECU:")
