@@ -517,8 +517,9 @@ Module Fiche_47
     End Sub
     ''' <summary>
     ''' One polling pass. It reads frames 3150 to 3153 in turn, then fills the tree, the measurement
-    ''' text fields and the indicator lights. A frame whose text is 20 characters or shorter is
-    ''' treated as absent, and its nodes keep the text from the previous pass.
+    ''' text fields and the indicator lights. A frame whose text is 20 characters or shorter (3152:
+    ''' shorter than 106, which its last converted byte at 105 needs) is treated as absent, and its
+    ''' nodes keep the text from the previous pass.
     ''' </summary>
     Sub Fill_Fiche_47_F()
         Form2.TextBox_Bd.Text = "10400,N,8,1"
@@ -831,7 +832,7 @@ Module Fiche_47
             flgm12 = HexToBin(Mid(TRAME_3151, 96, 2))
         End If
         '*****************************Trame 3152***************************************
-        If Len(TRAME_3152) > 20 Then
+        If Len(TRAME_3152) >= 106 Then
             '***********************etat des interrupteurs commandes***************
             Form2.TREE_OBD.Nodes().Item(5).Text = "Trame 3152:  " + TRAME_3152
             ' In this frame RDEF at character 24 is written, unlike in frame 3151.
