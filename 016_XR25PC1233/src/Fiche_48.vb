@@ -230,13 +230,13 @@ Module Fiche_48
             ' Mid(TRAME_ID, 36, 14) takes characters 36 to 49. If the frame is shorter, Mid
             ' returns what is left or an empty string, with no exception. Passing the length check
             ' above does not guarantee these positions exist.
-            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Numero Renault:" + "   " + Mid(TRAME_ID, 36, 14)
-            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Numero fournisseur:" + "   " + Mid(TRAME_ID, 24, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Code fournisseur:" + "   " + Mid(TRAME_ID, 27, 1)
-            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "No Hardware:" + "   " + Mid(TRAME_ID, 27, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "No Logiciel:" + "   " + Mid(TRAME_ID, 28, 1)
-            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "No Version:" + "   " + Mid(TRAME_ID, 30, 15)
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "No Calibration:" + "   " + Mid(TRAME_ID, 45, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "Numero Renault:" + "   " + Mid(TRAME_ID, 36, 14)
+            Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Numero fournisseur:" + "   " + Mid(TRAME_ID, 24, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Code fournisseur:" + "   " + Mid(TRAME_ID, 27, 1)
+            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "No Hardware:" + "   " + Mid(TRAME_ID, 27, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "No Logiciel:" + "   " + Mid(TRAME_ID, 28, 1)
+            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "No Version:" + "   " + Mid(TRAME_ID, 30, 15)
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "No Calibration:" + "   " + Mid(TRAME_ID, 45, 2)
         End If
 
         TRAME_2183 = read_trame_2C_2183()
