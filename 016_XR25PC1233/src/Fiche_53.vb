@@ -96,7 +96,7 @@ Module Fiche_53
         Form2.Grid_OBD_ID.Rows.Add("9", "Anneé fabrication", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("10", "Your sav", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("11", "Mois sav", "-", "-")
-        Form2.Grid_OBD_ID.Rows.Add("12", "Your sav", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("12", "Anneé sav", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("13", "Nclient", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("14", "Signature programme", "-", "-")
 
@@ -106,7 +106,7 @@ Module Fiche_53
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Vitesse de reference:")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Tension 1:")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Compteur memoire1:")
-        Form2.TREE_OBD.Nodes(4).Nodes.Add("Defaut memoire1:")
+        Form2.TREE_OBD.Nodes(4).Nodes.Add("Defaut memoire2:")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Etats:")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Vitesse de reference:")
         Form2.TREE_OBD.Nodes(4).Nodes.Add("Tension 2:")
@@ -213,7 +213,7 @@ Module Fiche_53
             Form2.TREE_OBD.Nodes(4).Nodes(3).Text = "Tension 1:" & Microsoft.VisualBasic.Format(CDec(("&h" & Mid(TRAME_01_58, 27, 2))) * 0.071, "#00.0")
             Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "Compteur memoire1:" & Mid(TRAME_01_58, 30, 2)
 
-            Form2.TREE_OBD.Nodes(4).Nodes(5).Text = "Defaut memoire1:" & Mid(TRAME_01_58, 33, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(5).Text = "Defaut memoire2:" & Mid(TRAME_01_58, 33, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(6).Text = "Etats:" & Mid(TRAME_01_58, 36, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(7).Text = "Vitesse de reference:" & Mid(TRAME_01_58, 39, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(8).Text = "Tension 2:" & Microsoft.VisualBasic.Format(CDec(("&h" & Mid(TRAME_01_58, 42, 2))) * 0.071, "#00.0")
