@@ -59,7 +59,7 @@ Module Fiche_55
         ' 21C0, 7 = 21C1, 8 = 21C2, 9 = 21C3.
         Form2.TREE_OBD.Nodes.Add("Addres: 26")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
         Form2.TREE_OBD.Nodes.Add("Trame 2180:")
         ' These eight children become Nodes(3).Nodes(0) to (7), in the same order as the eight Mid
         ' fields in Fill_Fiche_55_F.
