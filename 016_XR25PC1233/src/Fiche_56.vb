@@ -55,8 +55,8 @@ Module Fiche_56
         ' Fill_Fiche_56_F finds nodes by position, so the top-level order must stay fixed. Nodes 0
         ' to 2 are these three, and the frames start at 3.
         Form2.TREE_OBD.Nodes.Add("Addres: 26")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: DO")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
 
 
         ' This must remain top-level node 3 because Fill_Fiche_56_F writes the identification
