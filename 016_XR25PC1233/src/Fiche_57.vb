@@ -57,8 +57,8 @@ Module Fiche_57
         ' for 21A8. This routine only adds nodes and never clears, so the tree must be empty on
         ' entry.
         Form2.TREE_OBD.Nodes.Add("Addres: 26")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: DO")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
         '***********************************************************************************************
         '0101--4183bf04---ID1----4C58365A5A5A5A5858526A372020202020202020302020-----2101------2180
         '
