@@ -262,24 +262,24 @@ Module Fiche_63
             Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Renault no:" + Mid(Adress_call.TRAME_ID, 57, 14)
             ' From 72 onward the fields start three characters apart and take two each. For
             ' example, positions 72-73, 75-76, 78-79 and so on up to 87-88.
-            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Version program:" + Mid(Adress_call.TRAME_ID, 72, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Indice Version:" + Mid(Adress_call.TRAME_ID, 75, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "No Structure Calibration:" + Mid(Adress_call.TRAME_ID, 78, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "No Version Calibration:" + Mid(Adress_call.TRAME_ID, 81, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Indice Version Calibration:" + Mid(Adress_call.TRAME_ID, 84, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "No BVA:" + Mid(Adress_call.TRAME_ID, 87, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version program:" + Mid(Adress_call.TRAME_ID, 72, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Indice Version:" + Mid(Adress_call.TRAME_ID, 75, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "No Structure Calibration:" + Mid(Adress_call.TRAME_ID, 78, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "No Version Calibration:" + Mid(Adress_call.TRAME_ID, 81, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "Indice Version Calibration:" + Mid(Adress_call.TRAME_ID, 84, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "No BVA:" + Mid(Adress_call.TRAME_ID, 87, 2)
             ' The grid gets the same substrings as the tree children above, row for row, with the
             ' same start and length.
             Form2.Grid_OBD_ID.Rows(0).Cells(2).Value = Mid(Adress_call.TRAME_ID, 36, 14)
             Form2.Grid_OBD_ID.Rows(1).Cells(2).Value = Mid(Adress_call.TRAME_ID, 48, 2)
             Form2.Grid_OBD_ID.Rows(2).Cells(2).Value = Mid(Adress_call.TRAME_ID, 51, 8)
             Form2.Grid_OBD_ID.Rows(3).Cells(2).Value = Mid(Adress_call.TRAME_ID, 57, 14)
-            Form2.Grid_OBD_ID.Rows(4).Cells(2).Value = Mid(Adress_call.TRAME_ID, 72, 2)
-            Form2.Grid_OBD_ID.Rows(5).Cells(2).Value = Mid(Adress_call.TRAME_ID, 75, 2)
-            Form2.Grid_OBD_ID.Rows(6).Cells(2).Value = Mid(Adress_call.TRAME_ID, 78, 2)
-            Form2.Grid_OBD_ID.Rows(7).Cells(2).Value = Mid(Adress_call.TRAME_ID, 81, 2)
-            Form2.Grid_OBD_ID.Rows(8).Cells(2).Value = Mid(Adress_call.TRAME_ID, 84, 2)
-            Form2.Grid_OBD_ID.Rows(9).Cells(2).Value = Mid(Adress_call.TRAME_ID, 87, 2)
+            Form2.Grid_OBD_ID.Rows(5).Cells(2).Value = Mid(Adress_call.TRAME_ID, 72, 2)
+            Form2.Grid_OBD_ID.Rows(6).Cells(2).Value = Mid(Adress_call.TRAME_ID, 75, 2)
+            Form2.Grid_OBD_ID.Rows(7).Cells(2).Value = Mid(Adress_call.TRAME_ID, 78, 2)
+            Form2.Grid_OBD_ID.Rows(8).Cells(2).Value = Mid(Adress_call.TRAME_ID, 81, 2)
+            Form2.Grid_OBD_ID.Rows(9).Cells(2).Value = Mid(Adress_call.TRAME_ID, 84, 2)
+            Form2.Grid_OBD_ID.Rows(10).Cells(2).Value = Mid(Adress_call.TRAME_ID, 87, 2)
         End If
         Adress_call.TRAME_2190 = Adress_call.read_trame_6E2190()
         ' Frames other than 2180 only need more than 10 characters to be shown.
