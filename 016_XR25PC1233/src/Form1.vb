@@ -63,11 +63,13 @@ Public Class Form1
 
         FT_Status = FT_ResetDevice(FT_Handle)
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -75,6 +77,10 @@ Public Class Form1
         ' matching choice wins. ComboBox1 "2" or "22" overrides either checkbox.
         FT_Status = FT_SetBaudRate(FT_Handle, 62500)
         Form2.TextBox1.Text = "62K5,N,8,1"
+        ' The title goes back to the one set at load, so a title set below (as "10400 baud" for
+        ' unit 22) stays only while its choice does.
+        Static baseTitle As String = Text
+        Text = baseTitle
         If Form2.CheckBox9.CheckState = CheckState.Checked Then
             FT_Status = FT_SetBaudRate(FT_Handle, 9600)
             Form2.TextBox1.Text = "9600,N,8,1"
@@ -88,6 +94,7 @@ Public Class Form1
         '***********************************************************************************
 
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
         If Form2.ComboBox1.Text = "2" Then   'speed controller for sales preso
@@ -110,10 +117,12 @@ Public Class Form1
 
 
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
         FT_Status = FT_SetFlowControl(FT_Handle, FT_FLOW_NONE, 0, 0)
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -121,12 +130,14 @@ Public Class Form1
         ' 500 ms, the same as the timer interval.
         FT_Status = FT_SetTimeouts(FT_Handle, 500, 500)
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         FT_Status = FT_SetLatencyTimer(FT_Handle, 2)
 
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
         For loopx = 1 To 2
@@ -281,6 +292,7 @@ Public Class Form1
         Buff = Space(FT_RxQ_Bytes + 1)
         FT_Status = FT_Read_String(FT_Handle, Buff, FT_RxQ_Bytes, BytesReceived)
         If FT_Status <> FT_OK Then
+            FT_Close(FT_Handle)
             Exit Sub
         End If
         TextBox6.Text = BytesReceived
