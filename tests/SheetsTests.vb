@@ -73,31 +73,34 @@ Public Class SheetsTests
         Assert.Equal("Clutch position:", main.TREE_OBD.Nodes(5).Nodes(0).Text)
     End Sub
 
-    <Fact>
-    Public Sub EcuDetectListsTheUnitThatAnswers()
-        Answers("# unit 33", "00 00 55 E9 8F", "02 3F 41")
-        main.ComboBox_Entry.SelectedItem = "Megane 1"
+    ''' <summary>Each case: a silent address of the fixed list, then the unit's own (04 is the list's last).</summary>
+    <Theory>
+    <InlineData("Megane 1", "33", "00 00 55 E9 8F", 20, "Tacho", "Function: Tacho|Baudrate:  10400|Keyword1: E9|Keyword2: 8F|ECU id: SAGEM", "CheckBox_Tacho")>
+    <InlineData("R5", "04", "00 00 55 A7 52", 34, "Steering", "Function: Steering|Baudrate:  9600|Keyword1: A7|Keyword2: 52|ECU id: DAV X56", "CheckBox_DAV")>
+    Public Sub EcuDetectListsTheUnitThatAnswers(ByVal car As String, ByVal address As String, ByVal wake As String, ByVal index As Integer, ByVal name As String, ByVal nodes As String, ByVal box As String)
+        Answers("# unit " & address, wake, "02 3F 41")
+        main.ComboBox_Entry.SelectedItem = car
         Raise(main.Button_ECUDetect, "OnClick")
-        XR25_PC1_205.Adress_call.i1 = 19
+        XR25_PC1_205.Adress_call.i1 = index - 1
         Raise(main.Timer11, "OnTick")
         ' A silent address is listed in the grid as not available, and gets no node.
         Assert.Equal("not available", main.DataGridView_ECU.Rows(0).Cells(7).Value)
         Assert.Equal(0, main.TreeView_ECU_List.Nodes.Count)
-        XR25_PC1_205.Adress_call.i1 = 20
+        XR25_PC1_205.Adress_call.i1 = index
         Raise(main.Timer11, "OnTick")
         Dim unit = main.TreeView_ECU_List.Nodes(0)
-        Assert.Equal("Address: 33", unit.Text)
-        Assert.Equal("Function: Tacho|Baudrate:  10400|Keyword1: E9|Keyword2: 8F|ECU id: SAGEM",
-                     String.Join("|", unit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)))
-        Assert.Equal("Tacho", main.DataGridView_ECU.Rows(1).Cells(1).Value)
-        Assert.True(main.CheckBox_Tacho.Checked)
+        Assert.Equal("Address: " & address, unit.Text)
+        Assert.Equal(nodes, String.Join("|", unit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)))
+        Assert.Equal(name, main.DataGridView_ECU.Rows(1).Cells(1).Value)
+        Dim found = CType(main.Controls.Find(box, True)(0), CheckBox)
+        Assert.True(found.Checked)
 
         XR25_PC1_205.Adress_call.i1 = 1
         XR25_PC1_205.Adress_call.k = 0
         XR25_PC1_205.Adress_call.y1 = 1
         main.TreeView_ECU_List.Nodes.Clear()
         main.DataGridView_ECU.Rows.Clear()
-        main.CheckBox_Tacho.Checked = False
+        found.Checked = False
         main.ComboBox_Entry.SelectedIndex = -1
     End Sub
 
@@ -233,17 +236,33 @@ Public Class SheetsTests
         Assert.Equal("Etat1:85", main.TREE_OBD.Nodes(4).Nodes(0).Text)
     End Sub
 
-    <Fact>
-    Public Sub OutputButtonOfTheFirstRowWritesItsFrameAndOtherColumnsWriteNothing()
+    ''' <summary>Sheet 29's row 0 is "Effacement EEPROM" (02 45, sum 47); sheet 19's row 2 is "Clean ECU" (02 44, sum 46).</summary>
+    <Theory>
+    <InlineData("29", 0, "02 45 47")>
+    <InlineData("19", 2, "02 44 46")>
+    Public Sub OutputButtonOfARowWritesItsFrameAndOtherColumnsWriteNothing(ByVal sheet As String, ByVal row As Integer, ByVal frame As String)
         Answers("00 00 00 55 C2 C2")
-        main.ComboBox1.SelectedItem = "29"
+        main.ComboBox1.SelectedItem = sheet
         Dim click = Function(column As Integer)
                         Dim before = IO.File.ReadAllLines(stream & ".log").Length
-                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.Grid_OBD_Op, {New DataGridViewCellEventArgs(column, 0)})
+                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.Grid_OBD_Op, {New DataGridViewCellEventArgs(column, row)})
                         Return String.Join(" ", IO.File.ReadAllLines(stream & ".log").Skip(before).Where(Function(l) l.StartsWith("write")).Select(Function(l) l.Substring(6)))
                     End Function
-        ' Row 0 is "Effacement EEPROM": its Output button sends 02 45 (sum 47).
-        Assert.Equal("02 45 47", click(4))
+        Assert.Equal(frame, click(4))
         Assert.Equal("", click(1))
+    End Sub
+
+    ''' <summary>A reply too short for its frame's last field leaves that frame's node as built instead of throwing.</summary>
+    <Theory>
+    <InlineData("7", 4)>
+    <InlineData("47-1", 5)>
+    <InlineData("60-1", 11)>
+    Public Sub ShortReplyLeavesItsFramesNodeAsBuilt(ByVal sheet As String, ByVal node As Integer)
+        ' The wake answer's keywords B6 02 make sheet 47-1 the Motronic 4.4.2 that it fills.
+        Answers("00 00 00 55 B6 02", "# repeat", String.Join(" ", Enumerable.Repeat("31", 15)))
+        main.ComboBox1.SelectedItem = sheet
+        Dim before = main.TREE_OBD.Nodes(node).Text
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal(before, main.TREE_OBD.Nodes(node).Text)
     End Sub
 End Class
