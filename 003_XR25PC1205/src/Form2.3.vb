@@ -924,15 +924,19 @@ Partial Public Class Form2
     ''' <summary>
     ''' Process.Start with a document path opens it in the program Windows associates with its
     ''' extension. The path is absolute, so the file must exist at that spot on the running machine.
-    ''' A missing file or missing association raises Win32Exception, which this handler catches and
-    ''' reports in a message box.
+    ''' A missing file or missing association raises Win32Exception, which is caught here and
+    ''' reported in a message box.
     ''' </summary>
-    Private Sub ManualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualToolStripMenuItem.Click
+    Private Sub OpenDocument(ByVal path As String)
         Try
-            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\XR25-manual.pdf")
+            System.Diagnostics.Process.Start(path)
         Catch ex As System.ComponentModel.Win32Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    Private Sub ManualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualToolStripMenuItem.Click
+        OpenDocument("c:\website\CLIP\Resources\XR25-manual.pdf")
 
     End Sub
 
@@ -944,19 +948,11 @@ Partial Public Class Form2
     ''' A .txt path opens in the default text editor. This program never reads the file itself.
     ''' </summary>
     Private Sub VersionsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionsToolStripMenuItem1.Click
-        Try
-            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\versions.txt")
-        Catch ex As System.ComponentModel.Win32Exception
-            MsgBox(ex.Message)
-        End Try
+        OpenDocument("c:\website\CLIP\Resources\versions.txt")
     End Sub
 
     Private Sub RegisteringKeyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisteringKeyToolStripMenuItem.Click
-        Try
-            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\key.txt")
-        Catch ex As System.ComponentModel.Win32Exception
-            MsgBox(ex.Message)
-        End Try
+        OpenDocument("c:\website\CLIP\Resources\key.txt")
     End Sub
 
     Private Sub ReadmeToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -964,11 +960,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub AboutXR25PCToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutXR25PCToolStripMenuItem1.Click
-        Try
-            System.Diagnostics.Process.Start("c:\website\CLIP\Resources\about.txt")
-        Catch ex As System.ComponentModel.Win32Exception
-            MsgBox(ex.Message)
-        End Try
+        OpenDocument("c:\website\CLIP\Resources\about.txt")
     End Sub
 
     Private Sub ECUlistRenaultToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
