@@ -524,9 +524,9 @@ Module Fiche_27_Sirius
                 key_12 = Format(CDec("&h" + Mid(TRAME_AA, 42, 2)), "#000")
 
                 Form2.TREE_OBD.Nodes(11).Text = "Trame 21AA:" & read_trame_AA()
-                ' RPM here joins the byte at position 24 (high) with the byte at position 39
-                ' (low). These are not neighbouring bytes.
-                Form2.TREE_OBD.Nodes(11).Nodes(0).Text = "RPM:   " & Format(CDec("&h" + Mid(TRAME_AA, 24, 2) + Mid(TRAME_AA, 39, 2)), "#0000")
+                ' RPM here joins the byte at position 36 (high) with the byte at position 39
+                ' (low). These are neighbouring bytes.
+                Form2.TREE_OBD.Nodes(11).Nodes(0).Text = "RPM:   " & Format(CDec("&h" + Mid(TRAME_AA, 36, 2) + Mid(TRAME_AA, 39, 2)), "#0000")
                 Form2.TREE_OBD.Nodes(11).Nodes(1).Text = "RR:   " & key_12
                 Form2.TREE_OBD.Nodes(11).Nodes(2).Text = "RR OFS:   " & Format(CDec("&h" + Mid(TRAME_AA, 45, 2)), "#000")
                 Form2.TREE_OBD.Nodes(11).Nodes(3).Text = "RR GAIN:   " & Format(CDec("&h" + Mid(TRAME_AA, 48, 2)), "#000")
@@ -593,8 +593,8 @@ Module Fiche_27_Sirius
                 Form2.TREE_OBD.Nodes(0).Nodes(4).Text = "Program:" + Mid(traame_ID, 63, 14)
                 Form2.TREE_OBD.Nodes(0).Nodes(5).Text = "Version:" + Mid(traame_ID, 78, 5)
                 Form2.TREE_OBD.Nodes(0).Nodes(6).Text = "Calibration:" + Mid(traame_ID, 84, 5)
-                Form2.TREE_OBD.Nodes(0).Nodes(7).Text = "Calibration:" + Mid(traame_ID, 90, 2)
-                Form2.TREE_OBD.Nodes(0).Nodes(8).Text = "Calibration:" + Mid(traame_ID, 93, 2)
+                Form2.TREE_OBD.Nodes(0).Nodes(7).Text = "Calibration nr:" + Mid(traame_ID, 90, 2)
+                Form2.TREE_OBD.Nodes(0).Nodes(8).Text = "Calibration sys:" + Mid(traame_ID, 93, 2)
 
                 Form2.Grid_OBD_ID.Rows(0).Cells(2).Value = Mid(traame_ID, 36, 14)
                 Form2.Grid_OBD_ID.Rows(1).Cells(2).Value = Mid(traame_ID, 48, 2)
