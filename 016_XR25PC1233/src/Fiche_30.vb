@@ -191,17 +191,13 @@ Module Fiche_30
         '3151
         TRAME_3151 = read_trame_3151()
         If Len(TRAME_3151) > 10 Then
-            Form2.TREE_OBD.Nodes(3).Text = "Trame 3151: " + TRAME_3151
+            Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: " + TRAME_3151
 
         End If
 
         '3152
         trame_293152 = read_trame_3152()
         If Len(trame_293152) > 10 Then
-
-            ' This write and the one in the 3151 block replace the text of node 3. Node 5 gets
-            ' its own copy of the 3152 reply on the next line.
-            Form2.TREE_OBD.Nodes(3).Text = "Trame 3152: " + trame_293152
 
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152:  " + trame_293152
             Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "CODE:   " + Mid(trame_293152, 18, 2)
