@@ -42,7 +42,7 @@ Module Fiche_32
     ''' placeholders, so a bit's child index is its bit number minus one.
     ''' </summary>
     Public Sub Tree_Fiche_32()
-        Form2.TREE_OBD.Nodes.Add("Addres: 51")
+        Form2.TREE_OBD.Nodes.Add("Addres: 52")
         Form2.TREE_OBD.Nodes.Add("Keyword1: 8A")
         Form2.TREE_OBD.Nodes.Add("Keyword1: 85")
         Form2.TREE_OBD.Nodes.Add("Trame 3150:")
@@ -340,7 +340,7 @@ Module Fiche_32
             Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "RESPONSE TEST CHAINE:  " & Mid(TRAME_ID, 24, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes(0).Text = "TYPE:  " & LCD_VERSION
             Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes(1).Text = "CODE:  " & Ti_CODE
-            Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "PROGRAM:" & Mid(TRAME_ID, 27, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "TYPE:  " & Mid(TRAME_ID, 27, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(0).Text = "VERSION LCD:  " & CENTRALE
             Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(1).Text = "LANGUAGE:  " & LANGUE
             Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "PROGRAM:  " & Mid(TRAME_ID, 30, 2)
@@ -530,8 +530,8 @@ Module Fiche_32
             If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[2] 10000 KM" Then write_trame("0440020147")
             If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[4] 12500 KM" Then write_trame("0440020248")
             If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[8] 15000 KM" Then write_trame("0440020349")
-            If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[16] 17500 KM" Then write_trame("044002024A")
-            If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[32] 20000 KM" Then write_trame("044002034B")
+            If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[16] 17500 KM" Then write_trame("044002044A")
+            If Form2.Grid_OBD_Op.Rows(1).Cells(3).Value = "[32] 20000 KM" Then write_trame("044002054B")
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 2 Then
             If Form2.Grid_OBD_Op.Rows(2).Cells(3).Value = "[0] VERLOG 0" Then write_trame("0440030047")
