@@ -212,6 +212,7 @@ Module Fiche_33
 
         End If
         etain1 = HexToBin(Mid(TRAME_3151, 24, 2))
+        etain2 = etain1
 
         flgp1 = HexToBin(Mid(TRAME_3151, 27, 2))
         flgp2 = HexToBin(Mid(TRAME_3151, 30, 2))
