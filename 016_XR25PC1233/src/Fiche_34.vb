@@ -70,14 +70,14 @@ Module Fiche_34
         Form2.TREE_OBD.Nodes(3).Nodes(0).Nodes.Add("BV:")
 
         Form2.TREE_OBD.Nodes(3).Nodes.Add("FLGPP9:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum program:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum eeprom:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("EEPROM verlog:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Capteur inversee:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Absense PMH:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum eeprom:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("Checksum eeprom:")
-        Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes.Add("---:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("Checksum program:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("Checksum eeprom:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("EEPROM verlog:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("Capteur inversee:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("Absense PMH:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("Checksum eeprom:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("Checksum eeprom:")
+        Form2.TREE_OBD.Nodes(3).Nodes(8).Nodes.Add("---:")
 
         ' The first column repeats the row index 0 to 5, which holds only if Grid_OBD_ID starts
         ' empty.
