@@ -267,6 +267,7 @@ Module Fiche_36
         etain1 = HexToBin(Mid(TRAME_3151, 24, 2))
         flgp1 = HexToBin(Mid(TRAME_3151, 27, 2))
         flgp2 = HexToBin(Mid(TRAME_3151, 30, 2))
+        etain2 = etain1
 
         ' The comments give the bit pair each line shows. For example, L1 holds B1 and B0. Halves
         ' assigned a literal "0" or "1" are fixed and do not follow the frame.
