@@ -106,7 +106,7 @@ Module Fiche_37
 
     End Sub
     ''' <summary>
-    ''' Each frame is decoded only when its reply is longer than 10 characters. A short or empty
+    ''' Each frame is decoded only when its reply is longer than 10 characters (57 for 21C2). A short or empty
     ''' reply leaves that branch's previous labels on screen.
     ''' </summary>
     Public Sub Fill_Fiche_37_F()
@@ -119,18 +119,18 @@ Module Fiche_37
             Form2.TREE_OBD.Nodes(3).Text = "Trame 2180: (identification) " + TRAME_ID
             ' Fields are fetched by fixed 1-based Mid positions three characters apart, which is
             ' two hex digits plus a separator per byte.
-            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "Code MPR:  " + Mid(TRAME_ID, 36, 14)
-            Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Diagnostic identification code:  " + Mid(TRAME_ID, 42, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Code ITG:  " + Mid(TRAME_ID, 45, 8)
-            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Hardware No:  " + Mid(TRAME_ID, 54, 14)
-            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Software No:  " + Mid(TRAME_ID, 69, 5)
-            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "ECU version No:  " + Mid(TRAME_ID, 75, 5)
-            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Calibration No:  " + Mid(TRAME_ID, 81, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Reserve:  " + Mid(TRAME_ID, 84, 8)
+            Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Code MPR:  " + Mid(TRAME_ID, 36, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Diagnostic identification code:  " + Mid(TRAME_ID, 42, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Code ITG:  " + Mid(TRAME_ID, 45, 8)
+            Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Hardware No:  " + Mid(TRAME_ID, 54, 14)
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Software No:  " + Mid(TRAME_ID, 69, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "ECU version No:  " + Mid(TRAME_ID, 75, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Calibration No:  " + Mid(TRAME_ID, 81, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "Reserve:  " + Mid(TRAME_ID, 84, 8)
         End If
         TRAME_21C2 = read_trame_0421C2()
 
-        If Len(TRAME_21C2) > 10 Then
+        If Len(TRAME_21C2) > 57 Then
 
             Form2.TREE_OBD.Nodes(4).Text = "Trame 21C2:"
             ' For example, 0x6A is 106, and 106 * 0.118 gives 12.5. A pair that is not valid hex
