@@ -14,8 +14,8 @@ Module Fiche_38
         ' identification frame has been read.
         Form2.Timer1.Enabled = False
         Form2.Timer2.Enabled = False
-        Form2.Timer1.Enabled = False
-        Form2.Timer2.Enabled = False
+        Form2.Timer4A.Enabled = False
+        Form2.Timer5A.Enabled = False
         word1 = init_a("B0")
         dialog(10400, "B0", word1)
         Threading.Thread.Sleep(300)   'this time is time for response ECU
@@ -170,8 +170,8 @@ Module Fiche_38
         TRAME_3172 = read_trame_ae3172()
         If Len(TRAME_ID) > 10 Then
             Form2.TREE_OBD.Nodes(3).Text = "Trame 3150: (identification) " & TRAME_ID
-            ' Mid is 1-based, so Mid(TRAME_ID, 24, 19) is characters 24 to 42 of the reply text.
-            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "No Renault:  " & Mid(TRAME_ID, 24, 19)
+            ' Mid is 1-based, so Mid(TRAME_ID, 36, 19) is characters 36 to 54 of the reply text.
+            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "No Renault:  " & Mid(TRAME_ID, 36, 19)
             Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "No fournisseur:  " & Mid(TRAME_ID, 48, 8)
             Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "No hardware:  " & Mid(TRAME_ID, 57, 19)
             Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "No logiciel:  " & Mid(TRAME_ID, 72, 5)
