@@ -543,23 +543,25 @@ Module Fiche_39
         If (e.ColumnIndex = 4 And e.RowIndex = 20) Then write_trame("046109016F")
         If (e.ColumnIndex = 4 And e.RowIndex = 21) Then write_trame("046109006E")
 
-        If (e.ColumnIndex = 4 And e.RowIndex = 22) Then write_trame("0440010146")
-        If (e.ColumnIndex = 4 And e.RowIndex = 23) Then write_trame("0440010247")
-        If (e.ColumnIndex = 4 And e.RowIndex = 24) Then write_trame("0440010045")
+        If (e.ColumnIndex = 4 And e.RowIndex = 22) Then write_trame("044005014A")
+        If (e.ColumnIndex = 4 And e.RowIndex = 23) Then write_trame("0440050049")
+        If (e.ColumnIndex = 4 And e.RowIndex = 24) Then write_trame("0440010146")
+        If (e.ColumnIndex = 4 And e.RowIndex = 25) Then write_trame("0440010247")
+        If (e.ColumnIndex = 4 And e.RowIndex = 26) Then write_trame("0440010045")
 
-        If (e.ColumnIndex = 4 And e.RowIndex = 25) Then write_trame("0440020147")
-        If (e.ColumnIndex = 4 And e.RowIndex = 26) Then write_trame("0440020046")
+        If (e.ColumnIndex = 4 And e.RowIndex = 27) Then write_trame("0440020147")
+        If (e.ColumnIndex = 4 And e.RowIndex = 28) Then write_trame("0440020046")
 
-        If (e.ColumnIndex = 4 And e.RowIndex = 27) Then write_trame("0440200147")
-        If (e.ColumnIndex = 4 And e.RowIndex = 28) Then write_trame("0440200248")
-        If (e.ColumnIndex = 4 And e.RowIndex = 29) Then write_trame("0440200349")
+        If (e.ColumnIndex = 4 And e.RowIndex = 29) Then write_trame("0440200165")
+        If (e.ColumnIndex = 4 And e.RowIndex = 30) Then write_trame("0440200266")
+        If (e.ColumnIndex = 4 And e.RowIndex = 31) Then write_trame("0440200367")
 
-        If (e.ColumnIndex = 4 And e.RowIndex = 30) Then write_trame("044011010157")
-        If (e.ColumnIndex = 4 And e.RowIndex = 31) Then write_trame("044011010056")
+        If (e.ColumnIndex = 4 And e.RowIndex = 32) Then write_trame("054011010158")
+        If (e.ColumnIndex = 4 And e.RowIndex = 33) Then write_trame("054011010057")
 
 
-        If (e.ColumnIndex = 4 And e.RowIndex = 32) Then write_trame("40040149")
-        If (e.ColumnIndex = 4 And e.RowIndex = 33) Then write_trame("40040048")
+        If (e.ColumnIndex = 4 And e.RowIndex = 34) Then write_trame("0440040149")
+        If (e.ColumnIndex = 4 And e.RowIndex = 35) Then write_trame("0440040048")
 
     End Sub
     ''' <summary>
