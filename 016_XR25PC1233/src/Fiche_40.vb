@@ -143,7 +143,7 @@ Module Fiche_40
             Form2.L1G = ("0")
             Form2.L1D = ("1")
             '/////////////
-            If (binval(Mid$(TRAME_3154, 24, 2), 7)) = "0" Then Form2.L2G = "1"
+            If (binval(Mid$(TRAME_3154, 24, 2), 7)) = "0" Then Form2.L2G = "1" Else Form2.L2G = "0"
             Form2.L2D = binval(Mid$(TRAME_3154, 24, 2), 7)
             '/////////////
             Form2.L3G = ("0")
@@ -191,7 +191,7 @@ Module Fiche_40
             Form2.L1G = ("0")
             Form2.L1D = ("1")
             '/////////////
-            If (binval(Mid$(TRAME_3154, 24, 2), 7)) = "0" Then Form2.L2G = "1"
+            If (binval(Mid$(TRAME_3154, 24, 2), 7)) = "0" Then Form2.L2G = "1" Else Form2.L2G = "0"
             Form2.L2D = binval(Mid$(TRAME_3154, 24, 2), 7)
             '/////////////
             Form2.L3G = ("0")
