@@ -104,7 +104,7 @@ Module Fiche_41
         ' rather than failing.
         If Len(TRAME_ID) > 10 Then
             Form2.TREE_OBD.Nodes(3).Text = "Trame 3150:" & TRAME_ID
-            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "ECU:" & Mid(TRAME_ID, 24, 15)
+            Form2.TREE_OBD.Nodes(3).Nodes(0).Text = "ECU:" & Mid(TRAME_ID, 36, 14)
             Form2.TREE_OBD.Nodes(3).Nodes(1).Text = "Diag:" & Mid(TRAME_ID, 13, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Supplier:" & Mid(TRAME_ID, 16, 4)
             Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Hardware:" & Mid(TRAME_ID, 20, 8)
