@@ -245,22 +245,22 @@ Module Fiche_43
         ' Each Mid reads two hex digits of a space-separated frame, so neighbouring bytes sit 3
         ' columns apart (42, 45, 48, 51, 54). Mid is 1-based. A bare "&h" from a read past the end
         ' makes CDec throw.
-        If Len(TRAME_A8) > 50 Then
+        If Len(TRAME_A8) > 69 Then
             ' Worked value: byte 0x64 = 100 gives 100 * 3.7 + 103 = 473, shown as "0473".
-            key_01 = Format((CDec("&h" & Mid(TRAME_A9, 45, 2)) * 3.7) + 103, "#0000")
+            key_01 = Format((CDec("&h" & Mid(TRAME_A8, 45, 2)) * 3.7) + 103, "#0000")
             ' Worked value: byte 0x80 = 128 gives 128 * 0.625 - 40 = 40, shown as "040". Byte 0x00
             ' gives -40.
-            key_02 = Format((CDec("&h" & Mid(TRAME_A9, 51, 2)) * 0.625) - 40, "#000")
-            key_03 = Format((CDec("&h" & Mid(TRAME_A9, 54, 2)) * 0.625) - 40, "#000")
+            key_02 = Format((CDec("&h" & Mid(TRAME_A8, 51, 2)) * 0.625) - 40, "#000")
+            key_03 = Format((CDec("&h" & Mid(TRAME_A8, 54, 2)) * 0.625) - 40, "#000")
             ' Worked value: byte 0x80 gives 128 * 0.0312 + 8 = 11.9936, shown as "12.0" through
             ' the "#00.0" format.
-            key_04 = Format((CDec("&h" & Mid(TRAME_A9, 42, 2)) * 0.0312) + 8, "#00.0")
+            key_04 = Format((CDec("&h" & Mid(TRAME_A8, 42, 2)) * 0.0312) + 8, "#00.0")
             ' The scale is negative, so a larger byte gives a smaller result. Byte 0x64 gives 1043
             ' - 370 = 673, shown as "0673".
-            key_16 = Format((CDec("&h" & Mid(TRAME_A9, 69, 2)) * -3.7) + 1043, "#0000")
-            key_18 = Format(CDec("&h" & Mid(TRAME_A9, 48, 2)), "#000")
-            key_19 = Format(CDec("&h" & Mid(TRAME_A9, 63, 2)), "#000")
-            key_20 = Format(CDec("&h" & Mid(TRAME_A9, 45, 2)), "#000")
+            key_16 = Format((CDec("&h" & Mid(TRAME_A8, 69, 2)) * -3.7) + 1043, "#0000")
+            key_18 = Format(CDec("&h" & Mid(TRAME_A8, 48, 2)), "#000")
+            key_19 = Format(CDec("&h" & Mid(TRAME_A8, 63, 2)), "#000")
+            key_20 = Format(CDec("&h" & Mid(TRAME_A8, 45, 2)), "#000")
 
             Form2.TREE_OBD.Nodes(8).Text = "Trame 21A8:" & read_trame_A8()
             Form2.TREE_OBD.Nodes(8).Nodes(0).Text = "Temperature d'eau: (°C)   " & Adress_call.key_02
@@ -275,8 +275,8 @@ Module Fiche_43
             Form2.TREE_OBD.Nodes(8).Nodes(9).Text = "Cle de calibration 2:   " & Mid(TRAME_A8, 45, 2)
         End If
         If Len(TRAME_A9) > 50 Then
-            ' These read the same bytes with the same scales as key_01, key_02, key_03 and key_04
-            ' above. When both blocks run, the pairs hold equal values.
+            ' These read the same columns with the same scales as key_01, key_02, key_03 and key_04
+            ' above. When both blocks run, the pairs take their values from different frames.
             key_06 = Format((CDec("&h" & Mid(TRAME_A9, 45, 2)) * 3.7) + 103, "#0000")
             key_10 = Format((CDec("&h" & Mid(TRAME_A9, 51, 2)) * 0.625) - 40, "#000")
             key_17 = Format((CDec("&h" & Mid(TRAME_A9, 54, 2)) * 0.625) - 40, "#000")
@@ -294,9 +294,9 @@ Module Fiche_43
             Form2.TREE_OBD.Nodes(9).Nodes(5).Text = "Etat:    "
 
         End If
-        ' The 21AA frame is checked against a shorter threshold (20) than the A8 and A9 frames
-        ' (50).
-        If Len(TRAME_AA) > 20 Then
+        ' The 21AA frame is checked against its own threshold (48), which differs from those of
+        ' the A8 (69) and A9 (50) frames.
+        If Len(TRAME_AA) > 48 Then
             Form2.TREE_OBD.Nodes(10).Text = "Trame 21AA:" & read_trame_AA()
             ' The two bytes are joined high then low into one 16-bit value. "01" and "F4" give
             ' 0x01F4 = 500, shown as "0500".
