@@ -976,9 +976,8 @@ Module Fiche_47
             Form2.L1D = "1"
             Form2.L2G = "0"
             Form2.L2D = "0"
-            ' This can only set L3G to "1". When neither bit is set, L3G keeps the value it had
-            ' before this call.
-            If Mid(flgp2, 7, 1) = "1" Or Mid(flgp2, 8, 1) = "1" Then Form2.L3G = "1"
+            ' L3G is "1" when either bit is set, and "0" when neither is.
+            If Mid(flgp2, 7, 1) = "1" Or Mid(flgp2, 8, 1) = "1" Then Form2.L3G = "1" Else Form2.L3G = "0"
             ' Each light from here starts from a position of an FLGPP string, and the FLGPM string
             ' at the same position then overrides it. Each If ... Else If is one statement, so its
             ' Else part runs only when the first condition is false. With the FLGPM position set,
@@ -1077,13 +1076,13 @@ Module Fiche_47
             Form2.L20D = "0"
         End If
         '***********************************************Moteur Manual 1.7************************************
-        If (Form2.ComboBox_Soft.Text = "47-1" Or Form2.ComboBox_Soft.Text = "47-2") And Form2.ComboBox_Soft.Text = "Motronic 1.7" Then
+        If (Form2.ComboBox1.Text = "47-1" Or Form2.ComboBox1.Text = "47-2") And Form2.ComboBox_Soft.Text = "Motronic 1.7" Then
             Form2.TextBox_Bd.Text = "10400,N,8,1"
             TRAME_3150 = read_trame_id_7A3150()
             If Len(TRAME_3150) > 20 Then Form2.TREE_OBD.Nodes().Item(2).Text = "Trame 3150:" + TRAME_3150
         End If
         '***********************************************Moteur Manual 7.0************************************
-        If (Form2.ComboBox_Soft.Text = "47-1" Or Form2.ComboBox_Soft.Text = "47-2") And Form2.ComboBox_Soft.Text = "Motronic 7.0" Then
+        If (Form2.ComboBox1.Text = "47-1" Or Form2.ComboBox1.Text = "47-2") And Form2.ComboBox_Soft.Text = "Motronic 7.0" Then
             Form2.TextBox_Bd.Text = "10400,N,8,1"
             TRAME_ID = read_trame_id()
             If Len(TRAME_ID) > 20 Then Form2.TREE_OBD.Nodes().Item(2).Text = "Trame 2180:" + TRAME_ID
