@@ -375,9 +375,9 @@ Module Fiche_49
 
     End Sub
     ''' <summary>
-    ''' Reads the three frames in turn and updates the tree and grids. Each block runs only when its
-    ''' reply is longer than 10 characters. Otherwise the values from the previous fill stay on
-    ''' screen.
+    ''' Reads the three frames in turn and updates the tree and grids. The 3150 and 3151 blocks run
+    ''' only when their reply is longer than 10 characters, and the 3152 block only when its reply
+    ''' reaches its last field. Otherwise the values from the previous fill stay on screen.
     ''' </summary>
     Public Sub Fill_Fiche_49_F()
         ' Fixed text matching the 10400 rate passed to dialog in Init_Fiche_49.
@@ -459,7 +459,7 @@ Module Fiche_49
 
             Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: (Defaut) " + TRAME_3151
             Form2.TREE_OBD.Nodes(4).Nodes(0).Text = "Selection du mode diagnostique:   " + Mid(TRAME_3151, 18, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Selection Salve 1:   " + Mid(TRAME_3151, 21, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Selection Salve 2:   " + Mid(TRAME_3151, 21, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(2).Text = "Etat defauts permanents des lignes airbags fronteux:    " + Mid(TRAME_3151, 24, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(3).Text = "Etat defauts permanents des lignes airbags lateral:    " + Mid(TRAME_3151, 27, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "Etat defauts permanents des lignes prentensioneurs:    " + Mid(TRAME_3151, 30, 2)
@@ -473,7 +473,7 @@ Module Fiche_49
             Form2.TREE_OBD.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " + Mid(TRAME_3151, 54, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " + Mid(TRAME_3151, 57, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Etat defauts fugitives configuration:    " + Mid(TRAME_3151, 60, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Etat defauts permanents satellites avant:    " + Mid(TRAME_3151, 63, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " + Mid(TRAME_3151, 63, 2)
 
             For y = 0 To 7
                 ' The labels are rebuilt from column 1 of Grid_OBD_FP rather than from the tree.
@@ -616,7 +616,7 @@ Module Fiche_49
         ' This block converts fields with CDec("&h" + ...), so every two-character field must be
         ' valid hex.
         TRAME_3152 = read_trame_2C_3152()
-        If Len(TRAME_3152) > 10 Then
+        If Len(TRAME_3152) > 87 Then
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152: (Defaut internes) " + TRAME_3152
             Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "Selection du mode diagnostique:   " + Mid(TRAME_3152, 18, 2)
             Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "Selection Salve 3:   " + Mid(TRAME_3152, 21, 2)
@@ -648,11 +648,9 @@ Module Fiche_49
             ' For example, 0x9C = 156, and 156 × 0.0784 ≈ 12.23, shown as "012".
             Form2.TREE_OBD.Nodes(5).Nodes(23).Text = "Tension d'alimenation +APC:    " + Format(CDbl(CDec("&h" + Mid(TRAME_3152, 87, 2))) * 0.0784, "#000")
             For y = 5 To 23
-                ' The grid takes the last three characters of each node text, which is the "#000"
-                ' value when it has three digits. Row y-5 maps nodes 5 to 23 onto rows 0 to 18. A
-                ' four-digit value keeps only its last three digits: 0xFF × 8.68 = 2213.4 shows as
-                ' "213".
-                Form2.Grid_OBD_PL.Rows(y - 5).Cells(2).Value = Right(Form2.TREE_OBD.Nodes(5).Nodes(y).Text, 3)
+                ' The grid takes the text after the last space of each node text, which is the
+                ' "#000" value. Row y-5 maps nodes 5 to 23 onto rows 0 to 18.
+                Form2.Grid_OBD_PL.Rows(y - 5).Cells(2).Value = Mid(Form2.TREE_OBD.Nodes(5).Nodes(y).Text, InStrRev(Form2.TREE_OBD.Nodes(5).Nodes(y).Text, " ") + 1)
             Next
 
             For y = 0 To 7
@@ -708,13 +706,16 @@ Module Fiche_49
         If e.ColumnIndex = 4 And e.RowIndex = 2 Then
             Dim oem As String = ""
             ' The whole cell value is taken as the date text. Any spaces or dashes typed into it
-            ' go into the frame unchanged.
+            ' fail the check below, and nothing is sent.
             oem = Form2.Grid_OBD_Op.Rows(2).Cells(2).Value
             ' The date frame has six bytes before its final byte: count 06, 40, 52 and DD, MM, YY.
             ' The cell text is spliced in as it stands, so it must be exactly six hex digits with
             ' no separators, or the count byte no longer matches. The last part comes from cs over
             ' the same hex text that precedes it.
-            write_trame("064052" + oem & cs("064052" & oem))
+            Dim dateVal As Integer
+            If Len(oem) = 6 AndAlso Integer.TryParse(oem, Globalization.NumberStyles.AllowHexSpecifier, Nothing, dateVal) Then
+                write_trame("064052" + oem & cs("064052" & oem))
+            End If
         End If
 
     End Sub
