@@ -191,7 +191,7 @@ Module Fiche_52
             Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(4).Text = "-:  " & binval(Mid$(TRAME_ID, 39, 2), 5)
             Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(5).Text = "-:  " & binval(Mid$(TRAME_ID, 39, 2), 6)
             Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(6).Text = "Type configuration &b:  " & binval(Mid$(TRAME_ID, 39, 2), 7)
-            Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(7).Text = "Type configuration &b:  " & binval(Mid$(TRAME_ID, 39, 2), 8)
+            Form2.TREE_OBD.Nodes(3).Nodes(1).Nodes(7).Text = "Type configuration &B:  " & binval(Mid$(TRAME_ID, 39, 2), 8)
 
             Form2.TREE_OBD.Nodes(3).Nodes(2).Text = "Configuration 2:  " & Mid$(TRAME_ID, 42, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(2).Nodes(0).Text = "-:  " & binval(Mid$(TRAME_ID, 42, 2), 1)
@@ -311,7 +311,7 @@ Module Fiche_52
         Form2.L7G = binval(Mid$(TRAME_3151, 24, 2), 1)
         Form2.L7D = binval(Mid$(TRAME_3151, 24, 2), 2)
 
-        Form2.L8G = binval(Mid$(TRAME_3153, 24, 2), 4)
+        Form2.L8G = binval(Mid$(TRAME_3151, 24, 2), 4)
         Form2.L8D = "0"
         Form2.L9G = binval(Mid$(TRAME_3151, 24, 2), 6)
         Form2.L9D = binval(Mid$(TRAME_3151, 24, 2), 7)
@@ -363,7 +363,7 @@ Module Fiche_52
         If e.ColumnIndex = 4 And e.RowIndex = 4 Then write_trame("0440010247") ' Config type 3 
         If e.ColumnIndex = 4 And e.RowIndex = 5 Then write_trame("0440010348") ' Config type 4
         If e.ColumnIndex = 4 And e.RowIndex = 6 Then write_trame("03450149") ' clear stored alarms
-        If e.ColumnIndex = 4 And e.RowIndex = 7 Then write_trame("03450250") ' clear stored alarms
+        If e.ColumnIndex = 4 And e.RowIndex = 7 Then write_trame("0345024A") ' clear stored alarms
         ' 03+61+00 = 64. The next two rows differ only in the last data byte, so their sums are 65
         ' and 66.
         If e.ColumnIndex = 4 And e.RowIndex = 8 Then write_trame("03610064") ' Blinkers    
