@@ -202,7 +202,7 @@ Module Fiche_53
         End If
 
         TRAME_01_58 = read_trame_01_58()
-        If Len(TRAME_01_58) > 10 Then
+        If Len(TRAME_01_58) >= 58 Then
             Form2.TREE_OBD.Nodes(4).Text = "Trame 58:  " & TRAME_01_58
             Form2.TREE_OBD.Nodes(4).Nodes(0).Text = "Defaut memoire1:" & Mid(TRAME_01_58, 18, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Etats:" & Mid(TRAME_01_58, 21, 2)
