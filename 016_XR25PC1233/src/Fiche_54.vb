@@ -150,7 +150,7 @@ Module Fiche_54
             Form2.Grid_OBD_ID.Rows(7).Cells(2).Value = Mid(TRAME_ID, 87, 2)
         End If
         TRAME_07_21C0 = read_trame_0721c0()
-        If Len(TRAME_07_21C0) > 10 Then
+        If Len(TRAME_07_21C0) > 72 Then
             Form2.TREE_OBD.Nodes(4).Text = "Trame 21C0:  " & TRAME_07_21C0
             ' Fields are 3 characters apart: two hex digits plus a separator. CDec of "&h" plus
             ' the two digits gives the byte value, and "#000" pads it to three digits, e.g. "05"
@@ -172,7 +172,7 @@ Module Fiche_54
             Form2.TREE_OBD.Nodes(4).Nodes(12).Text = "-:  " & Format(CDec("&h" & Mid(TRAME_07_21C0, 72, 2)), "#000")
         End If
         TRAME_07_21C1 = read_trame_0721c1()
-        If Len(TRAME_07_21C1) > 10 Then
+        If Len(TRAME_07_21C1) > 39 Then
             Form2.TREE_OBD.Nodes(5).Text = "Trame 21C1:  " & TRAME_07_21C1
             Fh = Format(CDec("&h" & Mid(TRAME_07_21C1, 36, 2)), "#000")
             Rh = Format(CDec("&h" & Mid(TRAME_07_21C1, 39, 2)), "#000")
