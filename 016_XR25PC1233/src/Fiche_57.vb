@@ -323,13 +323,13 @@ Module Fiche_57
         Form2.TREE_OBD.Nodes(10).Nodes.Add("Defaut4:")
         '-----------------------
         Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("Defaut mémorisé CC a la masse ou CC de la ligne de reception TRP:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("Defaut mémorisé mano huile:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("Defaut mémorisé bouton lave vitre arriere:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("Defaut mémorisé bouton lave vitre avant:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("Defaut mémorisé bouton CPEF:")
-        Form2.TREE_OBD.Nodes(10).Nodes(0).Nodes.Add("Defaut mémorisé bouton CPEO:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("Defaut mémorisé CC a la masse ou CC de la ligne de reception TRP:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("Defaut mémorisé mano huile:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("Defaut mémorisé bouton lave vitre arriere:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("Defaut mémorisé bouton lave vitre avant:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("Defaut mémorisé bouton CPEF:")
+        Form2.TREE_OBD.Nodes(10).Nodes(3).Nodes.Add("Defaut mémorisé bouton CPEO:")
         '-----------------------
         Form2.TREE_OBD.Nodes(10).Nodes.Add("Defaut5:")
         '-----------------------
@@ -337,10 +337,10 @@ Module Fiche_57
         Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("-:")
         Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("-:")
         Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(10).Nodes(2).Nodes.Add("Defaut mémorisé courant leve vitre:")
-        Form2.TREE_OBD.Nodes(10).Nodes(2).Nodes.Add("Defaut mémorisé bouton descente:")
-        Form2.TREE_OBD.Nodes(10).Nodes(2).Nodes.Add("Defaut mémorisé bouton montée:")
-        Form2.TREE_OBD.Nodes(10).Nodes(2).Nodes.Add("Defaut mémorisé feux de croisement:")
+        Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("Defaut mémorisé courant leve vitre:")
+        Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("Defaut mémorisé bouton descente:")
+        Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("Defaut mémorisé bouton montée:")
+        Form2.TREE_OBD.Nodes(10).Nodes(4).Nodes.Add("Defaut mémorisé feux de croisement:")
         '-----------------------
         Form2.TREE_OBD.Nodes(10).Nodes.Add("Defaut6:")
         '-----------------------
@@ -387,8 +387,8 @@ Module Fiche_57
             Form2.TREE_OBD.Nodes(3).Nodes(3).Text = "Hardware:  "
             Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Program:  "
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version:  "
-            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Model:  "
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration:  "
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Calibration:  "
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration nr:  "
 
         End If
         '-- end version
