@@ -66,7 +66,7 @@ Module Fiche_61
         ' 10400,N,8,1
         Form2.TREE_OBD.Nodes.Add("Addres: 29")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
 
         ' ****************** Trame 2180
         Form2.TREE_OBD.Nodes.Add("Trame 2180:")
@@ -149,7 +149,7 @@ Module Fiche_61
         Form2.Grid_OBD_FP.Rows.Add("", "CO sonde fluide caloporteur", "-", "-")
         Form2.Grid_OBD_FP.Rows.Add("", "CC sonde fluide caloporteur", "-", "-")
         Form2.Grid_OBD_FP.Rows.Add("", "CO sonde evoporateur", "-", "-")
-        Form2.Grid_OBD_FP.Rows.Add("", "CO sonde evoporateur", "-", "-")
+        Form2.Grid_OBD_FP.Rows.Add("", "CC sonde evoporateur", "-", "-")
 
         Form2.TREE_OBD.Nodes(4).Nodes.Add("FLGPP2:")
         Form2.TREE_OBD.Nodes(4).Nodes(1).Nodes.Add("-:")
@@ -466,9 +466,9 @@ Module Fiche_61
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version 1:  " + Mid$(TRAME_ID, 90, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Version 2:  " + Mid$(TRAME_ID, 93, 2)
             Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "No Calibration:  " + Mid$(TRAME_ID, 96, 5)
-            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Config systeme 1:  " + Mid$(TRAME_ID, 102, 5)
-            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "Config systeme 2:  " + Mid$(TRAME_ID, 105, 5)
-            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "Config systeme 3:  " + Mid$(TRAME_ID, 108, 5)
+            Form2.TREE_OBD.Nodes(3).Nodes(8).Text = "Config systeme 1:  " + Mid$(TRAME_ID, 102, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(9).Text = "Config systeme 2:  " + Mid$(TRAME_ID, 105, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(10).Text = "Config systeme 3:  " + Mid$(TRAME_ID, 108, 2)
         End If
         TRAME_21A0 = read_trame_2921A0()
         If Len(TRAME_21A0) > 10 Then
@@ -574,7 +574,7 @@ Module Fiche_61
 
         Form2.L13G = Mid(s13, 6, 1) : Form2.L13D = Mid(s13, 5, 1)
 
-        Form2.L14G = Mid(s7, 7, 1) : Form2.L14G = Mid(s7, 8, 1)
+        Form2.L14G = Mid(s7, 7, 1) : Form2.L14D = Mid(s7, 8, 1)
 
         Form2.L15G = "0" : Form2.L15D = "0"
         Form2.L16G = Mid(s4, 5, 1) : Form2.L16D = Mid(s4, 5, 1)
