@@ -102,8 +102,8 @@ Module Fiche_65
             Form2.Grid_OBD_PL.Rows(4).Cells(2).Value = key_05
             Form2.Grid_OBD_PL.Rows(5).Cells(2).Value = key_06
             Form2.Grid_OBD_PL.Rows(6).Cells(2).Value = "-"
-            ' key_12 is set only in the TRAME_AA block below, so this cell shows the value from an
-            ' earlier call.
+            ' key_12 is set only in the TRAME_AA block below, which writes this cell again once the
+            ' value is read.
             Form2.Grid_OBD_PL.Rows(7).Cells(2).Value = key_12
             Form2.Grid_OBD_PL.Rows(8).Cells(2).Value = key_13
             Form2.Grid_OBD_PL.Rows(9).Cells(2).Value = "-"
@@ -113,12 +113,13 @@ Module Fiche_65
             Form2.Grid_OBD_PL.Rows(13).Cells(2).Value = key_18
             '------------------------------------------------
         End If
-        If Len(TRAME_AA) > 20 Then
+        If Len(TRAME_AA) > 34 Then
             Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text + "TRAME_AA:  " + read_trame_AA() + ControlChars.CrLf
             ' The value is 16-bit, high byte first. For example &h0FA0 = 4000 gives 4000*0.004 =
             ' 16, shown as "016.00".
             key_50 = Format((Convert.ToDouble(CDec("&h" & Mid(TRAME_AA, 16, 2) + Mid(TRAME_AA, 19, 2)))) * 0.004, "#000.00")  'Injection
             key_12 = Format(CDec("&h" & Mid(TRAME_AA, 7, 2)), "#000")                         'LAMBDA CORRECTION
+            Form2.Grid_OBD_PL.Rows(7).Cells(2).Value = key_12
             '------------------------------------------------Display TREE
             Form2.TREE_OBD.Nodes(11).Text = "Trame 21AA:" + read_trame_AA()
             Form2.TREE_OBD.Nodes(11).Nodes(0).Text = "RPM:   " + Format(CDec("&h" & Mid(TRAME_AA, 1, 2) + Mid(TRAME_AA, 4, 2)), "#0000") 'RPM
