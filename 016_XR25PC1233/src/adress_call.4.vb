@@ -217,7 +217,7 @@ Partial Module Adress_call
         FT_Write_Bytes(FT_Handle, &H3, 1, 1)
         FT_Write_Bytes(FT_Handle, &H33, 1, 1)
         FT_Write_Bytes(FT_Handle, &H53, 1, 1)
-        FT_Write_Bytes(FT_Handle, &H88, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H89, 1, 1)
         Thread.Sleep(100)
         n_trame = read_line_obd2("> ")
         Return n_trame
@@ -322,7 +322,7 @@ Partial Module Adress_call
         FT_Write_Bytes(FT_Handle, &H3, 1, 1)
         FT_Write_Bytes(FT_Handle, &H43, 1, 1)
         FT_Write_Bytes(FT_Handle, &H0, 1, 1)
-        FT_Write_Bytes(FT_Handle, &H43, 1, 1)
+        FT_Write_Bytes(FT_Handle, &H46, 1, 1)
         Thread.Sleep(300)
         n_trame = read_line_obd2("> ")
         Return n_trame
