@@ -88,7 +88,7 @@ Module fiche_67
         Form2.Grid_OBD_ID.Rows.Add("4", "Program", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("5", "Version", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("6", "Model", "-", "-")
-        Form2.Grid_OBD_ID.Rows.Add("8", "Calibration", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("7", "Calibration", "-", "-")
 
         ' Top-level nodes 4 and 5 get no child entries.
         Form2.TREE_OBD.Nodes.Add("Trame 21A3:")
@@ -304,34 +304,34 @@ Module fiche_67
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Compteur erreur TX CAN:")
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Compteur erreur RX CAN:")
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Etat 8:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(12).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(13).Nodes.Add("-:")
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Compteur erreur TX CAN:")
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Compteur erreur RX CAN:")
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Etat 9:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(15).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
         Form2.TREE_OBD.Nodes(8).Nodes.Add("Etat 10:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
-        Form2.TREE_OBD.Nodes(8).Nodes(16).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
+        Form2.TREE_OBD.Nodes(8).Nodes(17).Nodes.Add("-:")
 
         ' Top-level node 9, the last one.
         Form2.TREE_OBD.Nodes.Add("Trame 21C3:")
@@ -350,7 +350,7 @@ Module fiche_67
         ' This reads the ID frame again on every call instead of reusing idcom from the init.
         TRAME_ID = read_trame_id_262180()
         ' Len > 10 only decides whether the labels are updated. Mid never throws past the end of
-        ' the string, so a frame shorter than 88 characters leaves the later fields short or empty
+        ' the string, so a frame shorter than 91 characters leaves the later fields short or empty
         ' rather than failing.
         If Len(TRAME_ID) > 10 Then
             Form2.TREE_OBD.Nodes(3).Text = "Trame 2180: (identification) " & TRAME_ID
@@ -364,7 +364,7 @@ Module fiche_67
             Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Program:  " & Mid(TRAME_ID, 66, 5)
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version:  " & Mid(TRAME_ID, 72, 5)
             Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Model:  " & Mid(TRAME_ID, 78, 5)
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration:  " & Mid(TRAME_ID, 81, 8)
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration:  " & Mid(TRAME_ID, 84, 8)
 
             ' Rows are written by position 0 to 7, not by the text in their first column. The rows
             ' added in Tree_Fiche_67 must keep their order.
@@ -375,16 +375,16 @@ Module fiche_67
             Form2.Grid_OBD_ID.Rows.Item(4).Cells(2).Value = Mid(TRAME_ID, 66, 5)
             Form2.Grid_OBD_ID.Rows.Item(5).Cells(2).Value = Mid(TRAME_ID, 72, 5)
             Form2.Grid_OBD_ID.Rows.Item(6).Cells(2).Value = Mid(TRAME_ID, 78, 5)
-            Form2.Grid_OBD_ID.Rows.Item(7).Cells(2).Value = Mid(TRAME_ID, 81, 8)
+            Form2.Grid_OBD_ID.Rows.Item(7).Cells(2).Value = Mid(TRAME_ID, 84, 8)
         End If
 
         ' Pairs set to fixed "0" or "1" here do not depend on any frame.
         Form2.L1G = ("0")
         Form2.L1D = ("1")
 
-        ' L2G changes only when the bit value is "0". Otherwise it keeps whatever value it had
-        ' before this call.
-        If binval(Mid(TRAME_3154, 24, 2), 7) = ("0") Then Form2.L2G = ("1")
+        ' L2G is set to "1" when the bit value is "0". Otherwise it is set to "0" on this
+        ' call.
+        If binval(Mid(TRAME_3154, 24, 2), 7) = ("0") Then Form2.L2G = ("1") Else Form2.L2G = ("0")
         ' L2D and L9D read the same bit 7 of the same two characters, so they always match.
         Form2.L2D = (binval(Mid(TRAME_3154, 24, 2), 7))
 
