@@ -279,10 +279,10 @@ Module Fiche_30
         etain1 = HexToBin(Mid(TRAME_3151, 24, 2))
         flgp1 = HexToBin(Mid(TRAME_3151, 27, 2))
         flgp2 = HexToBin(Mid(TRAME_3151, 30, 2))
+        etain2 = etain1
 
         ' Every L value is either the constant "0" or "1", or the first two characters of
-        ' etain2. etain2 is not assigned in this routine, so it holds whatever was left in it
-        ' before.
+        ' etain2.
         Form2.L1G = "0" 'T1
         Form2.L1D = "1" 'T1
         Form2.L2G = Mid(etain2, 1, 2) 'T1
