@@ -58,7 +58,7 @@ Module Fiche_63
         ' every later index.
         Form2.TREE_OBD.Nodes.Add("Addres: 6E")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
         Form2.TREE_OBD.Nodes.Add("Trame 2180:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("ECU no:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Code diagnostic:")
@@ -427,10 +427,12 @@ Module Fiche_63
         ' last stored there.
         Form2.L1G = "0"
         Form2.L1D = "1"
-        ' L2G is only ever set to "1" here. When this test fails it keeps its earlier value,
-        ' unlike the other fields, which are assigned on every call.
+        ' L2G is set to "1" when this test passes and to "0" otherwise, so it is assigned on
+        ' every call like the other fields.
         If Adress_call.binval(Mid(Adress_call.TRAME_3154, 24, 2), 7) = "0" Then
             Form2.L2G = "1"
+        Else
+            Form2.L2G = "0"
         End If
         Form2.L2D = Adress_call.binval(Mid(Adress_call.TRAME_3154, 24, 2), 7)
         Form2.L3G = "0"
