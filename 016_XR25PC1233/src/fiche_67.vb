@@ -66,7 +66,7 @@ Module fiche_67
     Sub Tree_Fiche_67()
         Form2.TREE_OBD.Nodes.Add("Addres: 26")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
         ' This becomes top-level node 3, after the address line and two keyword lines.
         ' Fill_Fiche_67_F updates it as Nodes(3).
         Form2.TREE_OBD.Nodes.Add("Trame 2180:")
