@@ -395,10 +395,9 @@ Module Fiche_57
         '---AVARIE
         Form2.L1G = "0"
         Form2.L1D = "1"
-        ' L2G is written only when that bit is "0". When the bit is "1", L2G keeps whatever value
-        ' it held from the previous call. L2D reads the same bit, so after a "0" bit L2G is "1"
-        ' and L2D is "0".
-        If binval(Mid(TRAME_3154, 24, 2), 7) = "0" Then Form2.L2G = "1"
+        ' L2G is "1" when that bit is "0" and "0" when it is "1". L2D reads the same bit, so L2G
+        ' and L2D are always opposite.
+        If binval(Mid(TRAME_3154, 24, 2), 7) = "0" Then Form2.L2G = "1" Else Form2.L2G = "0"
 
         ' Same slice and bit as L9D below: characters 24 to 25 of TRAME_3154, bit 7.
         Form2.L2D = binval(Mid(TRAME_3154, 24, 2), 7)
