@@ -444,9 +444,9 @@ Module Fiche_27_Sirius
             TRAME_A9 = read_trame_A9()
             TRAME_AA = read_trame_AA()
 
-            ' A frame of 50 characters or fewer is skipped as a whole, so the tree and grid keep
-            ' their last values.
-            If Len(TRAME_A9) > 50 Then
+            ' A frame too short for its last field (column 72) is skipped as a whole, so the tree
+            ' and grid keep their last values.
+            If Len(TRAME_A9) > 72 Then
 
                 Form2.TextBox_Frame.Text = ""
                 Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text & "TRAME_A9:  " & read_trame_A9() & ControlChars.NewLine
@@ -502,9 +502,8 @@ Module Fiche_27_Sirius
                 Form2.Grid_OBD_PL.Rows(4).Cells(2).Value = key_05
                 Form2.Grid_OBD_PL.Rows(5).Cells(2).Value = key_06
                 Form2.Grid_OBD_PL.Rows(6).Cells(2).Value = "-"
-                ' key_12 is assigned only in the 21AA block further down, so this row shows the
-                ' value decoded on the previous pass, or whatever key_12 held before the first
-                ' pass.
+                ' key_12 is assigned only in the 21AA block further down, which writes this row
+                ' again once the value is read.
                 Form2.Grid_OBD_PL.Rows(7).Cells(2).Value = key_12
                 Form2.Grid_OBD_PL.Rows(8).Cells(2).Value = key_13
                 Form2.Grid_OBD_PL.Rows(9).Cells(2).Value = "-"
@@ -514,14 +513,15 @@ Module Fiche_27_Sirius
                 Form2.Grid_OBD_PL.Rows(13).Cells(2).Value = key_18
             End If
 
-            ' The threshold here is 20 characters, not 50 as for 21A9. A shorter or empty frame
-            ' leaves the 21AA node and key_12 unchanged.
-            If Len(TRAME_AA) > 20 Then
+            ' The threshold here is the 21AA frame's own last field (column 69). A shorter or empty
+            ' frame leaves the 21AA node and key_12 unchanged.
+            If Len(TRAME_AA) > 69 Then
                 Form2.TextBox_Frame.Text = Form2.TextBox_Frame.Text & "TRAME_AA:  " & read_trame_AA() & ControlChars.NewLine
                 ' Two bytes, high byte first, × 0.004. For example, 0x0FA0 = 4000 gives 16, shown
                 ' as "016.00".
                 key_50 = Format(Convert.ToDouble((CDec("&h" + Mid(TRAME_AA, 51, 2) + Mid(TRAME_AA, 54, 2)))) * 0.004, "#000.00")
                 key_12 = Format(CDec("&h" + Mid(TRAME_AA, 42, 2)), "#000")
+                Form2.Grid_OBD_PL.Rows(7).Cells(2).Value = key_12
 
                 Form2.TREE_OBD.Nodes(11).Text = "Trame 21AA:" & read_trame_AA()
                 ' RPM here joins the byte at position 36 (high) with the byte at position 39
