@@ -300,7 +300,7 @@ Module Fiche_43
             Form2.TREE_OBD.Nodes(10).Text = "Trame 21AA:" & read_trame_AA()
             ' The two bytes are joined high then low into one 16-bit value. "01" and "F4" give
             ' 0x01F4 = 500, shown as "0500".
-            Form2.TREE_OBD.Nodes(10).Nodes(0).Text = "Correction apv sur le regime de ralenti:   " & Format(CDec("&h" & Mid(TRAME_AA, 24, 2) & Mid(TRAME_AA, 39, 2)), "#0000")
+            Form2.TREE_OBD.Nodes(10).Nodes(0).Text = "Correction apv sur le regime de ralenti:   " & Format(CDec("&h" & Mid(TRAME_AA, 36, 2) & Mid(TRAME_AA, 39, 2)), "#0000")
             ' key_12 and key_50 are never assigned in this module, so these lines show whatever
             ' value those fields last held.
             Form2.TREE_OBD.Nodes(10).Nodes(1).Text = "Etat:   " & key_12

@@ -232,26 +232,26 @@ Module Fiche_51
         TRAME_AA = read_trame_AA()
         ' Each block runs only when its frame text is long enough. A short or empty reply leaves
         ' the previous node texts unchanged instead of decoding partial data.
-        If Len(TRAME_A8) > 50 Then
+        If Len(TRAME_A8) > 69 Then
             ' Positions are 1-based character offsets into the frame text. Each two-character hex
             ' field is converted with CDec and then scaled. For example, 0x10 = 16 gives 16 * 3.7
             ' + 103 = 162.2, shown as "0162".
-            key_01 = Format((CDec("&h" & Mid(TRAME_A9, 45, 2)) * 3.7) + 103, "#0000")
+            key_01 = Format((CDec("&h" & Mid(TRAME_A8, 45, 2)) * 3.7) + 103, "#0000")
             ' Scale 0.625 with offset -40. For example, 0x50 = 80 gives 80 * 0.625 - 40 = 10,
             ' shown as "010". A raw 0x00 gives -40.
-            key_02 = Format((CDec("&h" & Mid(TRAME_A9, 51, 2)) * 0.625) - 40, "#000")
-            key_03 = Format((CDec("&h" & Mid(TRAME_A9, 54, 2)) * 0.625) - 40, "#000")
+            key_02 = Format((CDec("&h" & Mid(TRAME_A8, 51, 2)) * 0.625) - 40, "#000")
+            key_03 = Format((CDec("&h" & Mid(TRAME_A8, 54, 2)) * 0.625) - 40, "#000")
             ' Scale 0.0312 with offset 8, one decimal place. For example, 0xC8 = 200 gives 200 *
             ' 0.0312 + 8 = 14.24, shown as "14.2".
-            key_04 = Format((CDec("&h" & Mid(TRAME_A9, 42, 2)) * 0.0312) + 8, "#00.0")
+            key_04 = Format((CDec("&h" & Mid(TRAME_A8, 42, 2)) * 0.0312) + 8, "#00.0")
             ' A negative slope makes the value fall as the raw byte rises. For example, 0x20 = 32
             ' gives 1043 - 32 * 3.7 = 924.6, which rounds to "0925". A raw 0x00 gives 1043.
-            key_16 = Format((CDec("&h" & Mid(TRAME_A9, 69, 2)) * -3.7) + 1043, "#0000")
+            key_16 = Format((CDec("&h" & Mid(TRAME_A8, 69, 2)) * -3.7) + 1043, "#0000")
             ' These fields are shown as plain decimal with no scaling. For example, 0x7F is shown
             ' as "127".
-            key_18 = Format(CDec("&h" & Mid(TRAME_A9, 48, 2)), "#000")
-            key_19 = Format(CDec("&h" & Mid(TRAME_A9, 63, 2)), "#000")
-            key_20 = Format(CDec("&h" & Mid(TRAME_A9, 45, 2)), "#000")
+            key_18 = Format(CDec("&h" & Mid(TRAME_A8, 48, 2)), "#000")
+            key_19 = Format(CDec("&h" & Mid(TRAME_A8, 63, 2)), "#000")
+            key_20 = Format(CDec("&h" & Mid(TRAME_A8, 45, 2)), "#000")
             Form2.TREE_OBD.Nodes(8).Text = "Trame 21A8:" & read_trame_A8()
             Form2.TREE_OBD.Nodes(8).Nodes(0).Text = "Temperature d'eau: (°C)   " & key_02
             Form2.TREE_OBD.Nodes(8).Nodes(1).Text = "Temperature d'air: (°C)   " & key_03
@@ -277,12 +277,12 @@ Module Fiche_51
             Form2.TREE_OBD.Nodes(9).Nodes(4).Text = "Entrees digitales:   "
             Form2.TREE_OBD.Nodes(9).Nodes(5).Text = "Etat:    "
         End If
-        If Len(TRAME_AA) > 20 Then
+        If Len(TRAME_AA) > 48 Then
             Form2.TREE_OBD.Nodes(10).Text = "Trame 21AA:" & read_trame_AA()
             ' Two one-byte fields are joined into a single four-digit hex number before
-            ' conversion, so the field at 24 is the high byte. For example, "01" and "F4" make
+            ' conversion, so the field at 36 is the high byte. For example, "01" and "F4" make
             ' &h01F4 = 500, shown as "0500".
-            Form2.TREE_OBD.Nodes(10).Nodes(0).Text = "Correction apv sur le regime de ralenti:   " & Format(CDec("&h" & Mid(TRAME_AA, 24, 2) & Mid(TRAME_AA, 39, 2)), "#0000")
+            Form2.TREE_OBD.Nodes(10).Nodes(0).Text = "Correction apv sur le regime de ralenti:   " & Format(CDec("&h" & Mid(TRAME_AA, 36, 2) & Mid(TRAME_AA, 39, 2)), "#0000")
             Form2.TREE_OBD.Nodes(10).Nodes(1).Text = "Etat:   " & key_12
             Form2.TREE_OBD.Nodes(10).Nodes(2).Text = "Etat:   " & Format(CDec("&h" & Mid(TRAME_AA, 45, 2)), "#000")
             Form2.TREE_OBD.Nodes(10).Nodes(3).Text = "Etat:   " & Format(CDec("&h" & Mid(TRAME_AA, 48, 2)), "#000")
