@@ -221,6 +221,7 @@ Module Fiche_31
         etain1 = HexToBin((Mid$(TRAME_3151, 24, 2)))
         flgp1 = HexToBin((Mid$(TRAME_3151, 27, 2)))
         flgp2 = HexToBin((Mid$(TRAME_3151, 30, 2)))
+        etain2 = etain1
 
         ' Every L…G/L…D field gets either a fixed "0"/"1" or the first two characters of etain2.
         Form2.L1G = "0"
