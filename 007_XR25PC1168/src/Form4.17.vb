@@ -37,7 +37,7 @@ Partial Public Class Form4
         'Root 0
         TreeView1.Nodes.Add("Addres: 29")
         TreeView1.Nodes.Add("Keyword1: D0")
-        TreeView1.Nodes.Add("Keyword1: 8F")
+        TreeView1.Nodes.Add("Keyword2: 8F")
 
         'Root 3
         TreeView1.Nodes.Add("Trame 2180: (identification)")

@@ -164,7 +164,7 @@ Partial Public Class Form4
 
         TreeView1.Nodes.Add("Addres: 29")
         TreeView1.Nodes.Add("Keyword1: D0")
-        TreeView1.Nodes.Add("Keyword1: 8F")
+        TreeView1.Nodes.Add("Keyword2: 8F")
         TreeView1.Nodes.Add("Trame 2180:")
         TreeView1.Nodes.Item(3).Nodes.Add("ECU:")
         TreeView1.Nodes.Item(3).Nodes.Add("Diag:")

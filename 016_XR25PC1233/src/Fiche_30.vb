@@ -44,7 +44,7 @@ Module Fiche_30
         ' top-level node shifts every index used in Fill_Fiche_30_F.
         Form2.TREE_OBD.Nodes.Add("Addres: 29")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
 
         'IDENTIFICATION
         Form2.TREE_OBD.Nodes.Add("Trame 3150: (identification)")
