@@ -190,7 +190,7 @@ Partial Public Class Form4
 
         TreeView1.Nodes.Add("Addres: 6E")
         TreeView1.Nodes.Add("Keyword1: D0")
-        TreeView1.Nodes.Add("Keyword1: 8F")
+        TreeView1.Nodes.Add("Keyword2: 8F")
         TreeView1.Nodes.Add("Trame 2180:")
         TreeView1.Nodes.Item(3).Nodes.Add("ECU:")
         TreeView1.Nodes.Item(3).Nodes.Add("Supplier:")
@@ -200,7 +200,9 @@ Partial Public Class Form4
         TreeView1.Nodes.Item(3).Nodes.Add("Calibration:")
         TreeView1.Nodes.Item(3).Nodes.Add("Calibration nr:")
         TreeView1.Nodes.Item(3).Nodes.Add("BVA group:")
-        ' Row numbers 0 to 7 follow the order of the eight identification fields added just above.
+        TreeView1.Nodes.Item(3).Nodes.Add("Indice Version Calibration:")
+        TreeView1.Nodes.Item(3).Nodes.Add("No BVA:")
+        ' Row numbers 0 to 7 follow the order of the first eight identification fields added just above.
         DataGridView3.Rows.Add("0", "ECU", "-", "-")
         DataGridView3.Rows.Add("1", "Supplier", "-", "-")
         DataGridView3.Rows.Add("2", "Hardware", "-", "-")

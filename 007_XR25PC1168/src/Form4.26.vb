@@ -9,7 +9,7 @@ Partial Public Class Form4
     Public Sub tree_DPO()
         TreeView1.Nodes.Add("Addres: 6E")
         TreeView1.Nodes.Add("Keyword1: D0")
-        TreeView1.Nodes.Add("Keyword1: 8F")
+        TreeView1.Nodes.Add("Keyword2: 8F")
         TreeView1.Nodes.Add("Trame 2180:")
         ' Nodes(3) is the fourth top-level node added above, the "Trame 2180" one. Adding or
         ' removing a top-level node before it shifts this and every later index.

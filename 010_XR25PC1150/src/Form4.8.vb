@@ -1875,12 +1875,12 @@ Partial Public Class Form4
                 TreeView1.Nodes(3).Nodes(1).Text = "Code diagnostic:" & Mid(trame_id, 39, 2)
                 TreeView1.Nodes(3).Nodes(2).Text = "Supplier no:" & Mid(trame_id, 42, 8)
                 TreeView1.Nodes(3).Nodes(3).Text = "Renault no:" & Mid(trame_id, 52, 14)
-                TreeView1.Nodes(3).Nodes(4).Text = "Version program:" & Mid(trame_id, 69, 2)
-                TreeView1.Nodes(3).Nodes(5).Text = "Indice Version:" & Mid(trame_id, 72, 2)
-                TreeView1.Nodes(3).Nodes(6).Text = "No Structure Calibration:" & Mid(trame_id, 75, 2)
-                TreeView1.Nodes(3).Nodes(7).Text = "No Version Calibration:" & Mid(trame_id, 78, 2)
-                TreeView1.Nodes(3).Nodes(8).Text = "Indice Version Calibration:" & Mid(trame_id, 81, 2)
-                TreeView1.Nodes(3).Nodes(9).Text = "No BVA:" & Mid(trame_id, 84, 2)
+                TreeView1.Nodes(3).Nodes(5).Text = "Version program:" & Mid(trame_id, 69, 2)
+                TreeView1.Nodes(3).Nodes(6).Text = "Indice Version:" & Mid(trame_id, 72, 2)
+                TreeView1.Nodes(3).Nodes(7).Text = "No Structure Calibration:" & Mid(trame_id, 75, 2)
+                TreeView1.Nodes(3).Nodes(8).Text = "No Version Calibration:" & Mid(trame_id, 78, 2)
+                TreeView1.Nodes(3).Nodes(9).Text = "Indice Version Calibration:" & Mid(trame_id, 81, 2)
+                TreeView1.Nodes(3).Nodes(10).Text = "No BVA:" & Mid(trame_id, 84, 2)
 
             End If
 
