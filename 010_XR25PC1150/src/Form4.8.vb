@@ -1375,7 +1375,7 @@ Partial Public Class Form4
 
             trame_7A_31 = read_trame_2C_3151()
             TreeView1.Nodes(4).Text = "Trame 3151: (Defaut M) " & trame_7A_31
-            TreeView1.Nodes(4).Nodes(1).Text = "Selection Salve 1:   " & Mid((trame_7A_31), 16, 2)
+            TreeView1.Nodes(4).Nodes(1).Text = "Selection Salve 2:   " & Mid((trame_7A_31), 16, 2)
             TreeView1.Nodes(4).Nodes(2).Text = "Etat defauts permanents des lignes airbags fronteux:    " & Mid((trame_7A_31), 24, 2)
             TreeView1.Nodes(4).Nodes(3).Text = "Etat defauts permanents des lignes airbags lateral:    " & Mid((trame_7A_31), 27, 2)
             TreeView1.Nodes(4).Nodes(4).Text = "Etat defauts permanents des lignes prentensioneurs:    " & Mid((trame_7A_31), 30, 2)
