@@ -162,7 +162,7 @@ Partial Public Class Form4
         DataGridView3.Rows.Add("4", "Program", "-", "-")
         DataGridView3.Rows.Add("5", "Version", "-", "-")
         DataGridView3.Rows.Add("6", "Model", "-", "-")
-        DataGridView3.Rows.Add("8", "Calibration", "-", "-")
+        DataGridView3.Rows.Add("7", "Calibration", "-", "-")
         TreeView1.Nodes.Add("Trame 21C0:")
         TreeView1.Nodes(4).Nodes.Add("Rear height:")
         TreeView1.Nodes(4).Nodes.Add("Vehicle speed:")

@@ -1562,7 +1562,7 @@ Partial Public Class Form4
                 TreeView1.Nodes(3).Nodes(4).Text = "Program:  " & Mid(trame_id, 66, 5)
                 TreeView1.Nodes(3).Nodes(5).Text = "Version:  " & Mid(trame_id, 72, 5)
                 TreeView1.Nodes(3).Nodes(6).Text = "Model:  " & Mid(trame_id, 78, 5)
-                TreeView1.Nodes(3).Nodes(7).Text = "Calibration:  " & Mid(trame_id, 81, 8)
+                TreeView1.Nodes(3).Nodes(7).Text = "Calibration:  " & Mid(trame_id, 84, 8)
 
                 DataGridView3.Rows(0).Cells(2).Value = Mid(trame_id, 24, 14)
                 DataGridView3.Rows(1).Cells(2).Value = Mid(trame_id, 39, 2)
@@ -1571,7 +1571,7 @@ Partial Public Class Form4
                 DataGridView3.Rows(4).Cells(2).Value = Mid(trame_id, 66, 5)
                 DataGridView3.Rows(5).Cells(2).Value = Mid(trame_id, 72, 5)
                 DataGridView3.Rows(6).Cells(2).Value = Mid(trame_id, 78, 5)
-                DataGridView3.Rows(7).Cells(2).Value = Mid(trame_id, 81, 8)
+                DataGridView3.Rows(7).Cells(2).Value = Mid(trame_id, 84, 8)
 
             End If
 
@@ -1607,8 +1607,8 @@ Partial Public Class Form4
                 TreeView1.Nodes(3).Nodes(3).Text = "Hardware:  " & Mid(trame_id, 57, 14)
                 TreeView1.Nodes(3).Nodes(4).Text = "Program:  " & Mid(trame_id, 72, 2)
                 TreeView1.Nodes(3).Nodes(5).Text = "Version:  " & Mid(trame_id, 75, 2)
-                TreeView1.Nodes(3).Nodes(6).Text = "Model:  " & Mid(trame_id, 78, 2)
-                TreeView1.Nodes(3).Nodes(7).Text = "Calibration:  " & Mid(trame_id, 81, 2)
+                TreeView1.Nodes(3).Nodes(6).Text = "Calibration:  " & Mid(trame_id, 78, 2)
+                TreeView1.Nodes(3).Nodes(7).Text = "Calibration nr:  " & Mid(trame_id, 81, 2)
 
                 DataGridView3.Rows(0).Cells(2).Value = Mid(trame_id, 42, 2)
                 DataGridView3.Rows(1).Cells(2).Value = Mid(trame_id, 45, 2)
@@ -1653,8 +1653,8 @@ Partial Public Class Form4
                 TreeView1.Nodes(3).Nodes(3).Text = "Hardware:  "
                 TreeView1.Nodes(3).Nodes(4).Text = "Program:  "
                 TreeView1.Nodes(3).Nodes(5).Text = "Version:  "
-                TreeView1.Nodes(3).Nodes(6).Text = "Model:  "
-                TreeView1.Nodes(3).Nodes(7).Text = "Calibration:  "
+                TreeView1.Nodes(3).Nodes(6).Text = "Calibration:  "
+                TreeView1.Nodes(3).Nodes(7).Text = "Calibration nr:  "
 
             End If
 

@@ -71,8 +71,7 @@ Module Fiche_55
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Version:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Model:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Calibration:")
-        ' Grid rows are written by row index, not by the text in column 0. The row labelled "8"
-        ' (Calibration) is row index 7.
+        ' Grid rows are written by row index, not by the text in column 0.
         Form2.Grid_OBD_ID.Rows.Add("0", "ECU", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("1", "Diag", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("2", "Supplier", "-", "-")
@@ -80,7 +79,7 @@ Module Fiche_55
         Form2.Grid_OBD_ID.Rows.Add("4", "Program", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("5", "Version", "-", "-")
         Form2.Grid_OBD_ID.Rows.Add("6", "Model", "-", "-")
-        Form2.Grid_OBD_ID.Rows.Add("8", "Calibration", "-", "-")
+        Form2.Grid_OBD_ID.Rows.Add("7", "Calibration", "-", "-")
 
         ' Fill_Fiche_55_F never writes to the 21A3 or 21A4 nodes. They exist only to keep 21C0 at
         ' root index 6.
@@ -468,7 +467,6 @@ Module Fiche_55
             Form2.Grid_OBD_ID.Rows(4).Cells(2).Value = Mid(TRAME_ID, 72, 2)
             Form2.Grid_OBD_ID.Rows(5).Cells(2).Value = Mid(TRAME_ID, 75, 2)
             Form2.Grid_OBD_ID.Rows(6).Cells(2).Value = Mid(TRAME_ID, 78, 2)
-            ' Row index 7 is the row labelled "8" in Tree_Fiche_55.
             Form2.Grid_OBD_ID.Rows(7).Cells(2).Value = Mid(TRAME_ID, 81, 2)
 
         End If

@@ -231,8 +231,8 @@ Module Fiche_56
             Form2.TREE_OBD.Nodes(3).Nodes(4).Text = "Program:  " & Mid(TRAME_ID, 72, 2)
 
             Form2.TREE_OBD.Nodes(3).Nodes(5).Text = "Version:  " & Mid(TRAME_ID, 75, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Model:  " & Mid(TRAME_ID, 78, 2)
-            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration:  " & Mid(TRAME_ID, 81, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(6).Text = "Calibration:  " & Mid(TRAME_ID, 78, 2)
+            Form2.TREE_OBD.Nodes(3).Nodes(7).Text = "Calibration nr:  " & Mid(TRAME_ID, 81, 2)
 
             ' Grid rows are reached by index, so they must keep the order Tree_Fiche_56 adds them
             ' in. Row 8 is not written here and keeps "-".
