@@ -52,7 +52,7 @@ Module Fiche_62
     Public Sub Tree_Fiche_62()
         Form2.TREE_OBD.Nodes.Add("Addres: 6E")
         Form2.TREE_OBD.Nodes.Add("Keyword1: D0")
-        Form2.TREE_OBD.Nodes.Add("Keyword1: 8F")
+        Form2.TREE_OBD.Nodes.Add("Keyword2: 8F")
         Form2.TREE_OBD.Nodes.Add("Trame 2180:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("ECU:")
         Form2.TREE_OBD.Nodes(3).Nodes.Add("Supplier:")
@@ -123,9 +123,8 @@ Module Fiche_62
         ' and are not refreshed here.
         Form2.L1G = "0"
         Form2.L1D = "1"             'Roue intelligente
-        ' L2G is only written when the bit is "0"; otherwise it keeps its earlier value. L2D and
-        ' L9D show that same bit.
-        If binval(Mid(TRAME_3154, 24, 2), 7) = "0" Then Form2.L2G = "1"
+        ' L2G is "1" when the bit is "0" and "0" otherwise. L2D and L9D show that same bit.
+        If binval(Mid(TRAME_3154, 24, 2), 7) = "0" Then Form2.L2G = "1" Else Form2.L2G = "0"
         Form2.L2D = binval(Mid(TRAME_3154, 24, 2), 7)       'Mode Economie
         Form2.L3G = "0"
         Form2.L3D = binval(Mid(TRAME_3154, 24, 2), 8)       ' Stop Automatique 
