@@ -131,14 +131,15 @@ Public Class SheetsTests
         Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
     End Sub
 
+    ''' <summary>An answer to the request 21 nn (unit 7A): the echo 82 7A F1 21 nn cs, then 8L F1 7A 61 nn data cs; data from the 12th byte.</summary>
+    Private Shared Function answer(ByVal nn As Integer, ByVal data As String) As String
+        Dim bytes = {&H82, &H7A, &HF1, &H21, nn, (&H20E + nn) And &HFF, &H82 + data.Split(" "c).Length, &HF1, &H7A, &H61, nn}.Concat(data.Split(" "c).Select(Function(h) Convert.ToInt32(h, 16))).ToList()
+        bytes.Add(bytes.Skip(6).Sum() And &HFF)
+        Return String.Join(" ", bytes.Select(Function(b) b.ToString("X2")))
+    End Function
+
     <Fact>
     Public Sub SiriusAndUbicMenuEntriesChooseTheirSheets()
-        ' An answer to the request 21 nn (unit 7A): the echo 82 7A F1 21 nn cs, then 8L F1 7A 61 nn data cs; data from the 12th byte.
-        Dim answer = Function(nn As Integer, data As String)
-                         Dim bytes = {&H82, &H7A, &HF1, &H21, nn, (&H20E + nn) And &HFF, &H82 + data.Split(" "c).Length, &HF1, &H7A, &H61, nn}.Concat(data.Split(" "c).Select(Function(h) Convert.ToInt32(h, 16))).ToList()
-                         bytes.Add(bytes.Skip(6).Sum() And &HFF)
-                         Return String.Join(" ", bytes.Select(Function(b) b.ToString("X2")))
-                     End Function
         Dim a9 = answer(&HA9, "0B B8 C8 64 10 A0 50 50 00 00 00 00 00"), aa = answer(&HAA, "00 00 20 00 00 0F A0 00 00 00 00 00")
         Answers({"00 00 00 55 D0 8F", "70 85", answer(&H80, "30 31 32 33 34"), a9, aa, a9, a9, aa, aa}.Concat(
                 Enumerable.Range(&HA0, 16).Where(Function(nn) nn <> &HA9 AndAlso nn <> &HAA).Select(Function(nn) answer(nn, If(nn = &HA0, "80 00 00 00 00 00", "00")))).Concat(
@@ -153,6 +154,7 @@ Public Class SheetsTests
         Raise(main.Timer4A, "OnTick")
         Raise(main.Timer5A, "OnTick")
         Assert.Equal("RPM:   3000", main.TREE_OBD.Nodes(10).Nodes(0).Text)
+        Assert.Equal("RPM:   0000", main.TREE_OBD.Nodes(11).Nodes(0).Text)
         Assert.Equal("RR:   032", main.TREE_OBD.Nodes(11).Nodes(1).Text)
         Assert.Equal("Pannes permanente 1:80", main.TREE_OBD.Nodes(1).Nodes(0).Text)
         Assert.Equal("30 31 32 33 34", main.Grid_OBD_ID.Rows(0).Cells(2).Value)
@@ -236,13 +238,22 @@ Public Class SheetsTests
         Assert.Equal("Etat1:85", main.TREE_OBD.Nodes(4).Nodes(0).Text)
     End Sub
 
-    ''' <summary>Sheet 29's row 0 is "Effacement EEPROM" (02 45, sum 47); sheet 19's row 2 is "Clean ECU" (02 44, sum 46).</summary>
+    ''' <summary>
+    ''' Sheet 29's row 0 is "Effacement EEPROM" (02 45, sum 47); sheet 19's row 2 is "Clean ECU" (02 44, sum 46);
+    ''' sheet 39's rows send the code of their column 0, with their length byte; sheet 52's second Clear row
+    ''' sums to 4A; sheet 32's oil change row sends the choice's place in its list.
+    ''' </summary>
     <Theory>
     <InlineData("29", 0, "02 45 47")>
     <InlineData("19", 2, "02 44 46")>
-    Public Sub OutputButtonOfARowWritesItsFrameAndOtherColumnsWriteNothing(ByVal sheet As String, ByVal row As Integer, ByVal frame As String)
+    <InlineData("39", 22, "04 40 05 01 4A")>
+    <InlineData("39", 32, "05 40 11 01 01 58")>
+    <InlineData("52", 7, "03 45 02 4A")>
+    <InlineData("32", 1, "04 40 02 04 4A", "[16] 17500 KM")>
+    Public Sub OutputButtonOfARowWritesItsFrameAndOtherColumnsWriteNothing(ByVal sheet As String, ByVal row As Integer, ByVal frame As String, Optional ByVal choice As String = Nothing)
         Answers("00 00 00 55 C2 C2")
         main.ComboBox1.SelectedItem = sheet
+        If choice IsNot Nothing Then main.Grid_OBD_Op.Rows(row).Cells(3).Value = choice
         Dim click = Function(column As Integer)
                         Dim before = IO.File.ReadAllLines(stream & ".log").Length
                         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.Grid_OBD_Op, {New DataGridViewCellEventArgs(column, row)})
@@ -257,6 +268,10 @@ Public Class SheetsTests
     <InlineData("7", 4)>
     <InlineData("47-1", 5)>
     <InlineData("60-1", 11)>
+    <InlineData("37", 4)>
+    <InlineData("49", 5)>
+    <InlineData("53", 4)>
+    <InlineData("54", 4)>
     Public Sub ShortReplyLeavesItsFramesNodeAsBuilt(ByVal sheet As String, ByVal node As Integer)
         ' The wake answer's keywords B6 02 make sheet 47-1 the Motronic 4.4.2 that it fills.
         Answers("00 00 00 55 B6 02", "# repeat", String.Join(" ", Enumerable.Repeat("31", 15)))
@@ -265,4 +280,80 @@ Public Class SheetsTests
         Raise(main.Timer4A, "OnTick")
         Assert.Equal(before, main.TREE_OBD.Nodes(node).Text)
     End Sub
+
+    ''' <summary>Each field of the identification starts after the reply's echo and header: sheets 41 and 38 at the
+    ''' data's first byte, sheet 67's Calibration after Model.</summary>
+    <Theory>
+    <InlineData("41", "00 00 00 55 D0 8F|02 31 33 02 50 52 02 71 73 0A 50 77 00 41 12 34 83 05 00", 0, "ECU:77 00 41 12 34")>
+    <InlineData("38", "00 00 00 55 C7 86|02 31 33 02 50 52 02 71 73 0A 50 77 00 41 12 34 83 05 00", 0, "No Renault:  77 00 41 12 34 83 0")>
+    <InlineData("67", "00 00 00 55 D0 8F|70 85|82 26 F1 21 80 3A 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F", 7, "Calibration:  1B 1C 1D")>
+    Public Sub IdentificationFieldsAreReadFromTheirOwnBytes(ByVal sheet As String, ByVal lines As String, ByVal child As Integer, ByVal text As String)
+        Answers(lines.Split("|"c))
+        main.ComboBox1.SelectedItem = sheet
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal(text, main.TREE_OBD.Nodes(3).Nodes(child).Text)
+    End Sub
+
+    ''' <summary>Sheet 65-1 decodes the 21AA frame of unit 7A only once it reaches its last field, and puts its lambda correction in grid row 7 on the same pass.</summary>
+    <Fact>
+    Public Sub SiriusAaFrameWaitsForItsLastFieldAndFillsRow7()
+        Dim a9 = answer(&HA9, "0B B8 C8 64 10 A0 50 50 00 00 00 00 00"), aa = answer(&HAA, "00 00 2A 00 00 0F A0 00 00 00 00 00")
+        Answers("00 00 00 55 D0 8F", "70 85", answer(&H80, "30 31 32 33 34"), a9, answer(&HAA, "00 00 2A 00 00 0F"), a9, a9, aa, a9, aa, aa)
+        main.ComboBox1.SelectedItem = "65-1"
+        Dim before = main.TREE_OBD.Nodes(11).Text
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal(before, main.TREE_OBD.Nodes(11).Text)
+        Raise(main.Timer4A, "OnTick")
+        ' The third data byte, 2A.
+        Assert.Equal("042", main.Grid_OBD_PL.Rows(7).Cells(2).Value)
+    End Sub
+
+    ''' <summary>Sheet 43 decodes its 21A8 block from frame A8, whatever frame A9 holds.</summary>
+    <Fact>
+    Public Sub DieselSheetDecodesTheA8BlockFromFrameA8()
+        Answers("00 00 00 55 D0 8F", "70 85", answer(&H80, "30 31 32 33 34"),
+                answer(&HA8, "00 00 80 64 64 A0 50 00 00 00 00 64"), answer(&HA9, "2A"), answer(&HAA, "2A"))
+        main.ComboBox1.SelectedItem = "43"
+        Raise(main.Timer4A, "OnTick")
+        ' Byte 4 of the A8 data (64) is the speed.
+        Assert.Equal("Vitesse vehicule:   100", main.TREE_OBD.Nodes(8).Nodes(6).Text)
+    End Sub
+
+    ''' <summary>The Teves sheets light their lamps from the status byte 24 of frame 3151 that they decode, whatever etain2 held.</summary>
+    <Theory>
+    <InlineData("31")>
+    <InlineData("33")>
+    Public Sub TevesLampsFollowTheStatusByteTheyDecode(ByVal sheet As String)
+        Answers("00 00 55 F7 04")
+        main.ComboBox1.SelectedItem = sheet
+        XR25_PC1_205.Adress_call.etain2 = "00000000"
+        XR25_PC1_205.Adress_call.TRAME_3151 = Space(23) & "C0 00 00"
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal("11", main.L2G)
+        XR25_PC1_205.Adress_call.TRAME_3151 = ""
+    End Sub
+
+    <Fact>
+    Public Sub BvaSheetsLampL2GFollowsItsBitBackToOff()
+        Answers()
+        main.ComboBox1.SelectedItem = "63-1"
+        ' Byte 7 of frame 3154 (characters 24-25): 00 has bit 7 off, which lights L2G; 02 has it on.
+        XR25_PC1_205.Adress_call.TRAME_3154 = "> " & String.Concat(Enumerable.Repeat("00 ", 8))
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal("1", main.L2G)
+        XR25_PC1_205.Adress_call.TRAME_3154 = "> " & String.Concat(Enumerable.Repeat("00 ", 7)) & "02 "
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal("0 1", main.L2G & " " & main.L2D)
+        XR25_PC1_205.Adress_call.TRAME_3154 = ""
+    End Sub
+
+    <Fact>
+    Public Sub SeatConfigRequestCarriesTheSumOfItsBytes()
+        Answers("00")
+        XR25_PC1_205.Adress_call.comopen()
+        XR25_PC1_205.Adress_call.read_trame_ae4300()
+        ' 02 31 33, then 03 43 00 and the sum 46.
+        Assert.Contains("write 03" & vbLf & "write 43" & vbLf & "write 00" & vbLf & "write 46", IO.File.ReadAllText(stream & ".log").Replace(vbCr, ""))
+    End Sub
 End Class
+
