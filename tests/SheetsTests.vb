@@ -196,11 +196,8 @@ Public Class SheetsTests
 
     <Fact>
     Public Sub DieselSheetsSlowFillShowsIdentificationAndFrames()
-        ' An answer to 82 7A F1 21 nn: the request's echo, the header, then the data.
-        Dim answer = Function(nn As String, data As String) String.Format("82 7A F1 21 {0} {1:X2} {2:X2} F1 7A 61 {0} {3}",
-            nn, (&HE + Convert.ToInt32(nn, 16)) Mod 256, &H82 + data.Split(" "c).Length, data)
-        Dim slow = {answer("80", "77 00 41 12 34 83 05 01 02 03 04 05 06 07 08 09 10 11 12 13")}.Concat(
-            {"A0", "A5", "A6", "A7", "AA", "AB", "AC", "AD"}.Select(Function(nn) answer(nn, "2A")))
+        Dim slow = {answer(&H80, "77 00 41 12 34 83 05 01 02 03 04 05 06 07 08 09 10 11 12 13")}.Concat(
+            {&HA0, &HA5, &HA6, &HA7, &HAA, &HAB, &HAC, &HAD}.Select(Function(nn) answer(nn, "2A")))
         ' Sheet 43's unit answers 85 to the inverted keyword 70, then the identification; sheet 51 sends 02 51 53 first.
         Answers({"00 00 00 55 D0 8F", "70 85", slow(0)}.Concat(slow).Concat({"00 00 00 55 D0 8F", "02 51 53"}).Concat(slow).ToArray())
         For Each sheet In {"43", "51-1"}
@@ -208,7 +205,7 @@ Public Class SheetsTests
             Raise(main.Timer5A, "OnTick")
             Assert.Equal("ECU:77 00 41 12 34", main.TREE_OBD.Nodes(3).Nodes(0).Text)
             Assert.Equal("Calibration sys:13", main.TREE_OBD.Nodes(3).Nodes(7).Text)
-            Assert.Equal("Trame 21AD:> " & answer("AD", "2A") & " 20 ", main.TREE_OBD.Nodes(13).Text)
+            Assert.Equal("Trame 21AD:> " & answer(&HAD, "2A") & " 20 ", main.TREE_OBD.Nodes(13).Text)
         Next
     End Sub
 
