@@ -21,15 +21,15 @@ Module Adress_call
         Dim serialNo, dbuffer As String
 
         FT_Status = FT_GetNumberOfDevices(deviceCount, vbNullChar, &H80000000)
-        If FT_Status <> 0 Then Exit Sub
+        If FT_Status <> FT_OK Then Exit Sub
 
         Form2.TextBox_Count.Text = deviceCount.ToString
 
         serialNo = Space(16)
 
-        FT_Status = FT_GetDeviceString(locid, serialNo, &H40000001)
+        FT_Status = FT_GetDeviceString(locid, serialNo, FT_LIST_BY_INDEX Or FT_OPEN_BY_SERIAL_NUMBER)
 
-        If FT_Status <> 0 Then Exit Sub
+        If FT_Status <> FT_OK Then Exit Sub
 
         ' Expects the driver to null-terminate within the 16 chars; without a null InStr returns 0
         ' and Left(..., -1) throws.
@@ -39,27 +39,27 @@ Module Adress_call
 
         ' Get description
         dbuffer = Space(64)
-        FT_Status = FT_GetDeviceString(locid, dbuffer, &H40000002)
-        If FT_Status <> 0 Then Exit Sub
+        FT_Status = FT_GetDeviceString(locid, dbuffer, FT_LIST_BY_INDEX Or FT_OPEN_BY_DESCRIPTION)
+        If FT_Status <> FT_OK Then Exit Sub
         FT_Description = Microsoft.VisualBasic.Left(dbuffer, InStr(1, dbuffer, vbNullChar) - 1)
         Form2.TextBox_Description.Text = FT_Description
 
-        FT_Status = FT_OpenByDescription(FT_Description, 2, FT_Handle)
+        FT_Status = FT_OpenByDescription(FT_Description, FT_OPEN_BY_DESCRIPTION, FT_Handle)
 
         ' The only failure reported to the user; the other steps exit without a message.
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
             MsgBox("Failed to open device.")
             Exit Sub
         End If
 
         ' Reset device
         FT_Status = FT_ResetDevice(FT_Handle)
-        If FT_Status <> 0 Then Exit Sub
+        If FT_Status <> FT_OK Then Exit Sub
 
-        ' 3 purges both buffers in D2XX (receive 1 plus transmit 2), so no stale bytes precede the
+        ' Both buffers are purged (receive 1 plus transmit 2), so no stale bytes precede the
         ' wake-up sequence.
-        FT_Status = FT_Purge(FT_Handle, 3)
-        If FT_Status <> 0 Then Exit Sub
+        FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
+        If FT_Status <> FT_OK Then Exit Sub
 
     End Sub
 
@@ -155,7 +155,7 @@ Module Adress_call
         Thread.Sleep(200)
         ' Only the first break call's status gates the sequence; the statuses of the bit steps are
         ' not checked.
-        If (FT_Status = 0) Then
+        If (FT_Status = FT_OK) Then
 
             Beep()
 
@@ -223,7 +223,7 @@ Module Adress_call
             Thread.Sleep(200)
 
         Else
-            If (FT_Status <> 0) Then
+            If (FT_Status <> FT_OK) Then
                 Form2.TextBox_Dialog.Text &= vbNewLine & "impossible to get K-line to 1"
             End If
         End If

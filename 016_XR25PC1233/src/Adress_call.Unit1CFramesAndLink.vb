@@ -295,14 +295,14 @@ Partial Module Adress_call
         Else
             buffer = Space(16)
             ' devIndex is never assigned, so index 0, the first device, is queried.
-            FT_Status = FT_GetDeviceString(devIndex, buffer, &H40000001)
+            FT_Status = FT_GetDeviceString(devIndex, buffer, FT_LIST_BY_INDEX Or FT_OPEN_BY_SERIAL_NUMBER)
             If Not FT_Status = FT_OK Then
                 Exit Sub
             End If
             ' If the buffer has no Chr(0), InStr returns 0, so Left gets -1 and throws.
             FT_Serial_Number = Left(buffer, InStr(1, buffer, Chr(0)) - 1)
             buffer = Space(64)
-            FT_Status = FT_GetDeviceString(devIndex, buffer, &H40000002)
+            FT_Status = FT_GetDeviceString(devIndex, buffer, FT_LIST_BY_INDEX Or FT_OPEN_BY_DESCRIPTION)
             If Not FT_Status = FT_OK Then
                 Exit Sub
             End If

@@ -34,7 +34,7 @@ Public Class Form1
         Buff = Space(16)
         ' Num is never assigned, so it stays 0 and the strings come from the first device,
         ' matching the Device 0 labels.
-        FT_Status = FT_GetDeviceString(Num, Buff, &H40000001)
+        FT_Status = FT_GetDeviceString(Num, Buff, FT_LIST_BY_INDEX Or FT_OPEN_BY_SERIAL_NUMBER)
         If FT_Status <> FT_OK Then
             Exit Sub
         End If
@@ -45,7 +45,7 @@ Public Class Form1
         Form2.TextBox5.Text = TextBox2.Text
 
         Buff = Space(64)
-        FT_Status = FT_GetDeviceString(Num, Buff, &H40000002)
+        FT_Status = FT_GetDeviceString(Num, Buff, FT_LIST_BY_INDEX Or FT_OPEN_BY_DESCRIPTION)
         If FT_Status <> FT_OK Then
             Exit Sub
         End If
