@@ -259,7 +259,7 @@ Partial Module Adress_call
             If StringRead.Length() = 1 Then
                 StringRead = "0" & StringRead
             End If
-            text_out = text_out & StringRead.ToString() & " "
+            text_out = text_out & StringRead & " "
         Next
         Return text_out
     End Function

@@ -303,7 +303,7 @@ Public Class Form1
             If tfr.Length = 1 Then
                 tfr = "0" & tfr
             End If
-            rxstring = rxstring & tfr.ToString & " "
+            rxstring = rxstring & tfr & " "
         Next
         ' After the "--" prefix, byte k starts at 3k. With N=42: TFR4 is at 129 (byte 43), TFR1 at
         ' 126 (byte 42), TFR2 at 123 (byte 41) and TFR3 at 120 (byte 40).
