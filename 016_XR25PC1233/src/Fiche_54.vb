@@ -103,7 +103,7 @@ Module Fiche_54
         Form2.TREE_OBD.Nodes(8).Nodes(0).Nodes.Add("Sensor rear CO0:")
         Form2.TREE_OBD.Nodes(8).Nodes(0).Nodes.Add("Sensor front CC1:")
         Form2.TREE_OBD.Nodes(8).Nodes(0).Nodes.Add("Sensor front CO0:")
-        ' Rows 0 to 3 receive s3, gg, Fh and Rh in that order.
+        ' Rows 0 to 3 receive frontHeight, rearHeight, initialFrontHeight and initialRearHeight in that order.
         Form2.Grid_OBD_PL.Rows.Add("#02", "Front height", "-", "val")  '21C0
         Form2.Grid_OBD_PL.Rows.Add("#03", "Rear height", "-", "val")  '21C0
         Form2.Grid_OBD_PL.Rows.Add("#04", "Initial front height", "-", "val")
@@ -123,10 +123,10 @@ Module Fiche_54
         TRAME_ID = read_trame_id_072180()
         ' These are shown in Grid_OBD_PL when a frame is too short to decode, so the grid reads
         ' 255 instead of keeping a value from an earlier call.
-        Dim s3 As String = "255"
-        Dim Fh As String = "255"
-        Dim Rh As String = "255"
-        Dim gg As String = "255"
+        Dim frontHeight As String = "255"
+        Dim initialFrontHeight As String = "255"
+        Dim initialRearHeight As String = "255"
+        Dim rearHeight As String = "255"
         ' Mid returns a shorter or empty string past the end of the text without raising an error.
         ' A frame between 61 and 88 characters still fills the nodes, but the later fields are cut
         ' short.
@@ -155,10 +155,10 @@ Module Fiche_54
             ' Fields are 3 characters apart: two hex digits plus a separator. CDec of "&h" plus
             ' the two digits gives the byte value, and "#000" pads it to three digits, e.g. "05"
             ' becomes "005" and "7F" becomes "127".
-            s3 = Format(CDec("&h" & Mid(TRAME_07_21C0, 36, 2)), "#000")
-            gg = Format(CDec("&h" & Mid(TRAME_07_21C0, 39, 2)), "#000")
-            Form2.TREE_OBD.Nodes(4).Nodes(0).Text = "Front height:  " & s3
-            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Rear height:  " & gg
+            frontHeight = Format(CDec("&h" & Mid(TRAME_07_21C0, 36, 2)), "#000")
+            rearHeight = Format(CDec("&h" & Mid(TRAME_07_21C0, 39, 2)), "#000")
+            Form2.TREE_OBD.Nodes(4).Nodes(0).Text = "Front height:  " & frontHeight
+            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Rear height:  " & rearHeight
             Form2.TREE_OBD.Nodes(4).Nodes(2).Text = "-:  " & Format(CDec("&h" & Mid(TRAME_07_21C0, 42, 2)), "#000")
             Form2.TREE_OBD.Nodes(4).Nodes(3).Text = "-:  " & Format(CDec("&h" & Mid(TRAME_07_21C0, 45, 2)), "#000")
             Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "-:  " & Format(CDec("&h" & Mid(TRAME_07_21C0, 48, 2)), "#000")
@@ -174,10 +174,10 @@ Module Fiche_54
         TRAME_07_21C1 = read_trame_0721c1()
         If Len(TRAME_07_21C1) > 39 Then
             Form2.TREE_OBD.Nodes(5).Text = "Trame 21C1:  " & TRAME_07_21C1
-            Fh = Format(CDec("&h" & Mid(TRAME_07_21C1, 36, 2)), "#000")
-            Rh = Format(CDec("&h" & Mid(TRAME_07_21C1, 39, 2)), "#000")
-            Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "Initial front height:  " & Fh
-            Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "Initial rear height:  " & Rh
+            initialFrontHeight = Format(CDec("&h" & Mid(TRAME_07_21C1, 36, 2)), "#000")
+            initialRearHeight = Format(CDec("&h" & Mid(TRAME_07_21C1, 39, 2)), "#000")
+            Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "Initial front height:  " & initialFrontHeight
+            Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "Initial rear height:  " & initialRearHeight
         End If
         TRAME_07_21C4 = read_trame_0721c4()
         TRAME_07_21C6 = read_trame_0721c6()
@@ -216,10 +216,10 @@ Module Fiche_54
         ' makes of a short or empty field.
         flgpp1 = HexToBin(Mid(TRAME_07_21C4, 36, 2))
         flgpm1 = HexToBin(Mid(TRAME_07_21C7, 36, 2))
-        Form2.Grid_OBD_PL.Rows(0).Cells(2).Value = s3
-        Form2.Grid_OBD_PL.Rows(1).Cells(2).Value = gg
-        Form2.Grid_OBD_PL.Rows(2).Cells(2).Value = Fh
-        Form2.Grid_OBD_PL.Rows(3).Cells(2).Value = Rh
+        Form2.Grid_OBD_PL.Rows(0).Cells(2).Value = frontHeight
+        Form2.Grid_OBD_PL.Rows(1).Cells(2).Value = rearHeight
+        Form2.Grid_OBD_PL.Rows(2).Cells(2).Value = initialFrontHeight
+        Form2.Grid_OBD_PL.Rows(3).Cells(2).Value = initialRearHeight
 
 
         ' L1G, L1D, L2G and L2D are set to fixed values on every call and do not depend on either
