@@ -704,17 +704,17 @@ Module Fiche_49
             write_trame("023F41")
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 2 Then
-            Dim oem As String = ""
+            Dim dateText As String = ""
             ' The whole cell value is taken as the date text. Any spaces or dashes typed into it
             ' fail the check below, and nothing is sent.
-            oem = Form2.Grid_OBD_Op.Rows(2).Cells(2).Value
+            dateText = Form2.Grid_OBD_Op.Rows(2).Cells(2).Value
             ' The date frame has six bytes before its final byte: count 06, 40, 52 and DD, MM, YY.
             ' The cell text is spliced in as it stands, so it must be exactly six hex digits with
             ' no separators, or the count byte no longer matches. The last part comes from cs over
             ' the same hex text that precedes it.
             Dim dateVal As Integer
-            If Len(oem) = 6 AndAlso Integer.TryParse(oem, Globalization.NumberStyles.AllowHexSpecifier, Nothing, dateVal) Then
-                write_trame("064052" + oem & cs("064052" & oem))
+            If Len(dateText) = 6 AndAlso Integer.TryParse(dateText, Globalization.NumberStyles.AllowHexSpecifier, Nothing, dateVal) Then
+                write_trame("064052" + dateText & cs("064052" & dateText))
             End If
         End If
 

@@ -896,7 +896,7 @@ Module Fiche_55
     ''' other columns do nothing.
     ''' </summary>
     Sub OUTPUT_FICHE_55(ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
-        Dim a1 As String
+        Dim date_val As String
         If e.ColumnIndex = 4 And e.RowIndex = 0 Then
             ' The last byte is the sum of the bytes before it: 0x02 + 0x45 = 0x47.
             write_trame("024547")
@@ -906,14 +906,14 @@ Module Fiche_55
             write_trame("023739")
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 2 Then
-            a1 = ""
+            date_val = ""
 
             ' The date text is taken exactly as typed in column 2 and is inserted into the frame
             ' unchanged. An empty cell gives just the header and the trailing byte.
-            a1 = Form2.Grid_OBD_Op.Rows(2).Cells(2).Value
-            ' The trailing part is cs of the exact text sent before it, so the header and a1 must
+            date_val = Form2.Grid_OBD_Op.Rows(2).Cells(2).Value
+            ' The trailing part is cs of the exact text sent before it, so the header and date_val must
             ' be the same in both places.
-            write_trame("044001" & a1 & cs("044001" & a1))
+            write_trame("044001" & date_val & cs("044001" & date_val))
 
         End If
 
