@@ -346,7 +346,7 @@ Module Fiche_35
             Form2.Grid_OBD_ID.Rows(7).Cells(2).Value = Mid(TRAME_ID, 69, 2)
         End If
         TRAME_3151 = read_trame_ae3151()
-        Dim Vent2 As String = ""
+        Dim etat As String = ""
         ' Same rule as the identification frame: the last field starts at 129 and needs 130
         ' characters.
         If Len(TRAME_3151) > 129 Then
@@ -376,17 +376,17 @@ Module Fiche_35
             Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Temps control:" + Format(CDec("&h" + Mid(TRAME_3151, 78, 2)) * 0.4, "#000")
 
             ' The two hex characters are compared as text. Only the listed single-bit values
-            ' match. Any other value leaves Vent2 empty, and the label ends at the colon.
-            If Mid(TRAME_3151, 81, 2) = "00" Then Vent2 = "3Hr.0"
-            If Mid(TRAME_3151, 81, 2) = "01" Then Vent2 = "3Hr.r"
-            If Mid(TRAME_3151, 81, 2) = "02" Then Vent2 = "3Hr.n"
-            If Mid(TRAME_3151, 81, 2) = "04" Then Vent2 = "3Hr.n"
-            If Mid(TRAME_3151, 81, 2) = "08" Then Vent2 = "3Hr.3"
-            If Mid(TRAME_3151, 81, 2) = "10" Then Vent2 = "3Hr.2"
-            If Mid(TRAME_3151, 81, 2) = "20" Then Vent2 = "3Hr.1"
-            If Mid(TRAME_3151, 81, 2) = "40" Then Vent2 = "3Hr.P"
+            ' match. Any other value leaves etat empty, and the label ends at the colon.
+            If Mid(TRAME_3151, 81, 2) = "00" Then etat = "3Hr.0"
+            If Mid(TRAME_3151, 81, 2) = "01" Then etat = "3Hr.r"
+            If Mid(TRAME_3151, 81, 2) = "02" Then etat = "3Hr.n"
+            If Mid(TRAME_3151, 81, 2) = "04" Then etat = "3Hr.n"
+            If Mid(TRAME_3151, 81, 2) = "08" Then etat = "3Hr.3"
+            If Mid(TRAME_3151, 81, 2) = "10" Then etat = "3Hr.2"
+            If Mid(TRAME_3151, 81, 2) = "20" Then etat = "3Hr.1"
+            If Mid(TRAME_3151, 81, 2) = "40" Then etat = "3Hr.P"
 
-            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Selected drive:" + Vent2
+            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Selected drive:" + etat
             Form2.TREE_OBD.Nodes(4).Nodes(16).Text = "-:" + Mid(TRAME_3151, 84, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(17).Text = "-:" + Mid(TRAME_3151, 87, 2)
             Form2.TREE_OBD.Nodes(4).Nodes(18).Text = "FLGPP1:" + Mid(TRAME_3151, 90, 2)
