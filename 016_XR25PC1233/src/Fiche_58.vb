@@ -149,7 +149,7 @@ Module Fiche_58
     Sub Fill_Fiche_58_F()
 
         Dim ddsp As String = "00"
-        Dim ddstr As String = "0"
+        Dim vitesse As String = "0"
 
         Form2.TextBox_Bd.Text = "10400,N,8,1"
         '---------3150------------
@@ -216,8 +216,8 @@ Module Fiche_58
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152:  " & TRAME_3152
             ' The two speed bytes are joined as one hex number and scaled by 0.01. For example
             ' "03" and "E8" give &h03E8 = 1000, which becomes 10 and shows as "0010".
-            ddstr = Format(Convert.ToDouble(CDec("&h" & Mid(TRAME_3152, 24, 2) & Mid(TRAME_3152, 27, 2))) * 0.01, "#0000")
-            Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "Vitesse:  " & ddstr
+            vitesse = Format(Convert.ToDouble(CDec("&h" & Mid(TRAME_3152, 24, 2) & Mid(TRAME_3152, 27, 2))) * 0.01, "#0000")
+            Form2.TREE_OBD.Nodes(5).Nodes(0).Text = "Vitesse:  " & vitesse
             Form2.TREE_OBD.Nodes(5).Nodes(1).Text = "Etat:  " & Mid(TRAME_3152, 30, 2)
 
             ' The grid gets the raw four hex digits, unscaled, while the tree shows the scaled
@@ -234,9 +234,9 @@ Module Fiche_58
             Form2.Grid_OBD_ET.Rows(7).Cells(2).Value = binval(Mid(TRAME_3152, 30, 2), 8)
         End If
 
-        ' When the 3152 frame is too short, ddstr keeps its starting value "0", and that is what
+        ' When the 3152 frame is too short, vitesse keeps its starting value "0", and that is what
         ' is shown.
-        If Form2.key_c = "#01" Then Form2.MaskedTextBox1.Text = ddstr
+        If Form2.key_c = "#01" Then Form2.MaskedTextBox1.Text = vitesse
 
         '------------------------------------
         flgp1 = HexToBin(Mid(TRAME_3151, 24, 2))
