@@ -157,7 +157,7 @@ Public Class WindowsTests
     End Sub
 
     <Fact>
-    Public Sub EveryControllerStillGivesItsMessage()
+    Public Sub EveryControllerGivesItsMessage()
         Dim can = Forms.Form7
         Try
             For Each controller In can.ComboBox1.Items
