@@ -63,10 +63,10 @@ Public Module D2XX_Unit_NET
         wokenAddress = -1
         If String.IsNullOrEmpty(path) OrElse Not File.Exists(path) Then Return
         For Each line In File.ReadAllLines(path)
-            Dim hexText = line.Split("#"c)(0).Split(New Char() {" "c, ","c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+            Dim hexBytes = line.Split("#"c)(0).Split(New Char() {" "c, ","c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
             Dim comment = line.Substring(line.IndexOf("#"c) + 1).Trim().ToLowerInvariant()
-            If hexText.Length > 0 Then
-                lines.Add(hexText.Select(Function(h) Convert.ToByte(h, 16)).ToArray())
+            If hexBytes.Length > 0 Then
+                lines.Add(hexBytes.Select(Function(h) Convert.ToByte(h, 16)).ToArray())
             ElseIf comment = "repeat" Then
                 repeatFrom = lines.Count
             ElseIf comment.StartsWith("unit ") Then
