@@ -131,7 +131,7 @@ Public Module D2XX_Unit_NET
         Return FT_OK
     End Function
 
-    ''' <summary>Flags FT_LIST_BY_INDEX with 1 give the serial number, with 2 the description, NUL-terminated.</summary>
+    ''' <summary>Flags FT_LIST_BY_INDEX with FT_OPEN_BY_SERIAL_NUMBER give the serial number, with FT_OPEN_BY_DESCRIPTION the description, NUL-terminated.</summary>
     Public Function FT_GetDeviceString(ByVal index As Integer, ByRef buffer As String, ByVal flags As Integer) As Integer
         If index <> 0 Then Return FT_DEVICE_NOT_OPENED
         buffer = If((flags And FT_OPEN_BY_DESCRIPTION) <> 0, DeviceDescription, DeviceSerialNumber) & vbNullChar
