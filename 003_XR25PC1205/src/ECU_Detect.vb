@@ -518,6 +518,6 @@ Module ECU_Detect
         ' In D2XX, mask 3 purges both the receive and the transmit buffer. The next probe
         ' therefore starts with empty driver buffers, and leftover bytes from this address cannot
         ' be read as the next one's answer.
-        FT_Status = FT_Purge(FT_Handle, 3)
+        FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
     End Sub
 End Module
