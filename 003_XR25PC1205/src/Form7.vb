@@ -54,8 +54,8 @@ Public Class Form7
             fcrcreg = False
         End If
     End Function
-    ' CAN CRC-15 of the bit string var_1 ("0"/"1" characters), as 15 bits.
-    Function checksum(ByVal var_1 As String) As String
+    ' CAN CRC-15 of the bit string bits ("0"/"1" characters), as 15 bits.
+    Function checksum(ByVal bits As String) As String
         Dim crcreg As Integer
         Dim crcbitin As Boolean = False
         Dim crcbitout As Boolean = False
@@ -63,8 +63,8 @@ Public Class Form7
 
         crcreg = 0
 
-        For k = 1 To Len(var_1)
-            crcbitin = Mid(var_1, k, 1) = "1"
+        For k = 1 To Len(bits)
+            crcbitin = Mid(bits, k, 1) = "1"
             crcbitout = crcbitin Xor fcrcreg(14, crcreg)
             crcreg = (crcreg * 2) And &H7FFF
             If crcbitout Then crcreg = crcreg Xor 17817
