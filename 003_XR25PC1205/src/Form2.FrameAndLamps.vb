@@ -71,7 +71,7 @@ Partial Public Class Form2
 
     ''' <summary>
     ''' Runs after mainroutine on every Timer1 tick, for every sheet: it lights the bargraph lamps
-    ''' from L1G to L20D and writes the parameters into their boxes and into row p of their charts,
+    ''' from L1G to L20D and writes the parameters into their boxes and into row ChartRow of their charts,
     ''' as Form5 does. After row 100 the charts start again at row 1.
     ''' </summary>
     Sub graphics()
@@ -96,24 +96,24 @@ Partial Public Class Form2
         TextBox19g.BackColor = lamp(L19G) : TextBox19d.BackColor = lamp(L19D)
         TextBox20g.BackColor = lamp(L20G) : TextBox20d.BackColor = lamp(L20D)
 
-        AxMSChart1.Row = p : AxMSChart1.Data = txt_key_01 : TextBoxP01.Text = txt_key_01
-        AxMSChart2.Row = p : AxMSChart2.Data = txt_key_02 : TextBoxP02.Text = txt_key_02
-        AxMSChart3.Row = p : AxMSChart3.Data = txt_key_03 : TextBoxP03.Text = txt_key_03
-        AxMSChart4.Row = p : AxMSChart4.Data = txt_key_04 : TextBoxP04.Text = txt_key_04
-        AxMSChart5.Row = p : AxMSChart5.Data = txt_key_05 : TextBoxP05.Text = txt_key_05
-        AxMSChart6.Row = p : AxMSChart6.Data = txt_key_06 : TextBoxP06.Text = txt_key_06
-        AxMSChart12.Row = p : AxMSChart12.Data = txt_key_12 : TextBoxP12.Text = txt_key_12
-        AxMSChart13.Row = p : AxMSChart13.Data = txt_key_13 : TextBoxP13.Text = txt_key_13
-        AxMSChart15.Row = p : AxMSChart15.Data = txt_key_15 : TextBoxP15.Text = txt_key_15
-        AxMSChart16.Row = p : AxMSChart16.Data = txt_key_16 : TextBoxP16.Text = txt_key_16
-        AxMSChart17.Row = p : AxMSChart17.Data = txt_key_17 : TextBoxP17.Text = txt_key_17
-        AxMSChart18.Row = p : AxMSChart18.Data = txt_key_18 : TextBoxP18.Text = txt_key_18
-        AxMSChart30.Row = p : AxMSChart30.Data = txt_key_30 : TextBoxP30.Text = txt_key_30
-        AxMSChart31.Row = p : AxMSChart31.Data = txt_key_31 : TextBoxP31.Text = txt_key_31
-        AxMSChart35.Row = p : AxMSChart35.Data = txt_key_35 : TextBoxP35.Text = txt_key_35
-        AxMSChart51.Row = p : AxMSChart51.Data = txt_key_50 : TextBoxP50.Text = txt_key_50
-        p = p + 1
-        If p = 101 Then p = 1
+        AxMSChart1.Row = ChartRow : AxMSChart1.Data = txt_key_01 : TextBoxP01.Text = txt_key_01
+        AxMSChart2.Row = ChartRow : AxMSChart2.Data = txt_key_02 : TextBoxP02.Text = txt_key_02
+        AxMSChart3.Row = ChartRow : AxMSChart3.Data = txt_key_03 : TextBoxP03.Text = txt_key_03
+        AxMSChart4.Row = ChartRow : AxMSChart4.Data = txt_key_04 : TextBoxP04.Text = txt_key_04
+        AxMSChart5.Row = ChartRow : AxMSChart5.Data = txt_key_05 : TextBoxP05.Text = txt_key_05
+        AxMSChart6.Row = ChartRow : AxMSChart6.Data = txt_key_06 : TextBoxP06.Text = txt_key_06
+        AxMSChart12.Row = ChartRow : AxMSChart12.Data = txt_key_12 : TextBoxP12.Text = txt_key_12
+        AxMSChart13.Row = ChartRow : AxMSChart13.Data = txt_key_13 : TextBoxP13.Text = txt_key_13
+        AxMSChart15.Row = ChartRow : AxMSChart15.Data = txt_key_15 : TextBoxP15.Text = txt_key_15
+        AxMSChart16.Row = ChartRow : AxMSChart16.Data = txt_key_16 : TextBoxP16.Text = txt_key_16
+        AxMSChart17.Row = ChartRow : AxMSChart17.Data = txt_key_17 : TextBoxP17.Text = txt_key_17
+        AxMSChart18.Row = ChartRow : AxMSChart18.Data = txt_key_18 : TextBoxP18.Text = txt_key_18
+        AxMSChart30.Row = ChartRow : AxMSChart30.Data = txt_key_30 : TextBoxP30.Text = txt_key_30
+        AxMSChart31.Row = ChartRow : AxMSChart31.Data = txt_key_31 : TextBoxP31.Text = txt_key_31
+        AxMSChart35.Row = ChartRow : AxMSChart35.Data = txt_key_35 : TextBoxP35.Text = txt_key_35
+        AxMSChart51.Row = ChartRow : AxMSChart51.Data = txt_key_50 : TextBoxP50.Text = txt_key_50
+        ChartRow = ChartRow + 1
+        If ChartRow = 101 Then ChartRow = 1
     End Sub
 
     ''' <summary>A lamp field of "1" lights its box red; any other value leaves it gray.</summary>

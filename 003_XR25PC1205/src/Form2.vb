@@ -271,9 +271,9 @@ Partial Public Class Form2
     Public startcount1 As Integer = 0
 
     ''' <summary>
-    ''' p starts at 1, while the other counters here start at 0.
+    ''' ChartRow starts at 1, while the other counters here start at 0.
     ''' </summary>
-    Public p As Integer = 1
+    Public ChartRow As Integer = 1
     Public key_01 As String = "00"
     Public key_02 As String = "00"
     Public key_03 As String = "00"
