@@ -44,7 +44,7 @@ Partial Public Class Form4
         ' The adapter count is shown in TextBox1. If the call fails, nothing is opened.
         FT_Status = FT_GetNumberOfDevices(numDevs, s, &H80000000)
 
-        If FT_Status = 0 Then
+        If FT_Status = FT_OK Then
             TextBox1.Text = numDevs.ToString
         Else
             Exit Sub
@@ -55,7 +55,7 @@ Partial Public Class Form4
 
         ' k is never assigned, so it stays 0 and the strings come from the first adapter listed.
         FT_Status = FT_GetDeviceString(k, tmp_s, &H40000001)
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
             Exit Sub
         Else
             ' The buffer must hold a Chr(0) within its length; only the text before it is kept.
@@ -69,7 +69,7 @@ Partial Public Class Form4
 
         FT_Status = FT_GetDeviceString(k, tmp_s, &H40000002)
 
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
             Exit Sub
         Else
             FT_Description = Microsoft.VisualBasic.Left(tmp_s, InStr(1, tmp_s, Chr(0)) - 1)
@@ -78,22 +78,22 @@ Partial Public Class Form4
 
         ' The adapter is opened by the description just read. FT_Handle is then used by every FT_
         ' call below.
-        FT_Status = FT_OpenByDescription(FT_Description, 2, FT_Handle)
+        FT_Status = FT_OpenByDescription(FT_Description, FT_OPEN_BY_DESCRIPTION, FT_Handle)
 
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
             MsgBox("Failed to open device.")
             Exit Sub
         End If
 
         FT_Status = FT_ResetDevice(FT_Handle)
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
             Exit Sub
         End If
 
         ' Both buffers are emptied after the reset, so leftover bytes cannot be taken for the
         ' unit's reply.
         FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
-        If FT_Status <> 0 Then
+        If FT_Status <> FT_OK Then
             Exit Sub
         End If
 
