@@ -16,11 +16,11 @@ Partial Public Class Form4
     Private Sub obd_5baud_init()
         'connexion KL et 5 baud init
         Dim numDevs As Integer
-        Dim k As Integer
+        Dim device_index As Integer
         Dim n As String
         Dim trame_id As String
         Dim trame_rep_init As String
-        Dim tmp As String
+        Dim init_reply As String
         Dim compt_read_line1 As Integer = 1
         Static compteur_touche_send As Integer = 0
         '----------------
@@ -28,16 +28,16 @@ Partial Public Class Form4
 
         trame_rep_init = ""
         Dim eto As String
-        Dim tmp_s As String
+        Dim device_string As String
         Dim tmp1 As String = " "
         Dim tmp_s1 As String = " "
-        Dim tmp0 As Byte
+        Dim tx_byte As Byte
         Dim Buffer1 As String = " "
 
         trame_id = "99"
         eto = "0"
         n = ""
-        tmp = ""
+        init_reply = ""
         Dim trame_start As String = ""
         Dim s As String = Chr(0)
 
@@ -51,28 +51,29 @@ Partial Public Class Form4
         End If
 
         ' The call writes into this buffer, so it is preset to 16 characters.
-        tmp_s = Space(16)
+        device_string = Space(16)
 
-        ' k is never assigned, so it stays 0 and the strings come from the first adapter listed.
-        FT_Status = FT_GetDeviceString(k, tmp_s, &H40000001)
+        ' device_index is never assigned, so it stays 0 and the strings come from the first adapter
+        ' listed.
+        FT_Status = FT_GetDeviceString(device_index, device_string, &H40000001)
         If FT_Status <> FT_OK Then
             Exit Sub
         Else
             ' The buffer must hold a Chr(0) within its length; only the text before it is kept.
-            FT_Serial_Number = Microsoft.VisualBasic.Left(tmp_s, InStr(1, tmp_s, Chr(0)) - 1)
+            FT_Serial_Number = Microsoft.VisualBasic.Left(device_string, InStr(1, device_string, Chr(0)) - 1)
             TextBox2.Text = FT_Serial_Number
         End If
 
         ' The description buffer is 64 characters and follows the same Chr(0) rule as the serial
         ' number.
-        tmp_s = Space(64)
+        device_string = Space(64)
 
-        FT_Status = FT_GetDeviceString(k, tmp_s, &H40000002)
+        FT_Status = FT_GetDeviceString(device_index, device_string, &H40000002)
 
         If FT_Status <> FT_OK Then
             Exit Sub
         Else
-            FT_Description = Microsoft.VisualBasic.Left(tmp_s, InStr(1, tmp_s, Chr(0)) - 1)
+            FT_Description = Microsoft.VisualBasic.Left(device_string, InStr(1, device_string, Chr(0)) - 1)
             TextBox3.Text = FT_Description
         End If
 
@@ -134,13 +135,13 @@ Partial Public Class Form4
             wait_00()
 
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "01"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             trame_id = read_trame_id_0151()
         End If
 
@@ -155,13 +156,13 @@ Partial Public Class Form4
             ticking = 0
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "2A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             trame_id = read_trame_id_2A50()
         End If
 
@@ -233,13 +234,13 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(500)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "--"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             trame_id = read_trame_id_2A50()
         End If
 
@@ -251,13 +252,13 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "02"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             read_trame_id_043150()
         End If
 
@@ -268,13 +269,13 @@ Partial Public Class Form4
             dialog(9600, "04", trame_start)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "04"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             trame_id = read_trame_id_043150()
         End If
 
@@ -285,13 +286,13 @@ Partial Public Class Form4
             dialog(9600, "01", trame_start)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "11"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "12" Then 'init OBD2 fast
@@ -302,13 +303,13 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "01"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "13" Then 'init Fast KWP2000 UCF0 A1
@@ -328,15 +329,15 @@ Partial Public Class Form4
             dialog(9600, "2A", trame_start)
             wait_00()
             Sleep(400)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
 
             ' A reply under 10 characters is taken as no answer at 9600 baud. The same start frame
-            ' is then sent at 10400 baud, and its reply replaces tmp.
-            If Len(tmp) < 10 Then
+            ' is then sent at 10400 baud, and its reply replaces init_reply.
+            If Len(init_reply) < 10 Then
                 dialog(10400, "2A", trame_start)
                 wait_00()
                 Sleep(400)
-                tmp = read_line_obd2("> ")
+                init_reply = read_line_obd2("> ")
             End If
 
             Timer4.Enabled = True
@@ -344,7 +345,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "2A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             trame_id = read_trame_id_2A3150()
 
         End If
@@ -373,15 +374,15 @@ Partial Public Class Form4
                 Sleep(1000 - 10 * byte0)
                 wait_00()
                 Sleep(50)
-                tmp = read_line_obd2("> ")
+                init_reply = read_line_obd2("> ")
                 Sleep(50)
                 ' Each signature is looked for at characters 12 and 15. The two places are three
                 ' characters apart, one "XX " byte field, so the same pair is also accepted one
                 ' byte later in the reply. "41 31" and "23 07" share read_trame_id_293150, while
                 ' "DF 83" has its own reader.
-                If Mid$(tmp, 12, 5) = "DF 83" Or Mid$(tmp, 15, 5) = "DF 83" Then trame_id = read_trame_id_293251()
-                If Mid$(tmp, 12, 5) = "23 07" Or Mid$(tmp, 15, 5) = "23 07" Then trame_id = read_trame_id_293150()
-                If Mid$(tmp, 12, 5) = "41 31" Or Mid$(tmp, 15, 5) = "41 31" Then trame_id = read_trame_id_293150()
+                If Mid$(init_reply, 12, 5) = "DF 83" Or Mid$(init_reply, 15, 5) = "DF 83" Then trame_id = read_trame_id_293251()
+                If Mid$(init_reply, 12, 5) = "23 07" Or Mid$(init_reply, 15, 5) = "23 07" Then trame_id = read_trame_id_293150()
+                If Mid$(init_reply, 12, 5) = "41 31" Or Mid$(init_reply, 15, 5) = "41 31" Then trame_id = read_trame_id_293150()
 
                 byte0 = byte0 + 1
                 If byte0 = 20 Then Exit While
@@ -400,20 +401,20 @@ Partial Public Class Form4
 
             ' The name and tree come from the last reply read in the loop. Each signature sets
             ' ComboBox1 and builds its tree through two separate tests.
-            If Mid$(tmp, 12, 5) = "41 31" Or Mid$(tmp, 15, 5) = "41 31" Then ComboBox1.Text = "CLIM X54" 'AC1_2
-            If Mid$(tmp, 12, 5) = "41 31" Or Mid$(tmp, 15, 5) = "41 31" Then Tree_Aircon_X54()
+            If Mid$(init_reply, 12, 5) = "41 31" Or Mid$(init_reply, 15, 5) = "41 31" Then ComboBox1.Text = "CLIM X54" 'AC1_2
+            If Mid$(init_reply, 12, 5) = "41 31" Or Mid$(init_reply, 15, 5) = "41 31" Then Tree_Aircon_X54()
 
-            If Mid$(tmp, 12, 5) = "23 07" Or Mid$(tmp, 15, 5) = "23 07" Then ComboBox1.Text = "CLIM X54 PH2" 'AC1_2_PH2
-            If Mid$(tmp, 12, 5) = "23 07" Or Mid$(tmp, 15, 5) = "23 07" Then Tree_Aircon_X54()
+            If Mid$(init_reply, 12, 5) = "23 07" Or Mid$(init_reply, 15, 5) = "23 07" Then ComboBox1.Text = "CLIM X54 PH2" 'AC1_2_PH2
+            If Mid$(init_reply, 12, 5) = "23 07" Or Mid$(init_reply, 15, 5) = "23 07" Then Tree_Aircon_X54()
 
             '+++VT2 a mettre comm 0E 1535 1 +++
-            If Mid$(tmp, 12, 5) = "DF 83" Or Mid$(tmp, 15, 5) = "DF 83" Then ComboBox1.Text = "CLIM X56" 'CLIM_VT2
-            If Mid$(tmp, 12, 5) = "DF 83" Or Mid$(tmp, 15, 5) = "DF 83" Then Tree_Aircon_X54_X56()
+            If Mid$(init_reply, 12, 5) = "DF 83" Or Mid$(init_reply, 15, 5) = "DF 83" Then ComboBox1.Text = "CLIM X56" 'CLIM_VT2
+            If Mid$(init_reply, 12, 5) = "DF 83" Or Mid$(init_reply, 15, 5) = "DF 83" Then Tree_Aircon_X54_X56()
 
             TextBox5.Text = "29"
             ' Only the five characters at position 15 are shown here, not the whole reply as in
             ' the other branches.
-            TextBox9.Text = Mid$(tmp, 15, 5)
+            TextBox9.Text = Mid$(init_reply, 15, 5)
 
         End If
 
@@ -425,13 +426,13 @@ Partial Public Class Form4
             dialog(9600, "02", trame_start)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "02"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             read_trame_id_043150()
         End If
 
@@ -443,22 +444,22 @@ Partial Public Class Form4
             dialog(9600, "04", trame_start)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             ' The unit name is set only for replies longer than 12 characters.
             ' read_trame_id_043150 and the timer restart run either way.
-            If Len(tmp) > 12 Then
-                If Mid$(tmp, 12, 5) = "DA 83" Or Mid$(tmp, 15, 5) = "DA 83" Then ComboBox1.Text = "DAV X54" 'DAV_ind_v1.1
-                If Mid$(tmp, 12, 5) = "DA 83" Or Mid$(tmp, 15, 5) = "DA 83" Then Tree_DAV_X54_X56()
+            If Len(init_reply) > 12 Then
+                If Mid$(init_reply, 12, 5) = "DA 83" Or Mid$(init_reply, 15, 5) = "DA 83" Then ComboBox1.Text = "DAV X54" 'DAV_ind_v1.1
+                If Mid$(init_reply, 12, 5) = "DA 83" Or Mid$(init_reply, 15, 5) = "DA 83" Then Tree_DAV_X54_X56()
 
-                If Mid$(tmp, 12, 5) = "5B 83" Or Mid$(tmp, 15, 5) = "5B 83" Then ComboBox1.Text = "DAV X54 PH2" 'DAV_ind_PH2
-                If Mid$(tmp, 12, 5) = "5B 83" Or Mid$(tmp, 15, 5) = "5B 83" Then Tree_DAV_X54_X56()
+                If Mid$(init_reply, 12, 5) = "5B 83" Or Mid$(init_reply, 15, 5) = "5B 83" Then ComboBox1.Text = "DAV X54 PH2" 'DAV_ind_PH2
+                If Mid$(init_reply, 12, 5) = "5B 83" Or Mid$(init_reply, 15, 5) = "5B 83" Then Tree_DAV_X54_X56()
 
 
-                If Mid$(tmp, 12, 5) = "A7 52" Or Mid$(tmp, 15, 5) = "A7 52" Then ComboBox1.Text = "DAV X56" 'DAV_ind_VT2_X56
-                If Mid$(tmp, 12, 5) = "A7 52" Or Mid$(tmp, 15, 5) = "A7 52" Then Tree_DAV_X54_X56()
+                If Mid$(init_reply, 12, 5) = "A7 52" Or Mid$(init_reply, 15, 5) = "A7 52" Then ComboBox1.Text = "DAV X56" 'DAV_ind_VT2_X56
+                If Mid$(init_reply, 12, 5) = "A7 52" Or Mid$(init_reply, 15, 5) = "A7 52" Then Tree_DAV_X54_X56()
 
-                If Mid$(tmp, 12, 5) = "AD 07" Or Mid$(tmp, 15, 5) = "AD 07" Then ComboBox1.Text = "DAV X56 PH2" 'DAV_ind_VT2_X56 PH2
-                If Mid$(tmp, 12, 5) = "AD 07" Or Mid$(tmp, 15, 5) = "AD 07" Then Tree_DAV_X54_X56()
+                If Mid$(init_reply, 12, 5) = "AD 07" Or Mid$(init_reply, 15, 5) = "AD 07" Then ComboBox1.Text = "DAV X56 PH2" 'DAV_ind_VT2_X56 PH2
+                If Mid$(init_reply, 12, 5) = "AD 07" Or Mid$(init_reply, 15, 5) = "AD 07" Then Tree_DAV_X54_X56()
 
             End If
 
@@ -468,7 +469,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "04"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
 
@@ -481,24 +482,24 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             ' A reply of exactly 10 characters passes neither length test, so there is no retry
             ' and no name is set. Longer replies are checked for "7F 00", while shorter ones
             ' trigger the 10400-baud retry, which looks for "70 86" instead.
-            If Len(tmp) > 10 Then
-                If Mid$(tmp, 12, 5) = "7F 00" Or Mid$(tmp, 15, 5) = "7F 00" Then ComboBox1.Text = "SYP X54"
+            If Len(init_reply) > 10 Then
+                If Mid$(init_reply, 12, 5) = "7F 00" Or Mid$(init_reply, 15, 5) = "7F 00" Then ComboBox1.Text = "SYP X54"
             End If
             '----
-            If Len(tmp) < 10 Then
+            If Len(init_reply) < 10 Then
                 ' Retry at 10400 baud after a short reply at 2400 baud.
                 trame_start = init_a("52")
                 dialog(10400, "52", trame_start)
                 Sleep(300)
                 wait_00()
                 Sleep(200)
-                tmp = read_line_obd2("> ")
+                init_reply = read_line_obd2("> ")
 
-                If Mid$(tmp, 12, 5) = "70 86" Or Mid$(tmp, 15, 5) = "70 86" Then ComboBox1.Text = "SYP X54 PH2"
+                If Mid$(init_reply, 12, 5) = "70 86" Or Mid$(init_reply, 15, 5) = "70 86" Then ComboBox1.Text = "SYP X54 PH2"
             End If
             '---
             Timer4.Enabled = True
@@ -506,7 +507,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "52"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             trame_id = read_trame_id_523150()
         End If
 
@@ -519,7 +520,7 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
 
 
             Timer4.Enabled = True
@@ -527,7 +528,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "52"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "22" Then 'init SYP2000 init no echo
@@ -545,7 +546,7 @@ Partial Public Class Form4
             Sleep(1000)
             wait_00()
             Sleep(50)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             read_trame_id_7A3150()
             Timer4.Enabled = True
@@ -554,11 +555,11 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             Form2.TextBox7.Text = "5.INJ"
 
-            If Mid$(tmp, 12, 5) = "C1 85" Or Mid$(tmp, 15, 5) = "C1 85" Then ComboBox1.Text = "MM 06R" 'Motronic 7.2 06R
-            If Mid$(tmp, 12, 5) = "C2 85" Or Mid$(tmp, 15, 5) = "C2 85" Then ComboBox1.Text = "MM 08R" 'Motronic 8.9 08R
+            If Mid$(init_reply, 12, 5) = "C1 85" Or Mid$(init_reply, 15, 5) = "C1 85" Then ComboBox1.Text = "MM 06R" 'Motronic 7.2 06R
+            If Mid$(init_reply, 12, 5) = "C2 85" Or Mid$(init_reply, 15, 5) = "C2 85" Then ComboBox1.Text = "MM 08R" 'Motronic 8.9 08R
 
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "27-1" Or Form2.ComboBox1.Text = "27-2" Then 'init Fast KWP2000
@@ -568,18 +569,18 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
 
             ' Here the signature is looked for at characters 9 and 12, one byte field earlier than
             ' the 12/15 pair used in other branches.
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 Sleep(50)
 
                 ' 112 is 0x70, the value written to the log below. The byte is sent only when the
                 ' reply carries D0 8F at character 9 or 12.
-                tmp0 = 112 'demande init sous tension Sirius
+                tx_byte = 112 'demande init sous tension Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(100)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 ' The answer to that byte is read and dropped before the identification read.
@@ -590,7 +591,7 @@ Partial Public Class Form4
                 read_trame_id()
             End If
 
-            If Mid$(tmp, 9, 5) = "0B 85" Or Mid$(tmp, 12, 5) = "0B 85" Then
+            If Mid$(init_reply, 9, 5) = "0B 85" Or Mid$(init_reply, 12, 5) = "0B 85" Then
                 Tree_Fenix5()
                 ComboBox1.Text = "Fenix 5"
                 Sleep(50)
@@ -603,7 +604,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "29" Then 'init Fast KWP2000 A1
@@ -613,14 +614,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "73"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             ComboBox1.Text = "1EP"
         End If
 
@@ -630,14 +631,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             read_trame_id_292180()
             TextBox5.Text = "29"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             ComboBox1.Text = "CLIM"
         End If
 
@@ -647,13 +648,13 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "01"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             ComboBox1.Text = "TEVES MK20"
         End If
 
@@ -663,7 +664,7 @@ Partial Public Class Form4
 
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             read_trame_id_513150()
             Timer4.Enabled = True
@@ -671,10 +672,10 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "51"
-            TextBox9.Text = tmp
-            If Mid$(tmp, 12, 5) = "8A 85" Or Mid$(tmp, 15, 5) = "8A 85" Then ComboBox1.Text = "SYP X56"
+            TextBox9.Text = init_reply
+            If Mid$(init_reply, 12, 5) = "8A 85" Or Mid$(init_reply, 15, 5) = "8A 85" Then ComboBox1.Text = "SYP X56"
 
-            If Mid$(tmp, 12, 5) = "8A 85" Or Mid$(tmp, 15, 5) = "8A 85" Then ComboBox1.Text = "SYP X56 PH2"
+            If Mid$(init_reply, 12, 5) = "8A 85" Or Mid$(init_reply, 15, 5) = "8A 85" Then ComboBox1.Text = "SYP X56 PH2"
 
         End If
 
@@ -684,13 +685,13 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(200)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "01"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
             ComboBox1.Text = "TEVES MK20 X06" 'Bosch ME1.5.5
         End If
 
@@ -700,12 +701,12 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            tmp0 = 112 'init Sirius
+            tx_byte = 112 'init Sirius
 
             ' Here 112 is sent without checking the init reply.
-            FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+            FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
             Sleep(50)
             TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
             read_line_obd2("> ")
@@ -716,7 +717,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
 
@@ -726,14 +727,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
 
             '----------------------
-            tmp0 = 251 '0xFB
+            tx_byte = 251 '0xFB
 
             ' 251 is 0xFB, as written to the log. It is sent without checking the init reply.
-            FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+            FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
             Sleep(50)
             TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0xFB"
             read_line_obd2("> ")
@@ -746,7 +747,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "04"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "38" Then 'Initstart communication KW2000 with fast 2er 1994 95 ALARM-MODUL
@@ -755,29 +756,29 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = False
             Form2.Timer2.Enabled = False
 
-            ' tmp is seeded with 5 characters, so the loop runs at least once. It repeats with no
-            ' attempt limit until a reply of 12 characters or more arrives, and each pass waits at
+            ' init_reply is seeded with 5 characters, so the loop runs at least once. It repeats with
+            ' no attempt limit until a reply of 12 characters or more arrives, and each pass waits at
             ' least 2500 + 1000 ms.
             trame_id = "00"
-            tmp = "00 00"
+            init_reply = "00 00"
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-            While Len(tmp) < 12
+            While Len(init_reply) < 12
 
                 trame_start = init_a("2F")
                 dialog(10400, "2F", trame_start)
                 Sleep(2500)
                 wait_00()
                 Sleep(50)
-                tmp = read_line_obd2("> ")
+                init_reply = read_line_obd2("> ")
                 ' Only a reply carrying D1 8E at character 9 or 12 gets the extra byte and the
                 ' identification read. Any other reply of 12 characters or more still ends the
                 ' loop.
-                If Mid$(tmp, 9, 5) = "D1 8E" Or Mid$(tmp, 12, 5) = "D1 8E" Then
+                If Mid$(init_reply, 9, 5) = "D1 8E" Or Mid$(init_reply, 12, 5) = "D1 8E" Then
                     Sleep(50)
 
-                    tmp0 = 112 'demande init sous tension Sirius
+                    tx_byte = 112 'demande init sous tension Sirius
 
-                    FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                    FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                     Sleep(100)
                     TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                     read_line_obd2("> ")
@@ -797,7 +798,7 @@ Partial Public Class Form4
             Form2.TextBox7.Text = "1CLE"
             ComboBox1.Text = "CLE ISO-8"
             TextBox5.Text = "2F"
-            TextBox9.Text = tmp  'MK20 = "80 F1"
+            TextBox9.Text = init_reply  'MK20 = "80 F1"
         End If
 
         If Form2.ComboBox1.Text = "39" Then
@@ -810,7 +811,7 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
             Sleep(5000)
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
 
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -824,7 +825,7 @@ Partial Public Class Form4
             Form2.TextBox7.Text = "1TIR"
             ComboBox1.Text = "TIR ISO-8"
             TextBox5.Text = "2F"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "40" Then 'IS0 14230.4
@@ -832,14 +833,14 @@ Partial Public Class Form4
             dialog(10400, "32", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "32"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "41" Then 'init fast 9600 a confirmer comm PSA
@@ -847,14 +848,14 @@ Partial Public Class Form4
             dialog(10400, "37", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             Timer4.Enabled = True
             Timer5.Enabled = True
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "37"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "43" Then 'comm Sirius initialisés par Scanner
@@ -863,14 +864,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 Sleep(50)
 
-                tmp0 = 112 'demande init sous tension Sirius
+                tx_byte = 112 'demande init sous tension Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(100)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 read_line_obd2("> ")
@@ -884,7 +885,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         'TOYOTA4
@@ -894,9 +895,9 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            If Mid$(tmp, 9, 5) = "5D 86" Or Mid$(tmp, 12, 5) = "5D 86" Then
+            If Mid$(init_reply, 9, 5) = "5D 86" Or Mid$(init_reply, 12, 5) = "5D 86" Then
                 Sleep(50)
                 ComboBox1.Text = "AISIN WARNER"
                 Sleep(50)
@@ -907,7 +908,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "6E" 'Changé
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         'NISSAN1
@@ -920,15 +921,15 @@ Partial Public Class Form4
             Sleep(200)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            If Mid$(tmp, 12, 5) = "46 86" Or Mid$(tmp, 15, 5) = "46 86" Then ComboBox1.Text = "UCBIC"
+            If Mid$(init_reply, 12, 5) = "46 86" Or Mid$(init_reply, 15, 5) = "46 86" Then ComboBox1.Text = "UCBIC"
 
-            If Mid$(tmp, 12, 5) = "46 86" Or Mid$(tmp, 15, 5) = "46 86" Then ComboBox1.Text = "UCH1 B"
+            If Mid$(init_reply, 12, 5) = "46 86" Or Mid$(init_reply, 15, 5) = "46 86" Then ComboBox1.Text = "UCH1 B"
 
-            If Mid$(tmp, 12, 5) = "49 86" Or Mid$(tmp, 15, 5) = "49 86" Then ComboBox1.Text = "UCH1 C"
+            If Mid$(init_reply, 12, 5) = "49 86" Or Mid$(init_reply, 15, 5) = "49 86" Then ComboBox1.Text = "UCH1 C"
 
-            If Mid$(tmp, 12, 5) = "49 86" Or Mid$(tmp, 15, 5) = "49 86" Then ComboBox1.Text = "UCH2 B"
+            If Mid$(init_reply, 12, 5) = "49 86" Or Mid$(init_reply, 15, 5) = "49 86" Then ComboBox1.Text = "UCH2 B"
 
             trame_id = read_trame_id_ae50()
             Timer4.Enabled = True
@@ -936,7 +937,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "AE"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
 
         End If
 
@@ -947,14 +948,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
 
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 Sleep(50)
 
-                tmp0 = 112 'demande init sous tension Sirius
+                tx_byte = 112 'demande init sous tension Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(100)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 read_line_obd2("> ")
@@ -968,7 +969,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "73"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "47-1" Or Form2.ComboBox1.Text = "47-2" Then 'KWP2000
@@ -977,10 +978,10 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             '++++++++++++++++++++ LAMBDA +++++++++++++++++
-            If Mid$(tmp, 9, 5) = "26 07" Or Mid$(tmp, 12, 5) = "26 07" Then  'mise en route Lambda OK
+            If Mid$(init_reply, 9, 5) = "26 07" Or Mid$(init_reply, 12, 5) = "26 07" Then  'mise en route Lambda OK
                 ' "26 07" and "B6 02" both build the tree_BOSCH4 tree and use
                 ' read_trame_id_7A3150. Only "D0 8F" below gets the extra 112 byte and the plain
                 ' read_trame_id.
@@ -990,7 +991,7 @@ Partial Public Class Form4
                 read_trame_id_7A3150()
             End If
 
-            If Mid$(tmp, 9, 5) = "B6 02" Or Mid$(tmp, 12, 5) = "B6 02" Then  'mise en route Lambda OK
+            If Mid$(init_reply, 9, 5) = "B6 02" Or Mid$(init_reply, 12, 5) = "B6 02" Then  'mise en route Lambda OK
                 tree_BOSCH4()
                 ComboBox1.Text = "Motronic 4.4.2"
                 Sleep(50)
@@ -998,14 +999,14 @@ Partial Public Class Form4
             End If
 
             '++++++++++++++++++++ SIRIUS +++++++++++++++++
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 tree_BOSCHMP7()
                 ComboBox1.Text = "Motronic 7.0"
                 Sleep(50)
 
-                tmp0 = 112 'init Sirius
+                tx_byte = 112 'init Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(50)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
 
@@ -1020,7 +1021,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "48" Then 'KWP2000 init standard
@@ -1034,11 +1035,11 @@ Partial Public Class Form4
 
                 wait_00()
                 Sleep(50)
-                tmp = read_line_obd2("> ")
+                init_reply = read_line_obd2("> ")
                 Sleep(100)
 
-                ' The line after the init reply is read and dropped. tmp keeps the init reply,
-                ' which is checked after the loop.
+                ' The line after the init reply is read and dropped. init_reply keeps the init
+                ' reply, which is checked after the loop.
                 read_line_obd2("> ")
                 Sleep(50)
                 read_trame_id_2C3150()
@@ -1051,11 +1052,11 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             Form2.TextBox7.Text = "2.AB"
-            ' tmp holds the init reply of the last pass, so the unit name depends on the pass that
-            ' ended the loop.
-            If Mid$(tmp, 12, 5) = "D0 8F" Or Mid$(tmp, 15, 5) = "D0 8F" Then ComboBox1.Text = "Bosch" 'init Sirius
+            ' init_reply holds the init reply of the last pass, so the unit name depends on the pass
+            ' that ended the loop.
+            If Mid$(init_reply, 12, 5) = "D0 8F" Or Mid$(init_reply, 15, 5) = "D0 8F" Then ComboBox1.Text = "Bosch" 'init Sirius
             TextBox5.Text = "2C"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
 
@@ -1070,7 +1071,7 @@ Partial Public Class Form4
 
                 wait_00()
                 Sleep(50)
-                tmp = read_line_obd2("> ")
+                init_reply = read_line_obd2("> ")
                 Sleep(100)
 
                 read_line_obd2("> ")
@@ -1089,12 +1090,12 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             Form2.TextBox7.Text = "1.AB"
             ' The names come from the init reply of the last pass of the loop.
-            If Mid$(tmp, 12, 5) = "76 86" Or Mid$(tmp, 15, 5) = "76 86" Then ComboBox1.Text = "AC4" 'Bosch MP72 HDI99_ALL8_9V2 MED8.7
-            If Mid$(tmp, 12, 5) = "61 07" Or Mid$(tmp, 15, 5) = "61 07" Then ComboBox1.Text = "AC4 PH2" 'ME7.9.7
-            If Mid$(tmp, 12, 5) = "43 07" Or Mid$(tmp, 15, 5) = "43 07" Then ComboBox1.Text = "AC6" 'MED17.74 VT2 and SirisNT5
-            If Mid$(tmp, 12, 5) = "62 07" Or Mid$(tmp, 15, 5) = "62 07" Then ComboBox1.Text = "AC6 PH2" 'MD172 VN ME9.6.2
+            If Mid$(init_reply, 12, 5) = "76 86" Or Mid$(init_reply, 15, 5) = "76 86" Then ComboBox1.Text = "AC4" 'Bosch MP72 HDI99_ALL8_9V2 MED8.7
+            If Mid$(init_reply, 12, 5) = "61 07" Or Mid$(init_reply, 15, 5) = "61 07" Then ComboBox1.Text = "AC4 PH2" 'ME7.9.7
+            If Mid$(init_reply, 12, 5) = "43 07" Or Mid$(init_reply, 15, 5) = "43 07" Then ComboBox1.Text = "AC6" 'MED17.74 VT2 and SirisNT5
+            If Mid$(init_reply, 12, 5) = "62 07" Or Mid$(init_reply, 15, 5) = "62 07" Then ComboBox1.Text = "AC6 PH2" 'MD172 VN ME9.6.2
             TextBox5.Text = "2C"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         'TOYOTA5
@@ -1103,7 +1104,7 @@ Partial Public Class Form4
             dialog(10400, "7A", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             read_trame_id_0151()
             Timer4.Enabled = True
@@ -1112,7 +1113,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Bosch 5.0"
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "52" Then 'comm. OBD2 ok
@@ -1120,7 +1121,7 @@ Partial Public Class Form4
             dialog(10400, "38", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             read_trame_id()
             Timer4.Enabled = True
@@ -1129,7 +1130,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Ultrasonic Alarm"
             TextBox5.Text = "38"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "53" Then 'OBD2 init OK
@@ -1137,7 +1138,7 @@ Partial Public Class Form4
             dialog(10400, "01", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             trame_id = read_trame_id_0151()
             Timer4.Enabled = True
@@ -1146,7 +1147,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Bosch 5.0"
             TextBox5.Text = "01"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "54" Then 'init fast
@@ -1155,12 +1156,12 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
 
-            tmp0 = 112 'init Sirius
+            tx_byte = 112 'init Sirius
 
-            FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+            FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
             Sleep(100)
             TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
             read_line_obd2("> ")
@@ -1172,7 +1173,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Head light"
             TextBox5.Text = "07"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "55" Then 'init fast
@@ -1181,12 +1182,12 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
 
-            tmp0 = 112 'init Sirius
+            tx_byte = 112 'init Sirius
 
-            FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+            FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
             Sleep(100)
             TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
             read_line_obd2("> ")
@@ -1198,7 +1199,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Instr. Panel Espace"
             TextBox5.Text = "26"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "56" Then 'init fast
@@ -1207,12 +1208,12 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
 
-            tmp0 = 112 'init Sirius
+            tx_byte = 112 'init Sirius
 
-            FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+            FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
             Sleep(100)
             TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
             read_line_obd2("> ")
@@ -1224,7 +1225,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Immobiliser"
             TextBox5.Text = "26"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "57" Then 'init fast 9600 a confirmer
@@ -1233,7 +1234,7 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             read_trame_id()
             Timer4.Enabled = True
@@ -1242,7 +1243,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Instr. Panel Espace"
             TextBox5.Text = "26"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "58" Then 'IS0 14230.4
@@ -1250,7 +1251,7 @@ Partial Public Class Form4
             dialog(10400, "AB", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             trame_id = read_trame_id_293150()
             Timer4.Enabled = True
@@ -1259,7 +1260,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             ComboBox1.Text = "Speed regulator"
             TextBox5.Text = "AB"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "59" Then 'init fast
@@ -1270,14 +1271,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 Sleep(50)
 
-                tmp0 = 112 'demande init sous tension Sirius
+                tx_byte = 112 'demande init sous tension Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(100)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 read_line_obd2("> ")
@@ -1290,7 +1291,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "1C" 'Changé
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         '---------------------------------------------------------------
@@ -1300,10 +1301,10 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             '++++++++++++++++++++ LAMBDA +++++++++++++++++
-            If Mid$(tmp, 9, 5) = "26 07" Or Mid$(tmp, 12, 5) = "26 07" Then  'mise en route Lambda OK
+            If Mid$(init_reply, 9, 5) = "26 07" Or Mid$(init_reply, 12, 5) = "26 07" Then  'mise en route Lambda OK
                 ' Same decoding as the "47-1"/"47-2" branch: tree_BOSCH4 for "26 07" and "B6 02",
                 ' and the extra 112 byte only for "D0 8F".
                 tree_BOSCH4()
@@ -1312,7 +1313,7 @@ Partial Public Class Form4
                 read_trame_id_7A3150()
             End If
 
-            If Mid$(tmp, 9, 5) = "B6 02" Or Mid$(tmp, 12, 5) = "B6 02" Then  'mise en route Lambda OK
+            If Mid$(init_reply, 9, 5) = "B6 02" Or Mid$(init_reply, 12, 5) = "B6 02" Then  'mise en route Lambda OK
                 tree_BOSCH4()
                 ComboBox1.Text = "Motronic 4.4.2"
                 Sleep(50)
@@ -1320,14 +1321,14 @@ Partial Public Class Form4
             End If
 
             '++++++++++++++++++++ SIRIUS +++++++++++++++++
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 tree_BOSCHMP7()
                 ComboBox1.Text = "Motronic 7.0"
                 Sleep(50)
 
-                tmp0 = 112 'init Sirius
+                tx_byte = 112 'init Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(50)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 read_line_obd2("> ")
@@ -1340,7 +1341,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "7A"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "61" Then 'init fast
@@ -1351,14 +1352,14 @@ Partial Public Class Form4
             Sleep(300)
             wait_00()
 
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 Sleep(50)
 
-                tmp0 = 112 'demande init sous tension Sirius
+                tx_byte = 112 'demande init sous tension Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(100)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 read_line_obd2("> ")
@@ -1373,7 +1374,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "29" 'Changé
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "62" Then 'init fast
@@ -1383,14 +1384,14 @@ Partial Public Class Form4
             dialog(10400, "6E", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
-            If Mid$(tmp, 9, 5) = "D0 8F" Or Mid$(tmp, 12, 5) = "D0 8F" Then
+            If Mid$(init_reply, 9, 5) = "D0 8F" Or Mid$(init_reply, 12, 5) = "D0 8F" Then
                 Sleep(50)
 
-                tmp0 = 112 'demande init sous tension Sirius
+                tx_byte = 112 'demande init sous tension Sirius
 
-                FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+                FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
                 Sleep(100)
                 TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
                 read_line_obd2("> ")
@@ -1403,7 +1404,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "6E"
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
         If Form2.ComboBox1.Text = "63-1" Or Form2.ComboBox1.Text = "63-2" Then 'init fast
@@ -1415,12 +1416,12 @@ Partial Public Class Form4
             dialog(10400, "6E", trame_start)
             Sleep(300)
             wait_00()
-            tmp = read_line_obd2("> ")
+            init_reply = read_line_obd2("> ")
             Sleep(50)
             ' Here 112 is sent whatever the reply, with no D0 8F check.
-            tmp0 = 112 'demande init sous tension Sirius
+            tx_byte = 112 'demande init sous tension Sirius
 
-            FT_Write_Bytes(FT_Handle, tmp0, 1, 1)
+            FT_Write_Bytes(FT_Handle, tx_byte, 1, 1)
             Sleep(100)
             TextBox7.Text = TextBox7.Text + Chr(13) & Chr(10) & " T KW2\ 0x70"
             read_line_obd2("> ")
@@ -1432,7 +1433,7 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = True
             Form2.Timer2.Enabled = True
             TextBox5.Text = "6E" 'Changé
-            TextBox9.Text = tmp
+            TextBox9.Text = init_reply
         End If
 
     End Sub
