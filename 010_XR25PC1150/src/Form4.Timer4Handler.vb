@@ -16,9 +16,9 @@ Partial Public Class Form4
         Dim trame_A9 As String = ""
         Dim trame_AA As String = ""
         Dim trame_id As String = ""
-        Dim trame As String = ""
-        Dim trame_id_39 As String = ""
-        Dim trame_id_20 As String = ""
+        Dim trame_01_58 As String = ""
+        Dim trame_01_71 As String = ""
+        Dim trame_07_21C0 As String = ""
         Dim trame_293152 As String = ""
         Dim trame_293250 As String = ""
         Dim trame_id_7A As String = ""
@@ -111,19 +111,19 @@ Partial Public Class Form4
 
             ' Frames 58 and 71 are shown with no length check. An empty read therefore resets the
             ' node text to its label on that tick.
-            trame = read_trame_01_58()
-            TreeView1.Nodes(4).Text = "Trame 58:  " & trame
+            trame_01_58 = read_trame_01_58()
+            TreeView1.Nodes(4).Text = "Trame 58:  " & trame_01_58
 
-            trame_id_39 = read_trame_01_71()
-            TreeView1.Nodes(5).Text = "Trame 71:  " & trame_id_39
+            trame_01_71 = read_trame_01_71()
+            TreeView1.Nodes(5).Text = "Trame 71:  " & trame_01_71
 
 
             ' TextBox8 is cleared first and then refilled, so it holds only this tick's raw
             ' frames, one per line, in read order.
             TextBox8.Text = ""
             TextBox8.Text = TextBox8.Text + trame_id + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame_id_39 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_58 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_71 + vbNewLine
 
         End If
 
@@ -370,17 +370,17 @@ Partial Public Class Form4
             End If
 
 
-            trame = read_trame_01_58()
-            TreeView1.Nodes(4).Text = "Trame 58:  " & trame
+            trame_01_58 = read_trame_01_58()
+            TreeView1.Nodes(4).Text = "Trame 58:  " & trame_01_58
 
-            trame_id_39 = read_trame_01_71()
-            TreeView1.Nodes(5).Text = "Trame 71:  " & trame_id_39
+            trame_01_71 = read_trame_01_71()
+            TreeView1.Nodes(5).Text = "Trame 71:  " & trame_01_71
 
 
             TextBox8.Text = ""
             TextBox8.Text = TextBox8.Text + trame_id + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame_id_39 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_58 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_71 + vbNewLine
 
         End If
 
@@ -427,17 +427,17 @@ Partial Public Class Form4
             End If
 
 
-            trame = read_trame_01_58()
-            TreeView1.Nodes(4).Text = "Trame 58:  " & trame
+            trame_01_58 = read_trame_01_58()
+            TreeView1.Nodes(4).Text = "Trame 58:  " & trame_01_58
 
-            trame_id_39 = read_trame_01_71()
-            TreeView1.Nodes(5).Text = "Trame 71:  " & trame_id_39
+            trame_01_71 = read_trame_01_71()
+            TreeView1.Nodes(5).Text = "Trame 71:  " & trame_01_71
 
 
             TextBox8.Text = ""
             TextBox8.Text = TextBox8.Text + trame_id + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame_id_39 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_58 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_71 + vbNewLine
 
         End If
 
@@ -1445,17 +1445,17 @@ Partial Public Class Form4
             End If
 
 
-            trame = read_trame_01_58()
-            TreeView1.Nodes(4).Text = "Trame 58:  " & trame
+            trame_01_58 = read_trame_01_58()
+            TreeView1.Nodes(4).Text = "Trame 58:  " & trame_01_58
 
-            trame_id_39 = read_trame_01_71()
-            TreeView1.Nodes(5).Text = "Trame 58:  " & trame_id_39
+            trame_01_71 = read_trame_01_71()
+            TreeView1.Nodes(5).Text = "Trame 58:  " & trame_01_71
 
 
             TextBox8.Text = ""
             TextBox8.Text = TextBox8.Text + trame_id + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame_id_39 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_58 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_01_71 + vbNewLine
 
         End If
 
@@ -1490,36 +1490,36 @@ Partial Public Class Form4
 
             End If
 
-            trame_id_20 = read_trame_0721C0()
+            trame_07_21C0 = read_trame_0721C0()
             ' More than 63 characters covers the last slice at position 63, which needs 64
             ' characters.
-            If Len(trame_id_20) > 63 Then
-                TreeView1.Nodes(4).Text = "Trame 21C0:  " & trame_id_20
+            If Len(trame_07_21C0) > 63 Then
+                TreeView1.Nodes(4).Text = "Trame 21C0:  " & trame_07_21C0
                 ' Height is the 16-bit value × 72 / 3275, computed in Decimal until Format rounds
                 ' it. 0x0CCB = 3275 gives exactly 72, shown "0072".
-                TreeView1.Nodes(4).Nodes(0).Text = "Front height:  " & Format(((CDec("&h" + (Mid(trame_id_20, 21, 2) + Mid(trame_id_20, 24, 2)))) * 72) / 3275, "#0000")
-                TreeView1.Nodes(4).Nodes(1).Text = "Rear height:  " & Format(((CDec("&h" + (Mid(trame_id_20, 27, 2) + Mid(trame_id_20, 30, 2)))) * 72) / 3275, "#0000")
+                TreeView1.Nodes(4).Nodes(0).Text = "Front height:  " & Format(((CDec("&h" + (Mid(trame_07_21C0, 21, 2) + Mid(trame_07_21C0, 24, 2)))) * 72) / 3275, "#0000")
+                TreeView1.Nodes(4).Nodes(1).Text = "Rear height:  " & Format(((CDec("&h" + (Mid(trame_07_21C0, 27, 2) + Mid(trame_07_21C0, 30, 2)))) * 72) / 3275, "#0000")
                 ' An empty format string gives general formatting, so the speed is shown without
                 ' padding: 0x32 shows as "50".
-                TreeView1.Nodes(4).Nodes(2).Text = "Vehicle speed:  " & Format((CDec("&h" + (Mid(trame_id_20, 33, 2)))), "")
-                TreeView1.Nodes(4).Nodes(3).Text = "Actuator filtered:  " & Format((CDec("&h" + (Mid(trame_id_20, 36, 2) + Mid(trame_id_20, 39, 2)))), "#0000")
-                TreeView1.Nodes(4).Nodes(4).Text = "Actuator non filtered:  " & Format((CDec("&h" + (Mid(trame_id_20, 42, 2) + Mid(trame_id_20, 45, 2)))), "#0000")
-                TreeView1.Nodes(4).Nodes(5).Text = "Front height initialised:  " & Format(((CDec("&h" + (Mid(trame_id_20, 48, 2) + Mid(trame_id_20, 51, 2)))) * 72) / 3275, "#0000")
-                TreeView1.Nodes(4).Nodes(6).Text = "Rear height initialised:  " & Format(((CDec("&h" + (Mid(trame_id_20, 54, 2) + Mid(trame_id_20, 57, 2)))) * 72) / 3275, "#0000")
-                TreeView1.Nodes(4).Nodes(7).Text = "Initialisation:  " & Mid(trame_id_20, 60, 2)
-                TreeView1.Nodes(4).Nodes(8).Text = "Etats:  " & Mid(trame_id_20, 63, 2)
+                TreeView1.Nodes(4).Nodes(2).Text = "Vehicle speed:  " & Format((CDec("&h" + (Mid(trame_07_21C0, 33, 2)))), "")
+                TreeView1.Nodes(4).Nodes(3).Text = "Actuator filtered:  " & Format((CDec("&h" + (Mid(trame_07_21C0, 36, 2) + Mid(trame_07_21C0, 39, 2)))), "#0000")
+                TreeView1.Nodes(4).Nodes(4).Text = "Actuator non filtered:  " & Format((CDec("&h" + (Mid(trame_07_21C0, 42, 2) + Mid(trame_07_21C0, 45, 2)))), "#0000")
+                TreeView1.Nodes(4).Nodes(5).Text = "Front height initialised:  " & Format(((CDec("&h" + (Mid(trame_07_21C0, 48, 2) + Mid(trame_07_21C0, 51, 2)))) * 72) / 3275, "#0000")
+                TreeView1.Nodes(4).Nodes(6).Text = "Rear height initialised:  " & Format(((CDec("&h" + (Mid(trame_07_21C0, 54, 2) + Mid(trame_07_21C0, 57, 2)))) * 72) / 3275, "#0000")
+                TreeView1.Nodes(4).Nodes(7).Text = "Initialisation:  " & Mid(trame_07_21C0, 60, 2)
+                TreeView1.Nodes(4).Nodes(8).Text = "Etats:  " & Mid(trame_07_21C0, 63, 2)
 
                 ' The grid rows repeat the tree computations field for field. A change to a scale
                 ' or a slot must be made in both places.
-                DataGridView1.Rows(0).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_id_20, 21, 2) + Mid(trame_id_20, 24, 2)))) * 72) / 3275, "#0000")
-                DataGridView1.Rows(1).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_id_20, 27, 2) + Mid(trame_id_20, 30, 2)))) * 72) / 3275, "#0000")
-                DataGridView1.Rows(2).Cells(2).Value = Format((CDec("&h" + (Mid(trame_id_20, 33, 2)))), "")
-                DataGridView1.Rows(3).Cells(2).Value = Format((CDec("&h" + (Mid(trame_id_20, 36, 2) + Mid(trame_id_20, 39, 2)))), "#0000")
-                DataGridView1.Rows(4).Cells(2).Value = Format((CDec("&h" + (Mid(trame_id_20, 42, 2) + Mid(trame_id_20, 45, 2)))), "#0000")
-                DataGridView1.Rows(5).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_id_20, 48, 2) + Mid(trame_id_20, 51, 2)))) * 72) / 3275, "#0000")
-                DataGridView1.Rows(6).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_id_20, 54, 2) + Mid(trame_id_20, 57, 2)))) * 72) / 3275, "#0000")
-                DataGridView1.Rows(7).Cells(2).Value = Mid(trame_id_20, 60, 2)
-                DataGridView1.Rows(8).Cells(2).Value = Mid(trame_id_20, 63, 2)
+                DataGridView1.Rows(0).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_07_21C0, 21, 2) + Mid(trame_07_21C0, 24, 2)))) * 72) / 3275, "#0000")
+                DataGridView1.Rows(1).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_07_21C0, 27, 2) + Mid(trame_07_21C0, 30, 2)))) * 72) / 3275, "#0000")
+                DataGridView1.Rows(2).Cells(2).Value = Format((CDec("&h" + (Mid(trame_07_21C0, 33, 2)))), "")
+                DataGridView1.Rows(3).Cells(2).Value = Format((CDec("&h" + (Mid(trame_07_21C0, 36, 2) + Mid(trame_07_21C0, 39, 2)))), "#0000")
+                DataGridView1.Rows(4).Cells(2).Value = Format((CDec("&h" + (Mid(trame_07_21C0, 42, 2) + Mid(trame_07_21C0, 45, 2)))), "#0000")
+                DataGridView1.Rows(5).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_07_21C0, 48, 2) + Mid(trame_07_21C0, 51, 2)))) * 72) / 3275, "#0000")
+                DataGridView1.Rows(6).Cells(2).Value = Format(((CDec("&h" + (Mid(trame_07_21C0, 54, 2) + Mid(trame_07_21C0, 57, 2)))) * 72) / 3275, "#0000")
+                DataGridView1.Rows(7).Cells(2).Value = Mid(trame_07_21C0, 60, 2)
+                DataGridView1.Rows(8).Cells(2).Value = Mid(trame_07_21C0, 63, 2)
 
             End If
 
@@ -1541,7 +1541,7 @@ Partial Public Class Form4
 
             TextBox8.Text = ""
             TextBox8.Text = TextBox8.Text + trame_id + vbNewLine
-            TextBox8.Text = TextBox8.Text + trame_id_20 + vbNewLine
+            TextBox8.Text = TextBox8.Text + trame_07_21C0 + vbNewLine
 
 
         End If
