@@ -113,13 +113,13 @@ Partial Public Class Form4
 
     End Function ' 5 baud init
 
-    Public Sub GET_ECU(ByVal H As String, ByVal BAUDRATE As Integer)
+    Public Sub GET_ECU(ByVal address As String, ByVal BAUDRATE As Integer)
         Dim b01 As String = "-"
         Dim init_ok As String = "-"
 
         Dim resp02 As String = "-"
         Dim resp03 As String = "-"
-        Dim request As String = "-"
+        Dim unit_name As String = "-"
 
         Dim record As Integer
         Dim [TRY] As Integer = 1
@@ -127,42 +127,42 @@ Partial Public Class Form4
         record = 0
 
         ' Unknown addresses are labelled "-" but are still initialised.
-        Select Case H
-            Case "01" : request = "ABS"
-            Case "02" : request = "Suspension"
-            Case "04" : request = "Steering"
-            Case "07" : request = "Lights"
-            Case "08" : request = "UCH"
-            Case "0B" : request = "ACC"
-            Case "0D" : request = "Parking brake"
-            Case "0E" : request = "Parking sonar"
-            Case "0F" : request = "Handsfree kit"
-            Case "10" : request = "Engine Mascot"
-            Case "13" : request = "Audio"
-            Case "1A" : request = "Heater"
-            Case "1C" : request = "X64"
-            Case "26" : request = "UCH"
-            Case "29" : request = "Aircon"
-            Case "2A" : request = "Seats"
-            Case "2C" : request = "Airbag"
-            Case "2F" : request = "Transponder IR"
-            Case "31" : request = "Key transponder"
-            Case "32" : request = "Charger"
-            Case "37" : request = "Electric vehicle"
-            Case "38" : request = "Alarm"
-            Case "3A" : request = "CAN"
-            Case "51" : request = "Instrument panel"
-            Case "52" : request = "Voice synthesizer"
-            Case "58" : request = "Navigation"
-            Case "6E" : request = "Automatic gearbox"
-            Case "73" : request = "Clutch controller"
-            Case "79" : request = "LPG"
-            Case "7A" : request = "Engine ECU"
-            Case "AB" : request = "Speed regulator"
-            Case "AE" : request = "UCH"
-            Case "B0" : request = "Key transponder"
-            Case "F1" : request = "Clutch controller"
-            Case Else : request = "-"
+        Select Case address
+            Case "01" : unit_name = "ABS"
+            Case "02" : unit_name = "Suspension"
+            Case "04" : unit_name = "Steering"
+            Case "07" : unit_name = "Lights"
+            Case "08" : unit_name = "UCH"
+            Case "0B" : unit_name = "ACC"
+            Case "0D" : unit_name = "Parking brake"
+            Case "0E" : unit_name = "Parking sonar"
+            Case "0F" : unit_name = "Handsfree kit"
+            Case "10" : unit_name = "Engine Mascot"
+            Case "13" : unit_name = "Audio"
+            Case "1A" : unit_name = "Heater"
+            Case "1C" : unit_name = "X64"
+            Case "26" : unit_name = "UCH"
+            Case "29" : unit_name = "Aircon"
+            Case "2A" : unit_name = "Seats"
+            Case "2C" : unit_name = "Airbag"
+            Case "2F" : unit_name = "Transponder IR"
+            Case "31" : unit_name = "Key transponder"
+            Case "32" : unit_name = "Charger"
+            Case "37" : unit_name = "Electric vehicle"
+            Case "38" : unit_name = "Alarm"
+            Case "3A" : unit_name = "CAN"
+            Case "51" : unit_name = "Instrument panel"
+            Case "52" : unit_name = "Voice synthesizer"
+            Case "58" : unit_name = "Navigation"
+            Case "6E" : unit_name = "Automatic gearbox"
+            Case "73" : unit_name = "Clutch controller"
+            Case "79" : unit_name = "LPG"
+            Case "7A" : unit_name = "Engine ECU"
+            Case "AB" : unit_name = "Speed regulator"
+            Case "AE" : unit_name = "UCH"
+            Case "B0" : unit_name = "Key transponder"
+            Case "F1" : unit_name = "Clutch controller"
+            Case Else : unit_name = "-"
 
         End Select
 
@@ -173,7 +173,7 @@ Partial Public Class Form4
             ' This assignment replaces the log text on each attempt instead of appending to it.
             TextBox7.Text = "INIT > attempt: " & Str([TRY]) & init_ok
             [TRY] += 1
-            init_ok = init(H, BAUDRATE)
+            init_ok = init(address, BAUDRATE)
         Loop
 
         ' The offsets assume bytes are spaced three characters apart after "> ". They look for
@@ -198,7 +198,7 @@ Partial Public Class Form4
             End If
 
             ' record is always 0 here.
-            DataGridView4.Rows.Add(record, request, H, BAUDRATE, b01, resp02, resp03, init_ok)
+            DataGridView4.Rows.Add(record, unit_name, address, BAUDRATE, b01, resp02, resp03, init_ok)
 
         End If
 
