@@ -80,7 +80,7 @@ Partial Public Class Form4
 
 #Region " init_a K-LINE "
     Function init_a(ByVal address As String) As String
-        Dim Reponse, Reponse_BIN, ONE, TWO, THREE, FOUR, FIVE, SIX, SEVEN, EIGHT As String
+        Dim Reponse_BIN, ONE, TWO, THREE, FOUR, FIVE, SIX, SEVEN, EIGHT As String
 
         Dim Address_BIN As String
         Address_BIN = "00000000"
@@ -163,9 +163,7 @@ Partial Public Class Form4
             TextBox1.Text = TextBox1.Text & vbCrLf & "impossible to get K-line to 1"
         End If
 
-        Reponse = Reponse_BIN
-
-        init_a = Reponse
+        init_a = Reponse_BIN
     End Function
 #End Region
 
