@@ -38,7 +38,7 @@ Partial Public Class Form4
             End If
             ' Each buffer character adds three characters, so the result is text_in plus three
             ' times ascii_output2.Length.
-            ft_t_out_2 = ft_t_out_2 & hex_output2.ToString & " "
+            ft_t_out_2 = ft_t_out_2 & hex_output2 & " "
         Next ascii_index2
         TextBox7.Text = TextBox7.Text & vbNewLine & " " & ft_t_out_2
         read_line_obd2 = ft_t_out_2
@@ -73,7 +73,7 @@ Partial Public Class Form4
             If (hex_output2.Length = 1) Then
                 hex_output2 = "0" & hex_output2
             End If
-            ft_t_out_2 = ft_t_out_2 & hex_output2.ToString & " "
+            ft_t_out_2 = ft_t_out_2 & hex_output2 & " "
         Next ascii_index2
         TextBox7.Text = TextBox7.Text & " " & ft_t_out_2
         read_char_obd2 = ft_t_out_2
