@@ -55,7 +55,7 @@ Partial Public Class Form4
 
         ' device_index is never assigned, so it stays 0 and the strings come from the first adapter
         ' listed.
-        FT_Status = FT_GetDeviceString(device_index, device_string, &H40000001)
+        FT_Status = FT_GetDeviceString(device_index, device_string, FT_LIST_BY_INDEX Or FT_OPEN_BY_SERIAL_NUMBER)
         If FT_Status <> FT_OK Then
             Exit Sub
         Else
@@ -68,7 +68,7 @@ Partial Public Class Form4
         ' number.
         device_string = Space(64)
 
-        FT_Status = FT_GetDeviceString(device_index, device_string, &H40000002)
+        FT_Status = FT_GetDeviceString(device_index, device_string, FT_LIST_BY_INDEX Or FT_OPEN_BY_DESCRIPTION)
 
         If FT_Status <> FT_OK Then
             Exit Sub
