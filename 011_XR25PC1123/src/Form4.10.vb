@@ -23,68 +23,68 @@ Partial Public Class Form4
         TreeView1.Nodes.Add("Trame 21A0:")        '--------3---------
 
         '---------- TRAME 0x21A1 :Local Fault in memory 1 ---------
-        TreeView1.Nodes(1).Nodes.Add("Pannes permanente 1:")           '------0-------
+        TreeView1.Nodes(3).Nodes.Add("Pannes permanente 1:")           '------0-------
         ' Each permanente/fugitive pair lists the same eight labels in the same order, so child i
         ' names the same signal in both groups. Keep the pairs in step when editing.
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("APC:")   '------0-------
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("VBR:")
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("MAP:")
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("THROTTLE:")
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("ECT:")
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("IAT:")
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("CLIQ:")
-        TreeView1.Nodes(1).Nodes(0).Nodes.Add("PMH:")
-        TreeView1.Nodes(1).Nodes.Add("Pannes fugitive 1:")     '------1------
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("APC:")     '------1------
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("VBR:")
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("MAP:")
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("THROTTLE:")
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("ECT:")
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("IAT:")
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("CLIQ:")
-        TreeView1.Nodes(1).Nodes(1).Nodes.Add("PMH:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("APC:")   '------0-------
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("VBR:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("MAP:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("THROTTLE:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("ECT:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("IAT:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("CLIQ:")
+        TreeView1.Nodes(3).Nodes(0).Nodes.Add("PMH:")
+        TreeView1.Nodes(3).Nodes.Add("Pannes fugitive 1:")     '------1------
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("APC:")     '------1------
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("VBR:")
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("MAP:")
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("THROTTLE:")
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("ECT:")
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("IAT:")
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("CLIQ:")
+        TreeView1.Nodes(3).Nodes(1).Nodes.Add("PMH:")
         ' Groups 0 to 5 alternate permanente and fugitive, so the permanente group of pair n is at
         ' child index 2*(n-1) and the fugitive one follows it. For example, pair 3 is at 4 and 5.
-        TreeView1.Nodes(1).Nodes.Add("Pannes permanente 2:")     '------2------
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("VS:")     '------2------
+        TreeView1.Nodes(3).Nodes.Add("Pannes permanente 2:")     '------2------
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("VS:")     '------2------
         ' The two PMH entries are separate nodes. Each is told apart by its position (child 1 and
         ' 2), not by its label.
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("PMH:")
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("PMH:")
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("ABS ROUE:")
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("CODE:")
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("CLIM:")
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("BVA:")
-        TreeView1.Nodes(1).Nodes(2).Nodes.Add("ABS:")
-        TreeView1.Nodes(1).Nodes.Add("Pannes fugitive 2:")     '------3------
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("VS:")     '------3------
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("PMH:")
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("PMH:")
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("ABS ROUE:")
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("CODE:")
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("CLIM:")
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("BVA:")
-        TreeView1.Nodes(1).Nodes(3).Nodes.Add("ABS:")
-        TreeView1.Nodes(1).Nodes.Add("Pannes permanente 3:")     '------4------
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("LAMBDA 1:")     '------4------
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("LAMBDA 2:")
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("EGR:")
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("CLIM PRES:")
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("MASS:")
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("MAP:")
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("GPL:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("PMH:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("PMH:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("ABS ROUE:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("CODE:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("CLIM:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("BVA:")
+        TreeView1.Nodes(3).Nodes(2).Nodes.Add("ABS:")
+        TreeView1.Nodes(3).Nodes.Add("Pannes fugitive 2:")     '------3------
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("VS:")     '------3------
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("PMH:")
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("PMH:")
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("ABS ROUE:")
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("CODE:")
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("CLIM:")
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("BVA:")
+        TreeView1.Nodes(3).Nodes(3).Nodes.Add("ABS:")
+        TreeView1.Nodes(3).Nodes.Add("Pannes permanente 3:")     '------4------
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("LAMBDA 1:")     '------4------
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("LAMBDA 2:")
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("EGR:")
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("CLIM PRES:")
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("MASS:")
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("MAP:")
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("GPL:")
         ' The "-" entry holds the eighth place, so every group under this frame keeps eight
         ' children.
-        TreeView1.Nodes(1).Nodes(4).Nodes.Add("-")
-        TreeView1.Nodes(1).Nodes.Add("Pannes fugitive 3:")     '------5------
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("LAMBDA 1:")     '------5------
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("LAMBDA 2:")
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("EGR:")
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("CLIM PRES:")
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("MASS:")
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("MAP:")
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("GPL:")
-        TreeView1.Nodes(1).Nodes(5).Nodes.Add("-")
+        TreeView1.Nodes(3).Nodes(4).Nodes.Add("-")
+        TreeView1.Nodes(3).Nodes.Add("Pannes fugitive 3:")     '------5------
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("LAMBDA 1:")     '------5------
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("LAMBDA 2:")
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("EGR:")
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("CLIM PRES:")
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("MASS:")
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("MAP:")
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("GPL:")
+        TreeView1.Nodes(3).Nodes(5).Nodes.Add("-")
 
         '----------- APRES TRAME 0x21A1 -----------------------
         TreeView1.Nodes.Add("Trame 21A5:")
