@@ -92,6 +92,26 @@ Public Class WindowsTests
         End Try
     End Sub
 
+    ''' <summary>The Motronic 4.4.2 3152 fields go into tree_BOSCH4's nodes: POS does not overwrite IAT.</summary>
+    <Fact>
+    Public Sub Timer4KeepsTheMotronic442IntakeTemperature()
+        Stream(String.Join(" ", Enumerable.Range(0, 40).Select(Function(k) "3" & (k Mod 10))))
+        Dim restore = PickSheet("47-1")
+        Dim diag As New XR25_PC1_205.Form4
+        Try
+            diag.ComboBox1.Text = "Motronic 4.4.2"
+            diag.tree_BOSCH4()
+            diag.comopen()
+            GetType(XR25_PC1_205.Form4).GetMethod("Timer4_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(diag, {Nothing, EventArgs.Empty})
+            Assert.StartsWith("IAT: (°C)", diag.TreeView1.Nodes(5).Nodes(11).Text)
+            Assert.StartsWith("CORR RR: (val)", diag.TreeView1.Nodes(5).Nodes(25).Text)
+        Finally
+            diag.Dispose()
+            restore()
+            FT_Close(FT_Handle)
+        End Try
+    End Sub
+
     ''' <summary>A 3250 or 3152 reply too short for its last field leaves its node as it was instead of throwing.</summary>
     <Theory>
     <InlineData("7", "", "Tree_Aircon_X48", 4)>
