@@ -1314,7 +1314,7 @@ Partial Public Class Form4
             trame_id = read_trame_id_2C3150()
             TreeView1.Nodes(3).Text = "Trame 3150: (identification) " & trame_id
 
-            TreeView1.Nodes(3).Nodes(2).Text = "Selection Salve 1:   " & Mid((trame_id), 18, 5)
+            TreeView1.Nodes(3).Nodes(1).Text = "Selection Salve 1:   " & Mid((trame_id), 18, 5)
             TreeView1.Nodes(3).Nodes(2).Text = "Numero fournisseur:   " & Mid((trame_id), 24, 2)
             TreeView1.Nodes(3).Nodes(3).Text = "Version electronique et logiciele:   " & Mid((trame_id), 27, 2)
             TreeView1.Nodes(3).Nodes(4).Text = "No Renault:   " & Mid((trame_id), 30, 15)
@@ -1361,7 +1361,7 @@ Partial Public Class Form4
             trame_id = read_trame_id_2C3150()
             TreeView1.Nodes(3).Text = "Trame 3150: (identification) " & trame_id
 
-            TreeView1.Nodes(3).Nodes(2).Text = "Selection Salve 1:   " & Mid((trame_id), 18, 5)
+            TreeView1.Nodes(3).Nodes(1).Text = "Selection Salve 1:   " & Mid((trame_id), 18, 5)
             TreeView1.Nodes(3).Nodes(2).Text = "Numero fournisseur:   " & Mid((trame_id), 24, 2)
             TreeView1.Nodes(3).Nodes(3).Text = "Version electronique et logiciele:   " & Mid((trame_id), 27, 2)
             TreeView1.Nodes(3).Nodes(4).Text = "No Renault:   " & Mid((trame_id), 30, 15)
