@@ -33,10 +33,10 @@ Partial Public Class Form4
 
         'Frame 52:
         TreeView1.Nodes.Add("Trame 52: (Etats des entrées)")
-        TreeView1.Nodes(4).Nodes.Add("Etat des entrées:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 1:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 2:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 3:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des entrées:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 1:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 2:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 3:")
 
         'Frame 53:
         TreeView1.Nodes.Add("Trame 53: (Défauts Présents)")
