@@ -143,12 +143,12 @@ Partial Public Class Form4
 
         TreeView1.Nodes(4).Nodes.Add("Etat calculateur:")
 
-        TreeView1.Nodes(3).Nodes.Add("NRenault:")
-        TreeView1.Nodes(3).Nodes.Add("Jour derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Mois derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Annee derniere intervention:")
-        TreeView1.Nodes(3).Nodes.Add("Nombre d'effacements EEPROM:")
-        TreeView1.Nodes(3).Nodes.Add("Capteur de reset a chaud:")
+        TreeView1.Nodes(4).Nodes.Add("NRenault:")
+        TreeView1.Nodes(4).Nodes.Add("Jour derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Mois derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Annee derniere intervention:")
+        TreeView1.Nodes(4).Nodes.Add("Nombre d'effacements EEPROM:")
+        TreeView1.Nodes(4).Nodes.Add("Capteur de reset a chaud:")
 
         TreeView1.Nodes.Add("Trame 52: (Etats des entrées)")
 
