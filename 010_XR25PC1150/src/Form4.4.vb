@@ -1335,8 +1335,8 @@ Partial Public Class Form4
             '81245----4141363233 (id) babylon (bosch) date 65524F
             id_ = "00"
             ' Same rule as branch 17: the full init is repeated until the identification text
-            ' reaches 30 characters. id_ starts at "00", which is shorter than 30, so the first
-            ' pass always runs.
+            ' reaches 30 characters, or after twenty passes. id_ starts at "00", which is shorter
+            ' than 30, so the first pass always runs.
             While Len(id_) < 30
 
                 'code here the serial init command, with 5 baud address send
@@ -1352,9 +1352,11 @@ Partial Public Class Form4
                 read_line_obd2("> ")
                 System.Threading.Thread.Sleep(50)
                 read_trame_id_2C3150()
-                ' Only this second call's result decides whether the loop ends. The call just
+                ' Only this second call's result is the one the loop tests. The call just
                 ' above reads the identification without keeping it.
                 id_ = read_trame_id_2C3150()
+                x = x + 1
+                If x = 20 Then Exit While
             End While
             Timer4.Enabled = True
             Timer5.Enabled = True
@@ -1363,8 +1365,7 @@ Partial Public Class Form4
             Form2.Timer2.Enabled = True
             Form2.TextBox7.Text = "2.AB"
 
-            ' NV_Tx_start here is the reply from the last pass of the loop, the one whose
-            ' identification reached 30 characters.
+            ' NV_Tx_start here is the reply from the last pass of the loop.
             If Mid(NV_Tx_start, 12, 5) = "D0 8F" Or Mid(NV_Tx_start, 15, 5) = "D0 8F" Then ' ID BOSCH
                 ComboBox1.Text = "Bosch"
             End If
