@@ -468,12 +468,12 @@ Module Adress_call
         Form2.Grid_OBD_PL.Rows.Add("#16", "Atmospheric pressure", key_16, "mBar")
         Form2.Grid_OBD_PL.Rows.Add("#17", "Throttle position", key_17, "pos")
         Form2.Grid_OBD_PL.Rows.Add("#18", "Vitesse", key_18, "km/h")
-        Form2.Grid_OBD_PL.Rows.Add("#21", "Adaption Regulation Ralenti", key_30, "%")
+        Form2.Grid_OBD_PL.Rows.Add("#21", "Adaption Regulation Ralenti", key_21, "%")
         Form2.Grid_OBD_PL.Rows.Add("#30", "Adaption running", key_30, "value")
         Form2.Grid_OBD_PL.Rows.Add("#31", "Adaption stationary", key_31, "value")
         Form2.Grid_OBD_PL.Rows.Add("#35", "Adaption air/gasoline", key_35, "value")
-        Form2.Grid_OBD_PL.Rows.Add("#50", "Injection duration", key_30, "ms")
-        Form2.Grid_OBD_PL.Rows.Add("#51", "Avance", key_30, "°D")
+        Form2.Grid_OBD_PL.Rows.Add("#50", "Injection duration", key_50, "ms")
+        Form2.Grid_OBD_PL.Rows.Add("#51", "Avance", key_51, "°D")
     End Sub
 
 End Module
