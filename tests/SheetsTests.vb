@@ -305,6 +305,15 @@ Public Class SheetsTests
         Assert.Equal("042", main.Grid_OBD_PL.Rows(7).Cells(2).Value)
     End Sub
 
+    ''' <summary>The grid that sheet 65-1 builds shows rows #21, #50 and #51 from their own readings, not the running adaption.</summary>
+    <Fact>
+    Public Sub SiriusGridRowsShowTheirOwnReadings()
+        XR25_PC1_205.Adress_call.key_30 = "100" : XR25_PC1_205.Adress_call.key_50 = "016.00" : XR25_PC1_205.Adress_call.key_51 = "012"
+        main.ComboBox1.SelectedItem = "65-1"
+        Assert.Equal({"-", "100", "016.00", "012"}, {14, 15, 18, 19}.Select(Function(r) CStr(main.Grid_OBD_PL.Rows(r).Cells(2).Value)))
+        XR25_PC1_205.Adress_call.key_30 = "-" : XR25_PC1_205.Adress_call.key_50 = "-" : XR25_PC1_205.Adress_call.key_51 = "-"
+    End Sub
+
     ''' <summary>Sheet 43 decodes its 21A8 block from frame A8, whatever frame A9 holds.</summary>
     <Fact>
     Public Sub DieselSheetDecodesTheA8BlockFromFrameA8()
