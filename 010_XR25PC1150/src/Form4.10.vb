@@ -40,19 +40,6 @@ Partial Public Class Form4
 
         'Frame 53:
         TreeView1.Nodes.Add("Trame 53: (Défauts Présents)")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 1:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 2:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 3:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 4:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 5:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 6:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 7:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 8:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 9:")
-
-
-        'Frame 54:
-        TreeView1.Nodes.Add("Trame 54: (Défauts Mémorisées)")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 1:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 2:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 3:")
@@ -62,6 +49,19 @@ Partial Public Class Form4
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 7:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 8:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 9:")
+
+
+        'Frame 54:
+        TreeView1.Nodes.Add("Trame 54: (Défauts Mémorisées)")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 1:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 2:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 3:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 4:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 5:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 6:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 7:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 8:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 9:")
 
 
         'Frame 32:

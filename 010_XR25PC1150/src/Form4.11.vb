@@ -152,24 +152,12 @@ Partial Public Class Form4
 
         TreeView1.Nodes.Add("Trame 52: (Etats des entrées)")
 
-        TreeView1.Nodes(4).Nodes.Add("Etat des entrées:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 1:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 2:")
-        TreeView1.Nodes(4).Nodes.Add("Etat des commandes 3:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des entrées:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 1:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 2:")
+        TreeView1.Nodes(5).Nodes.Add("Etat des commandes 3:")
 
         TreeView1.Nodes.Add("Trame 53: (Défauts Présents)")
-
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 1:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 2:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 3:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 4:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 5:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 6:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 7:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 8:")
-        TreeView1.Nodes(5).Nodes.Add("Etat des entrées 9:")
-
-        TreeView1.Nodes.Add("Trame 54: (Défauts Mémorisées)")
 
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 1:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 2:")
@@ -180,6 +168,18 @@ Partial Public Class Form4
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 7:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 8:")
         TreeView1.Nodes(6).Nodes.Add("Etat des entrées 9:")
+
+        TreeView1.Nodes.Add("Trame 54: (Défauts Mémorisées)")
+
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 1:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 2:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 3:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 4:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 5:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 6:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 7:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 8:")
+        TreeView1.Nodes(7).Nodes.Add("Etat des entrées 9:")
 
         ' This root node is added without any child entries.
         TreeView1.Nodes.Add("Trame 32:")
