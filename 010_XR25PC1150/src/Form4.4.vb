@@ -1393,7 +1393,8 @@ Partial Public Class Form4
                 System.Threading.Thread.Sleep(50)
                 read_trame_id_2C3150()
                 id_ = read_trame_id_2C3150()
-
+                x = x + 1
+                If x = 20 Then Exit While
             End While
 
             Timer4.Enabled = True
