@@ -238,7 +238,8 @@ Public Class SheetsTests
     ''' <summary>
     ''' Sheet 29's row 0 is "Effacement EEPROM" (02 45, sum 47); sheet 19's row 2 is "Clean ECU" (02 44, sum 46);
     ''' sheet 39's rows send the code of their column 0, with their length byte; sheet 52's second Clear row
-    ''' sums to 4A; sheet 32's oil change row sends the choice's place in its list.
+    ''' sums to 4A; sheet 32's oil change row sends the choice's place in its list; sheet 23's MM 08R (keywords
+    ''' C2 85) sends its rows' codes, Fuel pump 61 00 0A at row 2.
     ''' </summary>
     <Theory>
     <InlineData("29", 0, "02 45 47")>
@@ -247,8 +248,10 @@ Public Class SheetsTests
     <InlineData("39", 32, "05 40 11 01 01 58")>
     <InlineData("52", 7, "03 45 02 4A")>
     <InlineData("32", 1, "04 40 02 04 4A", "[16] 17500 KM")>
-    Public Sub OutputButtonOfARowWritesItsFrameAndOtherColumnsWriteNothing(ByVal sheet As String, ByVal row As Integer, ByVal frame As String, Optional ByVal choice As String = Nothing)
-        Answers("00 00 00 55 C2 C2")
+    <InlineData("23", 2, "04 61 00 0A 6F", Nothing, "C2 85")>
+    <InlineData("23", 7, "04 40 02 20 66", Nothing, "C2 85")>
+    Public Sub OutputButtonOfARowWritesItsFrameAndOtherColumnsWriteNothing(ByVal sheet As String, ByVal row As Integer, ByVal frame As String, Optional ByVal choice As String = Nothing, Optional ByVal keywords As String = "C2 C2")
+        Answers("00 00 00 55 " & keywords)
         main.ComboBox1.SelectedItem = sheet
         If choice IsNot Nothing Then main.Grid_OBD_Op.Rows(row).Cells(3).Value = choice
         Dim click = Function(column As Integer)

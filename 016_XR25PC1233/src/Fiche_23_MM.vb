@@ -365,7 +365,7 @@ Module Fiche_23_MM
         Form2.Grid_OBD_Op.Rows.Add({"45", "Effacement EEPROM", "-"})
         Form2.Grid_OBD_Op.Rows.Add({"3F", "Fin de program", "-"})
         ' The MM 08R rows become rows 2 to 7, after the two fixed rows. OUTPUT_FICHE_23 acts on
-        ' rows 0 to 6 by index, and for any other software only rows 0 and 1 exist.
+        ' rows 0 to 7 by index, and for any other software only rows 0 and 1 exist.
         If Form2.ComboBox_Soft.Text = "MM 08R" Then
             Form2.Grid_OBD_Op.Rows.Add({"61000A", "Fuel pump", "-"})
             Form2.Grid_OBD_Op.Rows.Add({"61030A", "Regulation ralenti", "-"})
@@ -667,8 +667,7 @@ Module Fiche_23_MM
     End Sub
     ''' <summary>
     ''' Sends one fixed command when a cell in column 4 is clicked, choosing the command by row
-    ''' index. Header clicks have RowIndex -1 and match nothing. Rows 2 to 7 exist only for MM 08R,
-    ''' and only rows 0 to 6 are tested here.
+    ''' index. Header clicks have RowIndex -1 and match nothing. Rows 2 to 7 exist only for MM 08R.
     ''' </summary>
     Public Sub OUTPUT_FICHE_23(e As DataGridViewCellEventArgs)
         'actuator
@@ -683,20 +682,23 @@ Module Fiche_23_MM
             Call write_trame("023F41") 'fin prog
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 2 Then
-            Call write_trame("0461030A72") 'regu ralenti
+            Call write_trame("0461000A6F") 'pompe carburant
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 3 Then
-            Call write_trame("0461060A75") 'debit canister
+            Call write_trame("0461030A72") 'regu ralenti
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 4 Then
-            Call write_trame("04610B0A7A") 'type afficheur
+            Call write_trame("0461060A75") 'debit canister
         End If
         If e.ColumnIndex = 4 And e.RowIndex = 5 Then
+            Call write_trame("04610B0A7A") 'type afficheur
+        End If
+        If e.ColumnIndex = 4 And e.RowIndex = 6 Then
             ' Increment and decrement differ only in the fourth byte, so their last bytes differ
             ' too: 04 + 40 + 02 + 10 = 56 and 04 + 40 + 02 + 20 = 66.
             Call write_trame("0440021056") 'increment ralenti
         End If
-        If e.ColumnIndex = 4 And e.RowIndex = 6 Then
+        If e.ColumnIndex = 4 And e.RowIndex = 7 Then
             Call write_trame("0440022066") 'decrement ralenti
         End If
 
