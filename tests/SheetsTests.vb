@@ -328,6 +328,16 @@ Public Class SheetsTests
         Assert.Equal("Vitesse vehicule:   100", main.TREE_OBD.Nodes(8).Nodes(6).Text)
     End Sub
 
+    ''' <summary>Sheet 55 decodes its Config1 bits from frame 21C0 (unit 26), which it names, not from 21C1.</summary>
+    <Fact>
+    Public Sub PanelSheetDecodesConfigBitsFromFrame21C0()
+        Answers("00 00 00 55 D0 8F", "70 85", "82 26 F1 21 C0 7A 83 F1 26 61 C0 80 00", "82 26 F1 21 C1 7B 83 F1 26 61 C1 00 00")
+        main.ComboBox1.SelectedItem = "55"
+        Raise(main.Timer4A, "OnTick")
+        Assert.Equal("Config1:80", main.TREE_OBD.Nodes(6).Nodes(0).Text)
+        Assert.Equal("-:1", main.TREE_OBD.Nodes(6).Nodes(0).Nodes(0).Text)
+    End Sub
+
     ''' <summary>The Teves sheets light their lamps from the status byte 24 of frame 3151 that they decode, whatever etain2 held.</summary>
     <Theory>
     <InlineData("31")>
