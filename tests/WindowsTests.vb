@@ -113,6 +113,23 @@ Public Class WindowsTests
         End Try
     End Sub
 
+    ''' <summary>Unit 36's load: fields go under their own frames (21A0 is root 3, 21A9 root 8) and each grid row shows its own key.</summary>
+    <Fact>
+    Public Sub DieselTreeAndGridPutEachFieldInItsOwnPlace()
+        Dim diag As New XR25_PC1_205.Form4
+        Try
+            diag.key_21 = "21" : diag.key_30 = "30" : diag.key_50 = "50" : diag.key_51 = "51"
+            diag.Tree_BOSCHEDC()
+            GetType(XR25_PC1_205.Form4).GetMethod("datagrid", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(diag, Nothing)
+            Assert.Equal("Pannes permanente 1:", diag.TreeView1.Nodes(3).Nodes(0).Text)
+            Assert.Equal("RPM:", diag.TreeView1.Nodes(8).Nodes(0).Text)
+            Dim rows = diag.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) {"#21", "#30", "#50", "#51"}.Contains(CStr(r.Cells(0).Value)))
+            Assert.Equal({"21", "30", "50", "51"}, rows.Select(Function(r) CStr(r.Cells(2).Value)))
+        Finally
+            diag.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>A 3250 or 3152 reply too short for its last field leaves its node as it was instead of throwing.</summary>
     <Theory>
     <InlineData("7", "", "Tree_Aircon_X48", 4)>

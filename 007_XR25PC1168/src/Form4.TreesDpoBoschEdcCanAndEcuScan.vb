@@ -188,13 +188,13 @@ Partial Public Class Form4
         DataGridView1.Rows.Add("#17", "Throttle position", key_17, "pos")
         DataGridView1.Rows.Add("#18", "Vitesse", key_18, "km/h")
 
-        DataGridView1.Rows.Add("#21", "Adaption Regulation Ralenti", key_30, "%")
+        DataGridView1.Rows.Add("#21", "Adaption Regulation Ralenti", key_21, "%")
         DataGridView1.Rows.Add("#30", "Adaption running", key_30, "value")
         DataGridView1.Rows.Add("#31", "Adaption stationary", key_31, "value")
         DataGridView1.Rows.Add("#35", "Adaption air/gasoline", key_35, "value")
 
-        DataGridView1.Rows.Add("#50", "Injection duration", key_30, "ms")
-        DataGridView1.Rows.Add("#51", "Avance", key_30, "°D")
+        DataGridView1.Rows.Add("#50", "Injection duration", key_50, "ms")
+        DataGridView1.Rows.Add("#51", "Avance", key_51, "°D")
     End Sub
     ''' <summary>
     ''' Form1's timer is stopped and the form hidden before the device is opened, so it does not
