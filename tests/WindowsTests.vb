@@ -130,6 +130,33 @@ Public Class WindowsTests
         End Try
     End Sub
 
+    ''' <summary>With no unit answering, the wake-up loops of units 38 and 48 ask whether to retry and stop when told to.</summary>
+    <Theory>
+    <InlineData("38")>
+    <InlineData("48")>
+    Public Sub WakeUpLoopStopsWhenNoUnitAnswers(ByVal unit As String)
+        Stream("")
+        Dim answer = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(answer, String.Join(" ", Enumerable.Repeat("55", 12)) & vbLf)
+        Dim restore = PickSheet(unit)
+        Dim diag As New XR25_PC1_205.Form4
+        ' Should the loop go on, a unit answers after 30 s so that the test ends (and fails).
+        Dim answered = False
+        Using closer = MessageBoxCloser(), watchdog As New Threading.Timer(Sub(state)
+                                                                                answered = True
+                                                                                Environment.SetEnvironmentVariable("FTDI_STREAM", answer)
+                                                                            End Sub, Nothing, 30000, -1)
+            Try
+                GetType(XR25_PC1_205.Form4).GetMethod("obd_5baud_init", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(diag, Nothing)
+                Assert.False(answered)
+            Finally
+                diag.Dispose()
+                restore()
+                FT_Close(FT_Handle)
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>A 3250 or 3152 reply too short for its last field leaves its node as it was instead of throwing.</summary>
     <Theory>
     <InlineData("7", "", "Tree_Aircon_X48", 4)>

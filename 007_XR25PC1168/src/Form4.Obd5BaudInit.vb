@@ -756,9 +756,9 @@ Partial Public Class Form4
             Form2.Timer1.Enabled = False
             Form2.Timer2.Enabled = False
 
-            ' init_reply is seeded with 5 characters, so the loop runs at least once. It repeats with
-            ' no attempt limit until a reply of 12 characters or more arrives, and each pass waits at
-            ' least 2500 + 1000 ms.
+            ' init_reply is seeded with 5 characters, so the loop runs at least once. It repeats until
+            ' a reply of 12 characters or more arrives or the user stops it after a shorter one, and
+            ' each pass waits at least 2500 + 1000 ms.
             trame_id = "00"
             init_reply = "00 00"
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -787,6 +787,9 @@ Partial Public Class Form4
                     trame_id = read_trame_id()
                 End If
                 Sleep(1000)
+                If Len(init_reply) < 12 AndAlso MsgBox("No init reply received. Retry?", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then
+                    Exit While
+                End If
 
             End While
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -1025,8 +1028,9 @@ Partial Public Class Form4
         End If
 
         If Form2.ComboBox1.Text = "48" Then 'KWP2000 init standard
-            ' trame_id is seeded with 2 characters, so the loop runs at least once. It repeats
-            ' with no attempt limit until read_trame_id_2C3150 returns 30 characters or more.
+            ' trame_id is seeded with 2 characters, so the loop runs at least once. It repeats until
+            ' read_trame_id_2C3150 returns 30 characters or more or the user stops it after a shorter
+            ' answer.
             trame_id = "00"
             While Len(trame_id) < 30
                 trame_start = init_a("2C")
@@ -1045,6 +1049,9 @@ Partial Public Class Form4
                 read_trame_id_2C3150()
                 ' Only this second call's result is tested by the loop.
                 trame_id = read_trame_id_2C3150()
+                If Len(trame_id) < 30 AndAlso MsgBox("No identification frame received. Retry?", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then
+                    Exit While
+                End If
             End While
 
             Timer4.Enabled = True
@@ -1062,8 +1069,7 @@ Partial Public Class Form4
 
         If Form2.ComboBox1.Text = "49" Then 'KWP2000 init standard
             trame_id = "00"
-            ' Same loop as the "48" branch, except that after each shorter answer the user is asked
-            ' whether to try again or to stop; the labels and the names set afterwards also differ.
+            ' Same loop as the "48" branch; the labels and the names set afterwards differ.
             While Len(trame_id) < 30
                 trame_start = init_a("2C")
                 dialog(10400, "2C", trame_start)
