@@ -56,12 +56,11 @@ Partial Public Class Form2
         fd.ShowDialog(Me)
         ' Returns the name of the file selected by the user.
         FileName = fd.FileName
-        ' StreamWriter given only a path creates the file, or cuts an existing one to zero length,
-        ' and closing it straight away writes nothing, so the chosen file always ends up empty.
-        ' The SaveFileDialog overwrite prompt, which is on by default, is the only question asked
-        ' before an existing file is emptied.
+        ' StreamWriter opened to append creates the file, or keeps an existing one as it is, and
+        ' closing it straight away writes nothing, so an existing file is not emptied even when
+        ' the SaveFileDialog overwrite prompt, on by default, is answered yes.
         If FileName <> "" Then
-            Dim FileWriter As New StreamWriter(FileName)
+            Dim FileWriter As New StreamWriter(FileName, True)
             ' Closing frees the handle at once, so the file can be opened again straight after the
             ' save.
             FileWriter.Close()
