@@ -73,6 +73,13 @@ Public Class SheetsTests
         Assert.Equal("Clutch position:", main.TREE_OBD.Nodes(5).Nodes(0).Text)
     End Sub
 
+    <Fact>
+    Public Sub AirconSheet30ShowsItsAddressAndTheRateItUses()
+        Answers()
+        main.ComboBox1.SelectedItem = "30"
+        Assert.Equal("29 10400,N,8,1", main.TextBox_Ad.Text & " " & main.TextBox_Bd.Text)
+    End Sub
+
     ''' <summary>Each case: a silent address of the fixed list, then the unit's own (04 is the list's last).</summary>
     <Theory>
     <InlineData("Megane 1", "33", "00 00 55 E9 8F", 20, "Tacho", "Function: Tacho|Baudrate:  10400|Keyword1: E9|Keyword2: 8F|ECU id: SAGEM", "CheckBox_Tacho")>

@@ -34,7 +34,7 @@ Module Fiche_30
         Form2.TextBox_Ad.Text = "29"
         Form2.TextBox_Kw.Text = keywords
         Form2.ComboBox_Soft.Text = "CLIM"
-        Form2.TextBox_Ad.Text = "9600,N,8,1"
+        Form2.TextBox_Bd.Text = "10400,N,8,1"
     End Sub
 
     Public Sub Tree_Fiche_30()
