@@ -1,20 +1,21 @@
 Module Fiche_49
     ''' <summary>
     ''' Opens the session with address 2C and retries until an identification reply of at least 30
-    ''' characters is read. It then shows the keyword line and reply in the dialog box and picks the
-    ''' variant from the keyword bytes.
+    ''' characters is read, for at most 20 attempts. It then shows the keyword line and reply in the
+    ''' dialog box and picks the variant from the keyword bytes.
     ''' </summary>
     Public Sub Init_Fiche_49()
+        Dim i As Integer = 0
         ' Interval values are in milliseconds: 2 s and 4 s.
         Form2.Timer4A.Interval = 2000
         Form2.Timer5A.Interval = 4000
-        ' Timers 1 and 2 stay off for the whole handshake loop and are switched back on only after
-        ' a long enough identification reply has been read.
+        ' Timers 1 and 2 stay off for the whole handshake loop and are switched back on once a
+        ' long enough identification reply has been read or the attempts have run out.
         Form2.Timer1.Enabled = False
         Form2.Timer2.Enabled = False
         idcom = "00"
-        ' idcom starts as "00" (length 2), so the body runs at least once. There is no retry
-        ' count: the loop repeats until an identification reply of 30 or more characters arrives.
+        ' idcom starts as "00" (length 2), so the body runs at least once. The loop repeats until
+        ' an identification reply of 30 or more characters arrives, for at most 20 attempts.
         While Len(idcom) < 30
             ' Every pass of the loop sends the full init and dialog again before reading, not just
             ' a new read.
@@ -33,6 +34,8 @@ Module Fiche_49
             ' idcom.
             read_trame_id_2C3150()
             idcom = read_trame_id_2C3150()
+            i = i + 1
+            If i = 20 Then Exit While
         End While
         Form2.Timer4A.Enabled = True
         Form2.Timer5A.Enabled = True
