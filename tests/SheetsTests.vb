@@ -73,11 +73,15 @@ Public Class SheetsTests
         Assert.Equal("Clutch position:", main.TREE_OBD.Nodes(5).Nodes(0).Text)
     End Sub
 
-    <Fact>
-    Public Sub AirconSheet30ShowsItsAddressAndTheRateItUses()
-        Answers()
-        main.ComboBox1.SelectedItem = "30"
-        Assert.Equal("29 10400,N,8,1", main.TextBox_Ad.Text & " " & main.TextBox_Bd.Text)
+    <Theory>
+    <InlineData("", "30", "29 10400,N,8,1")>
+    <InlineData("Safrane", "20", "52 2400,N,8,1")>
+    Public Sub SheetShowsItsAddressAndTheRateItUses(ByVal car As String, ByVal sheet As String, ByVal shown As String)
+        Answers("00 00 00 55 7F 00")
+        main.ComboBox_Entry.Text = car
+        main.ComboBox1.SelectedItem = sheet
+        Assert.Equal(shown, main.TextBox_Ad.Text & " " & main.TextBox_Bd.Text)
+        main.ComboBox_Entry.SelectedIndex = -1
     End Sub
 
     ''' <summary>Each case: a silent address of the fixed list, then the unit's own (04 is the list's last).</summary>

@@ -29,7 +29,7 @@ Module Fiche_20
                 ' the tree lists as keywords.
                 If Mid(keywords, 12, 5) = "7F 00" Or Mid(keywords, 15, 5) = "7F 00" Then
                     Form2.ComboBox_Soft.Text = "SYP X54"
-                    Form2.TextBox_Ad.Text = "2400,N,8,1"
+                    Form2.TextBox_Bd.Text = "2400,N,8,1"
                 End If
             End If
         End If
@@ -46,7 +46,7 @@ Module Fiche_20
             ' error.
             If Mid(keywords, 12, 5) = "70 86" Or Mid(keywords, 15, 5) = "70 86" Then
                 Form2.ComboBox_Soft.Text = "SYP X54 PH2"
-                Form2.TextBox_Ad.Text = "10400,N,8,1"
+                Form2.TextBox_Bd.Text = "10400,N,8,1"
             End If
         End If
 
