@@ -42,12 +42,17 @@ Public Class EntryTests
                     For Each box In f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "")
                         box.Text = name
                     Next
-                    f.AcceptButton?.PerformClick()
+                    ' Posted, so the timer ticks again to answer the overwrite question that the click raises.
+                    f.BeginInvoke(Sub() f.AcceptButton?.PerformClick())
                 Next
             End Sub
         user.Start()
         main.SaveToolStripMenuItem1.PerformClick()
         Assert.True(File.Exists(name))
+        ' Saving over the file, the overwrite question answered yes, keeps its text.
+        File.WriteAllText(name, "kept")
+        main.SaveToolStripMenuItem1.PerformClick()
+        Assert.Equal("kept", File.ReadAllText(name))
         main.OpenToolStripMenuItem.PerformClick()
         user.Dispose()
         File.Delete(name)

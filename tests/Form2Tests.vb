@@ -55,29 +55,6 @@ Public Class Form2Tests
         main.ComboBox2.SelectedIndex = -1
     End Sub
 
-    ' Save picks an existing file and the overwrite question is answered yes, as a user does.
-    <Fact>
-    Public Sub SaveOverAnExistingFileKeepsItsText()
-        Dim name = IO.Path.Combine(IO.Path.GetTempPath(), "save" & Guid.NewGuid().ToString("N") & ".txt")
-        IO.File.WriteAllText(name, "kept")
-        Dim user As New Timer With {.Interval = 300}
-        AddHandler user.Tick,
-            Sub()
-                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(w) w.Modal AndAlso w.Visible).ToArray()
-                    For Each box In f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "")
-                        box.Text = name
-                    Next
-                    ' Posted, so the timer ticks again to answer the overwrite question that the click raises.
-                    f.BeginInvoke(Sub() f.AcceptButton?.PerformClick())
-                Next
-            End Sub
-        user.Start()
-        main.SaveToolStripMenuItem1.PerformClick()
-        user.Dispose()
-        Assert.Equal("kept", IO.File.ReadAllText(name))
-        IO.File.Delete(name)
-    End Sub
-
     <Fact>
     Public Sub LoginOkWithoutLicenceKeyStaysOnTheLoginPage()
         Dim tab = main.TabControl1.SelectedTab
