@@ -138,8 +138,10 @@ Public Class SheetsTests
     Public Sub AnswerIsReadAsHexPairsAfterThePrompt()
         Answers("83 0A 85 8F")
         XR25_PC1_205.Adress_call.comopen()
-        ' The reading buffer is one character longer than the answer, hence the closing 20.
-        Assert.Equal("> 83 0A 85 8F 20 ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
+        Assert.Equal("> 83 0A 85 8F ", XR25_PC1_205.Adress_call.read_line_obd2("> "))
+        Using diag As New XR25_PC1_205.Form4
+            Assert.Equal("> 83 0A 85 8F ", GetType(XR25_PC1_205.Form4).GetMethod("read_line_obd2", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(diag, {"> "}))
+        End Using
     End Sub
 
     ''' <summary>An answer to the request 21 nn (unit 7A): the echo 82 7A F1 21 nn cs, then 8L F1 7A 61 nn data cs; data from the 12th byte.</summary>
@@ -216,7 +218,7 @@ Public Class SheetsTests
             Raise(main.Timer5A, "OnTick")
             Assert.Equal("ECU:77 00 41 12 34", main.TREE_OBD.Nodes(3).Nodes(0).Text)
             Assert.Equal("Calibration sys:13", main.TREE_OBD.Nodes(3).Nodes(7).Text)
-            Assert.Equal("Trame 21AD:> " & answer(&HAD, "2A") & " 20 ", main.TREE_OBD.Nodes(13).Text)
+            Assert.Equal("Trame 21AD:> " & answer(&HAD, "2A") & " ", main.TREE_OBD.Nodes(13).Text)
         Next
     End Sub
 

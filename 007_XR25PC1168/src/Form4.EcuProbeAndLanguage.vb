@@ -99,9 +99,9 @@ Partial Public Class Form4
 
         trame = read_line_obd2("> ")
 
-        ' A reply of only "> 20 " is reported as "not available". That text is 13 characters long,
-        ' so GET_ECU stops retrying and still adds a row with "-" values.
-        If trame = "> 20 " Then trame = "not available"
+        ' An empty reply, "> " alone, is reported as "not available". That text is 13 characters
+        ' long, so GET_ECU stops retrying and still adds a row with "-" values.
+        If trame = "> " Then trame = "not available"
         TextBox1.Text &= trame
         Thread.Sleep(50)
 

@@ -24,7 +24,7 @@ Partial Public Class Form4
         ' The buffer is sized from the queue count read just above, so only bytes already queued
         ' at FT_GetStatus are read. Bytes that arrive later stay in the driver queue and turn up
         ' in the next read.
-        ascii_output2 = Space(FT_RxQ_Bytes + 1)
+        ascii_output2 = Space(FT_RxQ_Bytes)
         FT_Status = FT_Read_String(FT_Handle, ascii_output2, FT_RxQ_Bytes, ft_read_return)
 
         For ascii_index2 = 1 To ascii_output2.Length
@@ -63,7 +63,7 @@ Partial Public Class Form4
         'output format hex with space
         ft_t_out_2 = text_in
         FT_GetStatus(FT_Handle, FT_RxQ_Bytes, FT_TxQ_Bytes, number_of_deviceS)
-        ascii_output2 = Space(FT_RxQ_Bytes + 1)
+        ascii_output2 = Space(FT_RxQ_Bytes)
         FT_Status = FT_Read_String(FT_Handle, ascii_output2, FT_RxQ_Bytes, ft_read_return)
 
         For ascii_index2 = 1 To ascii_output2.Length

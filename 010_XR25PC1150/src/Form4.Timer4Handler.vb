@@ -695,12 +695,15 @@ Partial Public Class Form4
 
                 ' CDec of a hex slot yields a Decimal, which is stored in a String variable as
                 ' unpadded decimal text. 0x07 becomes "7" and 0x1F becomes "31", so the parts
-                ' differ in width.
-                renault_year = CDec("&h" + Mid((trame_id_7A), 36, 2))
-                renault_month = CDec("&h" + Mid((trame_id_7A), 39, 2))
-                renault_day = CDec("&h" + Mid((trame_id_7A), 42, 2))
-                renault_program = CDec("&h" + Mid((trame_id_7A), 45, 2))
-                renault_version = CDec("&h" + Mid((trame_id_7A), 48, 2))
+                ' differ in width. CDec needs a hex pair at each of the five positions, so the
+                ' frame must reach position 49.
+                If Len(trame_id_7A) >= 49 Then
+                    renault_year = CDec("&h" + Mid((trame_id_7A), 36, 2))
+                    renault_month = CDec("&h" + Mid((trame_id_7A), 39, 2))
+                    renault_day = CDec("&h" + Mid((trame_id_7A), 42, 2))
+                    renault_program = CDec("&h" + Mid((trame_id_7A), 45, 2))
+                    renault_version = CDec("&h" + Mid((trame_id_7A), 48, 2))
+                End If
 
                 ' All five parts are Strings, so + joins text and does not add numbers. For
                 ' example "7", "12", "31", "2", "5" give "71231" & "25" = "7123125". Once joined,

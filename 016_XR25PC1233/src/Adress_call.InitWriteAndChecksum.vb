@@ -251,7 +251,7 @@ Module Adress_call
         Thread.Sleep(1200)
         returnstr = read_line_obd2("> ")
 
-        If returnstr = "> 20 " Then
+        If returnstr = "> " Then
             returnstr = "not available"
         End If
 

@@ -250,7 +250,7 @@ Partial Module Adress_call
         ' This reads only what is already queued and does not wait. A reply that is still arriving
         ' is cut off, and the rest of it turns up in the next call.
         FT_GetStatus(FT_Handle, FT_RxQ_Bytes, FT_TxQ_Bytes, event_dword)
-        text_temp = Space(FT_RxQ_Bytes + 1)
+        text_temp = Space(FT_RxQ_Bytes)
         FT_Status = FT_Read_String(FT_Handle, text_temp, FT_RxQ_Bytes, rx_bytecount)
         ' Each character becomes two hex digits and a space, appended after text_in. For example,
         ' bytes 0x83 and 0x0A appear as "83 0A ".
