@@ -365,6 +365,18 @@ Public Class SheetsTests
         XR25_PC1_205.Adress_call.TRAME_3151 = ""
     End Sub
 
+    ''' <summary>Sheet 21 lights its lamps from the bytes its tree names: input states 1 and 2 at characters 24 and 27, FLGPP1 at 30.</summary>
+    <Fact>
+    Public Sub RadioSheetLampsFollowTheBytesItsTreeNames()
+        Answers("00 00 00 55 C2 C2", "02 31 33 02 51 53 00 80 40 20")
+        main.ComboBox1.SelectedItem = "21"
+        XR25_PC1_205.Adress_call.etain2 = "00000000"
+        Raise(main.Timer4A, "OnTick")
+        ' Input state 1 bit 1 lights L11G, input state 2 bit 2 L17G, FLGPP1 bit 3 L6G; FLGPP1 bit 2 (L5G) is off.
+        Assert.Equal("1 1 1 0", String.Join(" ", main.L11G, main.L17G, main.L6G, main.L5G))
+        XR25_PC1_205.Adress_call.TRAME_3151 = ""
+    End Sub
+
     <Fact>
     Public Sub BvaSheetsLampL2GFollowsItsBitBackToOff()
         Answers()

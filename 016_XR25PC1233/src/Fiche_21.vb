@@ -129,8 +129,8 @@ Module Fiche_21
         ' These lines sit outside the length check, so the indicators are recomputed even from a
         ' short frame. Mid returns an empty string when the start is past the end of the frame.
         etain1 = HexToBin(Mid(TRAME_3151, 24, 2))
-        flgp1 = HexToBin(Mid(TRAME_3151, 27, 2))
-        flgp2 = HexToBin(Mid(TRAME_3151, 30, 2))
+        etain2 = HexToBin(Mid(TRAME_3151, 27, 2))
+        flgp1 = HexToBin(Mid(TRAME_3151, 30, 2))
         ' Each indicator takes one character of a binary string, with character 1 as the leftmost.
         ' The D side is fixed, with only L1D set to "1".
         Form2.L1G = "0"
