@@ -344,11 +344,18 @@ Public Class SheetsTests
     ''' <summary>Sheet 55 decodes its Config1 bits from frame 21C0 (unit 26), which it names, not from 21C1.</summary>
     <Fact>
     Public Sub PanelSheetDecodesConfigBitsFromFrame21C0()
-        Answers("00 00 00 55 D0 8F", "70 85", "82 26 F1 21 C0 7A 83 F1 26 61 C0 80 00", "82 26 F1 21 C1 7B 83 F1 26 61 C1 00 00")
+        Answers("00 00 00 55 D0 8F", "70 85", "82 26 F1 21 C0 7A 83 F1 26 61 C0 80 00", "82 26 F1 21 C1 7B 83 F1 26 61 C1 00 00",
+                "82 26 F1 21 C2 7C 8C F1 26 61 C2 00 00 00 00 00 A0 40 40 10 30 00")
         main.ComboBox1.SelectedItem = "55"
         Raise(main.Timer4A, "OnTick")
         Assert.Equal("Config1:80", main.TREE_OBD.Nodes(6).Nodes(0).Text)
         Assert.Equal("-:1", main.TREE_OBD.Nodes(6).Nodes(0).Nodes(0).Text)
+        ' Each 21C2 flag child shows its own bit of its byte: FLGPP3 A0, FLGPP4 40, FLGPM2 40, FLGPM3 10, FLGPM4 30.
+        Assert.Equal("Defaut airbag ou pretensioneur pp:0", main.TREE_OBD.Nodes(8).Nodes(5).Nodes(3).Text)
+        Assert.Equal("Blocage jauge carburant pp:1", main.TREE_OBD.Nodes(8).Nodes(6).Nodes(1).Text)
+        Assert.Equal("Defaut niveau code pm:1", main.TREE_OBD.Nodes(8).Nodes(7).Nodes(1).Text)
+        Assert.Equal("Defaut airbag ou pretensioneur pm:1", main.TREE_OBD.Nodes(8).Nodes(8).Nodes(3).Text)
+        Assert.Equal("Defaut CO sonde niveau d'huile pm:1", main.TREE_OBD.Nodes(8).Nodes(9).Nodes(2).Text)
     End Sub
 
     ''' <summary>The Teves sheets light their lamps from the status byte 24 of frame 3151 that they decode, whatever etain2 held.</summary>
