@@ -356,6 +356,8 @@ Public Class SheetsTests
         Assert.Equal("Defaut niveau code pm:1", main.TREE_OBD.Nodes(8).Nodes(7).Nodes(1).Text)
         Assert.Equal("Defaut airbag ou pretensioneur pm:1", main.TREE_OBD.Nodes(8).Nodes(8).Nodes(3).Text)
         Assert.Equal("Defaut CO sonde niveau d'huile pm:1", main.TREE_OBD.Nodes(8).Nodes(9).Nodes(2).Text)
+        ' A lamp takes one bit of a kept bit string: L3G is bit 1 of FLGPP3 (A0), L7G bit 3 of ETAT1 (00).
+        Assert.Equal("1 0", main.L3G & " " & main.L7G)
     End Sub
 
     ''' <summary>The Teves sheets light their lamps from the status byte 24 of frame 3151 that they decode, whatever etain2 held.</summary>

@@ -849,17 +849,17 @@ Module Fiche_55
         ' The etain, flgpp and config strings are read as they stand after the blocks above. If a
         ' frame failed this pass, the values from an earlier pass are used, or whatever those
         ' variables held before any read.
-        Form2.L2D = Mid(etain6, 4)
-        Form2.L3G = Mid(flgpp3, 1)
+        Form2.L2D = Mid(etain6, 4, 1)
+        Form2.L3G = Mid(flgpp3, 1, 1)
         Form2.L3D = "0"
         Form2.L4G = "0"
         Form2.L4D = "0"
         Form2.L5G = "0"
-        Form2.L5D = Mid(etain6, 3)
+        Form2.L5D = Mid(etain6, 3, 1)
         Form2.L6G = "0"
         Form2.L6D = "0"
-        Form2.L7G = Mid(etain1, 3)
-        Form2.L7D = Mid(etain1, 2)
+        Form2.L7G = Mid(etain1, 3, 1)
+        Form2.L7D = Mid(etain1, 2, 1)
         Form2.L8G = "0"
         Form2.L8D = "0"
         Form2.L9G = "0"
@@ -867,25 +867,25 @@ Module Fiche_55
         Form2.L10G = "0"
         Form2.L10D = "0"
         Form2.L11G = "0"
-        Form2.L11D = Mid(etain8, 2)
+        Form2.L11D = Mid(etain8, 2, 1)
         Form2.L12G = "0"
         Form2.L12D = "0"
         Form2.L13G = "0"
         Form2.L13D = "0"
-        Form2.L14G = Mid(etain6, 6)
+        Form2.L14G = Mid(etain6, 6, 1)
         Form2.L14D = "0"
         Form2.L15G = "0"
-        Form2.L15D = Mid(etain11, 6)
-        Form2.L16G = Mid(config5, 8)
-        Form2.L16D = Mid(config5, 7)
+        Form2.L15D = Mid(etain11, 6, 1)
+        Form2.L16G = Mid(config5, 8, 1)
+        Form2.L16D = Mid(config5, 7, 1)
         Form2.L17G = "0"
-        Form2.L17D = Mid(config5, 4)
-        Form2.L18G = Mid(config5, 3)
-        Form2.L18D = Mid(config5, 6)
+        Form2.L17D = Mid(config5, 4, 1)
+        Form2.L18G = Mid(config5, 3, 1)
+        Form2.L18D = Mid(config5, 6, 1)
         Form2.L19G = "0"
-        Form2.L19D = Mid(config4, 7)
+        Form2.L19D = Mid(config4, 7, 1)
         Form2.L20G = "0"
-        Form2.L20D = Mid(config4, 2)
+        Form2.L20D = Mid(config4, 2, 1)
 
     End Sub
 
