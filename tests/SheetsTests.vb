@@ -388,12 +388,14 @@ Public Class SheetsTests
 
     <Fact>
     Public Sub BvaSheetsLampL2GFollowsItsBitBackToOff()
-        Answers()
+        Answers("00 00 00 55 D0 8F", "70 91", "82 6E F1 21 A1 A3 82 F1 6E 61 A1 10 00")
         main.ComboBox1.SelectedItem = "63-1"
         ' Byte 7 of frame 3154 (characters 24-25): 00 has bit 7 off, which lights L2G; 02 has it on.
         XR25_PC1_205.Adress_call.TRAME_3154 = "> " & String.Concat(Enumerable.Repeat("00 ", 8))
         Raise(main.Timer4A, "OnTick")
         Assert.Equal("1", main.L2G)
+        ' Each flag child of 21A1 shows its own bit of 10: the fourth is set, the first is not.
+        Assert.Equal("Estompage actif:0 Demande de retro:1", main.TREE_OBD.Nodes(5).Nodes(10).Nodes(0).Text & " " & main.TREE_OBD.Nodes(5).Nodes(10).Nodes(3).Text)
         XR25_PC1_205.Adress_call.TRAME_3154 = "> " & String.Concat(Enumerable.Repeat("00 ", 7)) & "02 "
         Raise(main.Timer4A, "OnTick")
         Assert.Equal("0 1", main.L2G & " " & main.L2D)
