@@ -17,6 +17,7 @@ Partial Public Class Form4
         Dim numDevs As Integer
         Dim index As Integer
         Dim i7 As Integer
+        Dim x As Integer
         Dim m1 = 1
         Static lastIndex As Integer = 0
         Static lastPresence As Integer = 0
@@ -1377,8 +1378,7 @@ Partial Public Class Form4
             ' least once.
             char5 = "00"
             ' The whole init repeats until read_trame_id_2C3150 returns a string of at least 30
-            ' characters. There is no attempt limit, so a unit that never answers that way keeps
-            ' this loop and the calling thread busy.
+            ' characters, or after twenty passes.
             Do While Len(char5) < 30
                 TextBox7.Text = TextBox7.Text & vbCrLf & "FTDI USB device set for 10400 baud"
                 D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_SetBaudRate(D2XX_Unit_NET.FT_Handle, 10400)
@@ -1433,6 +1433,8 @@ Partial Public Class Form4
                 ' The method is called twice on each pass, and only this second result decides
                 ' whether the loop repeats.
                 char5 = read_trame_id_2C3150()
+                x = x + 1
+                If x = 20 Then Exit Do
             Loop
         End If
 
