@@ -7,21 +7,21 @@ Imports System.Threading
 Module Fiche_48
 
     Public Sub Init_Fiche_48() 'Initialise the communication
+        Dim i As Integer = 0
         '--------------------------------------------------------------------------------------
         'Initialise the communication
         '--------------------------------------------------------------------------------------
         Form2.Timer4A.Interval = 4000
         Form2.Timer5A.Interval = 2000
-        ' Timer1 and Timer2 are stopped here and restarted only after a full identification reply
-        ' has been read, at the end of this routine.
+        ' Timer1 and Timer2 are stopped here and restarted once a full identification reply has
+        ' been read or the attempts have run out, at the end of this routine.
         Form2.Timer1.Enabled = False
         Form2.Timer2.Enabled = False
 
         ' "00" is only two characters, so the loop body always runs at least once.
         idcom = "00"
         ' The whole wake-up and read sequence repeats until the identification reply is at least
-        ' 30 characters long. If the unit never answers, this loop keeps going and the timers
-        ' below stay off.
+        ' 30 characters long, for at most 20 attempts.
         While Len(idcom) < 30
             word1 = init_a("2C")
             ' 10400 is the same line speed shown later as "10400,N,8,1" in TextBox_Bd. Change both
@@ -41,7 +41,8 @@ Module Fiche_48
             ' decides whether the loop ends.
             read_trame_id_2C3150()
             idcom = read_trame_id_2C3150()
-
+            i = i + 1
+            If i = 20 Then Exit While
 
         End While
         ' The timers are re-enabled only once the loop has exited, so they never run during the
