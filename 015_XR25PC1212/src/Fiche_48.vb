@@ -352,35 +352,35 @@ Module Fiche_48
             Form2.TREE_OBD.Nodes(5).Text = "Trame 3152: (Defaut P) " + TRAME_3152
         End If
         '--------------------------------------------------------------------------------
-        Form2.L1G = "0"
+        ' The lamps take their bits from this unit's frames 3151 and 3150, read above.
+        Form2.L1G = "1"
         Form2.L1D = "1"
-        ' TRAME_3153 and TRAME_3154 are not read in this routine, so these flags use whatever the
-        ' variables currently hold.
-        If binval(Mid(TRAME_3154, 24, 2), 7) = "0" Then Form2.L2G = "1"
-        Form2.L2D = binval(Mid(TRAME_3154, 24, 2), 7)
+        Form2.L2G = "1"
+        Form2.L2D = "0"
         Form2.L3G = "0"
-        Form2.L3D = binval(Mid(TRAME_3154, 24, 2), 8)
+        Form2.L3D = "0"
         Form2.L4G = "0"
         Form2.L4D = "0"
-        Form2.L5G = binval(Mid(TRAME_3153, 27, 2), 8)
-        Form2.L5D = binval(Mid(TRAME_3152, 24, 3), 1)
-        Form2.L6G = "0"
-        Form2.L6D = "0"
+        Form2.L5G = "0"
+        Form2.L5D = "0"
+        Form2.L6G = binval(Mid(TRAME_3151, 24, 2), 3)
+        Form2.L6D = binval(Mid(TRAME_3151, 24, 2), 1)
         Form2.L7G = "0"
-        Form2.L7D = binval(Mid(TRAME_3153, 27, 2), 7)
-        Form2.L8G = binval(Mid(TRAME_3153, 27, 2), 5)
-        Form2.L8D = binval(Mid(TRAME_3153, 27, 2), 4)
-        Form2.L9G = "0"
-        ' L9D reads the same field and digit as L2D, so the two always show the same value.
-        Form2.L9D = binval(Mid(TRAME_3154, 24, 2), 7)
-        Form2.L10G = "0"
-        Form2.L10D = binval(Mid(TRAME_3153, 24, 2), 2)
+        Form2.L7D = "0"
+        Form2.L8G = binval(Mid(TRAME_3151, 30, 2), 7)
+        Form2.L8D = "0"
+        Form2.L9G = binval(Mid(TRAME_3151, 30, 2), 3)
+        Form2.L9D = "0"
+        ' L10G reads the same two characters with the same second argument as L6D, so the two
+        ' always get the same value.
+        Form2.L10G = binval(Mid(TRAME_3151, 24, 2), 1)
+        Form2.L10D = "0"
         Form2.L11G = "0"
-        Form2.L11D = binval(Mid(TRAME_3153, 27, 2), 2)
+        Form2.L11D = "0"
         Form2.L12G = "0"
-        Form2.L12D = binval(Mid(TRAME_3153, 24, 2), 8)
+        Form2.L12D = "0"
         Form2.L13G = "0"
-        Form2.L13D = binval(Mid(TRAME_3153, 24, 2), 5)
+        Form2.L13D = "0"
         Form2.L14G = "0"
         Form2.L14D = "0"
         Form2.L15G = "0"
@@ -388,13 +388,13 @@ Module Fiche_48
         Form2.L16G = "0"
         Form2.L16D = "0"
         Form2.L17G = "0"
-        Form2.L17D = binval(Mid(TRAME_3153, 24, 2), 6)
-        Form2.L18G = binval(Mid(TRAME_3153, 30, 2), 5)
+        Form2.L17D = "0"
+        Form2.L18G = "0"
         Form2.L18D = "0"
-        Form2.L19G = binval(Mid(TRAME_3153, 30, 2), 6)
+        Form2.L19G = binval(Mid(TRAME_ID, 48, 2), 7)
         Form2.L19D = "0"
         Form2.L20G = "0"
-        Form2.L20D = binval(Mid(TRAME_3153, 30, 2), 2)
+        Form2.L20D = "0"
 
         '-------------------------------------------------------------
         Form2.TextBox_Frame.Text = ""
