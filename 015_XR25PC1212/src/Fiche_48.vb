@@ -326,24 +326,24 @@ Module Fiche_48
         TRAME_3151 = read_trame_2C_3151()
         If Len(TRAME_3151) > 10 Then
             Form2.TREE_OBD.Nodes(4).Text = "Trame 3151: (Defaut M) " + TRAME_3151
-            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Selection Salve 2:   " + Mid(TRAME_3151, 16, 2)
-            ' Fault bytes are read every three characters, from 22 up to 61. That is (61 - 22) / 3
+            Form2.TREE_OBD.Nodes(4).Nodes(1).Text = "Selection Salve 2:   " + Mid(TRAME_3151, 21, 2)
+            ' Fault bytes are read every three characters, from 24 up to 63. That is (63 - 24) / 3
             ' + 1 = 14 fields, one per line from here to index 15. Moving one offset without
             ' moving the rest shifts the byte shown.
-            Form2.TREE_OBD.Nodes(4).Nodes(2).Text = "Etat defauts permanents des lignes airbags fronteux:    " + Mid(TRAME_3151, 22, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(3).Text = "Etat defauts permanents des lignes airbags lateral:    " + Mid(TRAME_3151, 25, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "Etat defauts permanents des lignes prentensioneurs:    " + Mid(TRAME_3151, 28, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(5).Text = "Etat defauts permanents internes:    " + Mid(TRAME_3151, 31, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(6).Text = "Etat defauts permanents systeme DPP:    " + Mid(TRAME_3151, 34, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(7).Text = "Etat defauts permanents configuration:    " + Mid(TRAME_3151, 37, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(8).Text = "Etat defauts permanents satellites avant:    " + Mid(TRAME_3151, 40, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(9).Text = "Etat defauts fugitives des lignes airbags fronteux:    " + Mid(TRAME_3151, 43, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(10).Text = "Etat defauts fugitives des lignes airbags lateral:    " + Mid(TRAME_3151, 46, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(11).Text = "Etat defauts fugitives des lignes prentensioneurs:    " + Mid(TRAME_3151, 49, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " + Mid(TRAME_3151, 52, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " + Mid(TRAME_3151, 55, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Interprétation du systeme DPP:    " + Mid(TRAME_3151, 58, 2)
-            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " + Mid(TRAME_3151, 61, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(2).Text = "Etat defauts permanents des lignes airbags fronteux:    " + Mid(TRAME_3151, 24, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(3).Text = "Etat defauts permanents des lignes airbags lateral:    " + Mid(TRAME_3151, 27, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(4).Text = "Etat defauts permanents des lignes prentensioneurs:    " + Mid(TRAME_3151, 30, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(5).Text = "Etat defauts permanents internes:    " + Mid(TRAME_3151, 33, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(6).Text = "Etat defauts permanents systeme DPP:    " + Mid(TRAME_3151, 36, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(7).Text = "Etat defauts permanents configuration:    " + Mid(TRAME_3151, 39, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(8).Text = "Etat defauts permanents satellites avant:    " + Mid(TRAME_3151, 42, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(9).Text = "Etat defauts fugitives des lignes airbags fronteux:    " + Mid(TRAME_3151, 45, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(10).Text = "Etat defauts fugitives des lignes airbags lateral:    " + Mid(TRAME_3151, 48, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(11).Text = "Etat defauts fugitives des lignes prentensioneurs:    " + Mid(TRAME_3151, 51, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(12).Text = "Etat defauts fugitives internes:    " + Mid(TRAME_3151, 54, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(13).Text = "Etat defauts fugitives systeme DPP:    " + Mid(TRAME_3151, 57, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(14).Text = "Interprétation du systeme DPP:    " + Mid(TRAME_3151, 60, 2)
+            Form2.TREE_OBD.Nodes(4).Nodes(15).Text = "Etat defauts fugitives satellites avant:    " + Mid(TRAME_3151, 63, 2)
         End If
         TRAME_3152 = read_trame_2C_3152()
         If Len(TRAME_3152) > 10 Then
