@@ -75,6 +75,7 @@ Public Class WindowsTests
     <InlineData("41", "tree_charger", 6, "Calibration:")>
     <InlineData("48", "tree_AIRBAG", 4, "No Renault:   ")>
     <InlineData("48", "tree_AIRBAG", 1, "Selection Salve 1:   ")>
+    <InlineData("59", "Tree_Cabrio_Controller", 0, "ECU:  3")>
     <InlineData("62", "tree_LMO", 9, "No BVA:")>
     <InlineData("63-1", "tree_DPO", 5, "Version program:")>
     Public Sub Timer4WritesIntoTheNodesOfThisCopysTrees(ByVal unit As String, ByVal tree As String, ByVal child As Integer, ByVal label As String)

@@ -1759,6 +1759,8 @@ Partial Public Class Form4
         If Form2.ComboBox1.Text = "59" Then
 
             TextBox4.Text = "10400,N,8,1"
+            trame_id = read_trame_id_1C2180()
+
             If Len(trame_id) > 10 Then
                 TreeView1.Nodes(3).Text = "Trame 2180: (identification) " & trame_id
                 TreeView1.Nodes(3).Nodes(0).Text = "ECU:  " & Mid(trame_id, 24, 14)
