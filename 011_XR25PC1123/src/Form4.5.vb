@@ -241,8 +241,8 @@ Partial Public Class Form4
             ' reply is longer than 20 characters.
             If Len(trame_3250) > 20 Then               'SI ON A RECU LA TRAME ALORS ON AFFICHE LES DONNEES SINON ON AFFICHE
 
-                If Mid(TreeView1.Nodes(3).Text, 1, 11) = "Trame 3251:" Then           ' SI 'Trame 3251:' EST DEJA AFFICHE 
-                    TreeView1.Nodes(3).Text = "Trame 3251: (identification) " & trame_3250  ' ALORS C'EST IL FAUT UNIQUEMENT AFFICHER LES DONNEES DE LA TRAME (sinon 'Trame 3251:' est ajoute dans la trame) 
+                If Mid(TreeView1.Nodes(3).Text, 1, 11) = "Trame 3150:" Then           ' SI 'Trame 3150:' EST DEJA AFFICHE 
+                    TreeView1.Nodes(3).Text = "Trame 3150: (identification) " & trame_3250  ' ALORS C'EST IL FAUT UNIQUEMENT AFFICHER LES DONNEES DE LA TRAME (sinon 'Trame 3150:' est ajoute dans la trame) 
                 End If
 
                 If Mid(TreeView1.Nodes(3).Nodes(0).Text, 1, 8) = "Software" Then
@@ -259,12 +259,15 @@ Partial Public Class Form4
                 End If
 
                 ' Each byte becomes decimal text with no padding, so the width varies: "07" gives
-                ' "7" and "0C" gives "12".
+                ' "7" and "0C" gives "12". CDec needs a hex pair at each of the five positions, so
+                ' the reply must reach character 49.
+                If Len(trame_3250) >= 49 Then
                 no_renault_ligne_3 = CStr(CDec("&h" & Mid(trame_3250, 36, 2)))
                 no_renault_ligne_4 = CStr(CDec("&h" & Mid(trame_3250, 39, 2)))
                 no_renault_ligne_5 = CStr(CDec("&h" & Mid(trame_3250, 42, 2)))
                 no_renault_ligne_6 = CStr(CDec("&h" & Mid(trame_3250, 45, 2)))
                 no_renault_ligne_7 = CStr(CDec("&h" & Mid(trame_3250, 48, 2)))
+                End If
 
                 ' The five decimal parts are joined with no separator, so their boundaries are
                 ' lost. For example, 7 and 12 read as "712".
@@ -273,14 +276,14 @@ Partial Public Class Form4
                 If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 10) = "Renault No" Then
                     TreeView1.Nodes(3).Nodes(4).Text = "Renault No:   " & no_renault_ligne_2
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 7) = "Program" Then
-                    TreeView1.Nodes(3).Nodes(4).Text = "Program:   " & Mid(trame_3250, 51, 2)
+                If Mid(TreeView1.Nodes(3).Nodes(5).Text, 1, 7) = "Program" Then
+                    TreeView1.Nodes(3).Nodes(5).Text = "Program:   " & Mid(trame_3250, 51, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 7) = "Version" Then
-                    TreeView1.Nodes(3).Nodes(4).Text = "Version:   " & Mid(trame_3250, 54, 2)
+                If Mid(TreeView1.Nodes(3).Nodes(6).Text, 1, 7) = "Version" Then
+                    TreeView1.Nodes(3).Nodes(6).Text = "Version:   " & Mid(trame_3250, 54, 2)
                 End If
-                If Mid(TreeView1.Nodes(3).Nodes(4).Text, 1, 11) = "Calibration" Then
-                    TreeView1.Nodes(3).Nodes(4).Text = "Calibration:   " & Mid(trame_3250, 57, 2)
+                If Mid(TreeView1.Nodes(3).Nodes(7).Text, 1, 11) = "Calibration" Then
+                    TreeView1.Nodes(3).Nodes(7).Text = "Calibration:   " & Mid(trame_3250, 57, 2)
                 End If
 
                 trame_3150 = read_trame_7A_3151()
